@@ -1,0 +1,4 @@
+Partial Class frmBadgeEntry
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmEmployeeEvdaTor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtEIMiddleName As System.Windows.Forms.TextBox
+    Friend WithEvents txtEIFirstName As System.Windows.Forms.TextBox
+    Friend WithEvents Label169 As System.Windows.Forms.Label
+    Friend WithEvents txtEIEmployeeNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label170 As System.Windows.Forms.Label
+    Friend WithEvents txtEIBadgeNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label171 As System.Windows.Forms.Label
+    Friend WithEvents cmbCompanyName As System.Windows.Forms.ComboBox
+    Friend WithEvents gbMaritalStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents gbStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents rbStatusTerminate As System.Windows.Forms.RadioButton
+    Friend WithEvents rbStatusInactive As System.Windows.Forms.RadioButton
+    Friend WithEvents rbStatusActive As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlImage As System.Windows.Forms.Panel
+    Friend WithEvents Label172 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalNumberAllowanceW4EI As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents chkMarriedWithholdSingleRateW4EI As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMarriedW4EI As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSingleW4EI As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbListAEI As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbs2ADocumentTitle1EI As System.Windows.Forms.ComboBox
+    Friend WithEvents dtps2AExpirationDate1EI As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txts2ADocumentNo1EI As System.Windows.Forms.TextBox
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents chkListAEI As System.Windows.Forms.CheckBox
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents gbListBCEI As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbs2CDocumentTitleEI As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbs2BDocumentTitleEI As System.Windows.Forms.ComboBox
+    Friend WithEvents dtps2CExpirationDateEI As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txts2CDocumentNoEI As System.Windows.Forms.TextBox
+    Friend WithEvents dtps2BExpirationDateEI As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txts2BDocumentNoEI As System.Windows.Forms.TextBox
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents chkListBCEI As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbCrewEI As System.Windows.Forms.ComboBox
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents btnPDFForm As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txts2CDocumentNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtDependentsOtherW4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDependentsNumberChildrenW4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtExtraWithholdingW4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtDeductionW4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtOtherIncomeW4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label142 As System.Windows.Forms.Label
+    Friend WithEvents Label143 As System.Windows.Forms.Label
+    Friend WithEvents cmbWorkingStateW4 As System.Windows.Forms.ComboBox
+    Friend WithEvents chkRemoveI9Dates As System.Windows.Forms.CheckBox
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChangePassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnLogin As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRBadgeEntry As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRExportToFamous As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRFormI9 As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRExport As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRSetting As System.Windows.Forms.Button
+    Friend WithEvents mnuTransaction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBadgeEntry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFormI9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpload As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRptDailyReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRptEmployeeIncompleteData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAdsFRFormW4 As System.Windows.Forms.Button
+    Friend WithEvents mnuFormW4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLogError As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmployeeHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdministration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUserGroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGroupAccess As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExportToFamous As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents timerSession As System.Windows.Forms.Timer
+    Friend WithEvents mnuSettingFTP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRptQuestionaire As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAdsFRExportPDF As System.Windows.Forms.Button
+    Friend WithEvents mnuExportToPDF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExportToBadgeOnline As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExportToDatatech As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAdsFRExportToDatatech As System.Windows.Forms.Button
+    Friend WithEvents pnlAdsFR As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnBoExportToDataTrack As System.Windows.Forms.Button
+    Friend WithEvents btnBoReportTemplate As System.Windows.Forms.Button
+    Friend WithEvents btnBoExportToBadgeOnline As System.Windows.Forms.Button
+    Friend WithEvents btnBoSetting As System.Windows.Forms.Button
+    Friend WithEvents btnBoChangePassword As System.Windows.Forms.Button
+    Friend WithEvents btnBoBadgeEntry As System.Windows.Forms.Button
+    Friend WithEvents pnlBadgeOffline As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btnAdsFRSettingBadge As System.Windows.Forms.Button
+    Friend WithEvents btnAdsFRReportTemplate As System.Windows.Forms.Button
+    Friend WithEvents mnuAdsFRBadge As ToolStripMenuItem
+End Class

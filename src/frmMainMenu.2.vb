@@ -1,0 +1,686 @@
+Partial Public Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Public Function GetUserID() As String
+        Return m_strUserID
+    End Function
+    Public Sub SetUserID(ByVal strID As String)
+        m_strUserID = strID
+    End Sub
+    Public Function GetCompanyNameInReport() As String
+        Return m_strCompanyNameInReport
+    End Function
+    Public Sub SetCompanyNameInReport(ByVal strID As String)
+        m_strCompanyNameInReport = strID
+    End Sub
+    Public Function GetEmployerID() As String
+        Return m_strEmployerID
+    End Function
+    Public Sub SetEmployerID(ByVal strID As String)
+        m_strEmployerID = strID
+    End Sub
+    Public Function GetLocationFarm() As String
+        Return m_strLocationFarm
+    End Function
+    Public Sub SetLocationFarm(ByVal strID As String)
+        m_strLocationFarm = strID
+    End Sub
+    ''' <summary>
+    ''' Stored as the employer part of the window title read by SetFormTitle.
+    ''' </summary>
+    Public Sub SetEmployerFarm(ByVal strID As String)
+        m_strEmployerName = strID
+    End Sub
+    Public Function GetFarmID() As String
+        Return m_strFarmID
+    End Function
+    Public Sub SetFarmID(ByVal strID As String)
+        m_strFarmID = strID
+    End Sub
+    ''' <summary>
+    ''' Location and employer names must not be Nothing, since both are trimmed. For example, user
+    ''' "ADMIN", empty location and employer "North" give "Harvest Works - HW Field Registration -
+    ''' ADMIN - PACKING HOUSE - North".
+    ''' </summary>
+    Public Sub SetFormTitle()
+        Dim strEmployer As String
+        Dim strLocation As String = m_strLocationFarm.Trim
+        If strLocation = String.Empty Then
+            strLocation = " - PACKING HOUSE"
+        Else
+            strLocation = " - " & strLocation
+        End If
+        strEmployer = m_strEmployerName.Trim
+        If strEmployer <> String.Empty Then
+            strEmployer = " - " & strEmployer
+        End If
+        Me.Text = "Harvest Works - HW Field Registration - " & m_strUserID & strLocation & strEmployer
+    End Sub
+    Public Sub SetBolInputPassword(ByVal strID As Boolean)
+        m_bolInputPassword = strID
+    End Sub
+    Public Function GetBolInputPassword() As Boolean
+        Return m_bolInputPassword
+    End Function
+    Public Sub SetBolUseSession(ByVal strID As Boolean)
+        m_bolUseSession = strID
+    End Sub
+    Public Function GetBolUseSession() As Boolean
+        Return m_bolUseSession
+    End Function
+    Public Function GetProfileID() As String
+        Return m_strProfileID
+    End Function
+    Public Sub SetProfileID(ByVal strID As String)
+        m_strProfileID = strID
+    End Sub
+    Public Function GetUserGroupID() As String
+        Return m_strUserGroupID
+    End Function
+    Public Sub SetUserGroupID(ByVal strID As String)
+        m_strUserGroupID = strID
+    End Sub
+    Public Function GetUserModuleID() As String
+        Return m_strUserModuleID
+    End Function
+    Public Sub SetUserModuleID(ByVal strID As String)
+        m_strUserModuleID = strID
+    End Sub
+    Public Function GetCompanyName() As String
+        Return m_strCompanyName
+    End Function
+    Public Sub SetCompanyName(ByVal strID As String)
+        m_strCompanyName = strID
+    End Sub
+
+    ''' <summary>
+    ''' ActivateAwal runs at load, so no module menu is visible until a login calls ActivateMenu.
+    ''' </summary>
+    Private Sub frmMainMenu_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        btnAdsFRBadgeEntry.Focus()
+
+        ActivateAwal()
+    End Sub
+
+    ''' <summary>
+    ''' Ping throws when there is no network or name resolution fails. The Catch turns that into
+    ''' False, so callers get no exception.
+    ''' </summary>
+    Function IsConnected() As Boolean
+        Try
+            IsConnected = My.Computer.Network.Ping("www.google.com")
+        Catch ex As Exception
+            IsConnected = False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' This is the baseline with every module menu and panel hidden. The module routines in
+    ''' ActivateMenu show their own parts on top of it.
+    ''' </summary>
+    Public Sub ActivateAwal()
+        mnuBoTransaction.Visible = False
+        mnuBoUtility.Visible = False
+        mnuTransaction.Visible = False
+        mnuUtility.Visible = False
+        mnuReports.Visible = False
+        mnuAdsFRBadge.Visible = False
+        pnlBadgeOffline.Visible = False
+        pnlAdsFR.Visible = False
+        mnuAdministration.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' This is called with True after login and False at logout. The button text set here is also
+    ''' the login state that ActivateLogin tests.
+    ''' </summary>
+    Public Sub ActivateMenu(ByVal bolEnable As Boolean)
+        If bolEnable = True Then
+            mnuLogin.Text = "Logout"
+            btnLogin.Text = "Logout"
+        Else
+            mnuLogin.Text = "Login"
+            btnLogin.Text = "Login"
+            ActivateAwal()
+        End If
+        ' The farm buttons are hidden on every call and shown again below only when bolUseFarm is
+        ' set.
+        btnSelectFarm.Visible = False
+        btnAdsFRFarm.Visible = False
+        btnAdsFREmployer.Visible = False
+
+        ' An empty user ID, as at logout, skips the user lookup and leaves everything hidden.
+        If m_strUserID.Trim <> String.Empty Then
+            Dim objUserData As BadgeEntry.MsUser.UserData
+            ' Profile, group and module are reloaded from the user record on each call, replacing
+            ' whatever was set before.
+            objUserData = objUser.getDatByID(m_strUserID)
+            m_strProfileID = objUserData.Profile
+            m_strUserGroupID = objUserData.UserGroup
+            m_strUserModuleID = objUserData.strModuleID
+            ' Profile "1" is the only one that sees Administration, and it also skips
+            ' SetMainMenuAccess below.
+            If objUserData.Profile = "1" Then
+                mnuAdministration.Visible = True
+
+            Else
+                mnuAdministration.Visible = False
+            End If
+
+            objSettingParameterData = objSettingParameter.getData
+            ' With bolShowDataFromAllCompany set, the company name stays empty. Otherwise it is
+            ' the user's own company.
+            If objSettingParameterData.bolShowDataFromAllCompany = True Then
+                m_strCompanyName = ""
+            Else
+                m_strCompanyName = objUserData.strCompanyName
+            End If
+            ' intSessionLimit is in minutes. For example, 15 gives 15 * 60000 = 900000 ms. It must
+            ' be at least 1, because Timer.Interval rejects values below 1.
+            If objSettingParameterData.bolUseSession = True Then
+                timerSession.Enabled = True
+                timerSession.Interval = objSettingParameterData.intSessionLimit * 60000
+                SetBolUseSession(True)
+                ' Both branches clear the input-password flag whenever the menu is activated.
+                SetBolInputPassword(False)
+            Else
+                timerSession.Enabled = False
+                SetBolInputPassword(False)
+                SetBolUseSession(False)
+            End If
+            If objSettingParameterData.bolUseFarm = True Then
+                btnSelectFarm.Visible = True
+                btnAdsFRFarm.Visible = True
+                btnAdsFREmployer.Visible = True
+            End If
+
+
+        Else
+            ActivateAwal()
+        End If
+        ' Module IDs other than "1", "2" and "3", including empty, show no module menus.
+        If GetUserModuleID() = "1" Then
+            modEvdaTor()
+        ElseIf GetUserModuleID() = "2" Then
+            modI9()
+        ElseIf GetUserModuleID() = "3" Then
+            modBadgeOffline()
+        End If
+        ' SetMainMenuAccess runs after the module routine, so its settings apply on top of what
+        ' the module showed. At logout m_strProfileID still holds the last user's profile.
+        If m_strProfileID <> "1" Then
+            SetMainMenuAccess()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Any module other than "3" or "2", including empty, opens frmEmployeeEvdaTor.
+    ''' </summary>
+    Private Sub ActivateBadgeEntry()
+        If GetUserModuleID() = "3" Then
+            frmBadgeEntry.Show()
+            frmBadgeEntry.Focus()
+        ElseIf GetUserModuleID() = "2" Then
+            frmEmployee.Show()
+            frmEmployee.Focus()
+        Else
+            frmEmployeeEvdaTor.Show()
+            frmEmployeeEvdaTor.Focus()
+        End If
+
+    End Sub
+    Private Sub ActivateNewHire()
+        frmEmployeeTablet.Show()
+        frmEmployeeTablet.Focus()
+    End Sub
+    Private Sub ActivateTaskGroup()
+        frmTrainingTaskGroup.Show()
+        frmTrainingTaskGroup.Focus()
+    End Sub
+    Private Sub ActivateTrainer()
+        frmTrainingTrainer.Show()
+        frmTrainingTrainer.Focus()
+    End Sub
+    Private Sub ActivateCrew()
+        frmCrew.Show()
+        frmCrew.Focus()
+    End Sub
+    Private Sub ActivateCompanyName()
+        frmCompanyName.Show()
+        frmCompanyName.Focus()
+    End Sub
+    Private Sub ActivateListI9Documents()
+        frmDocumentTitle.Show()
+        frmDocumentTitle.Focus()
+    End Sub
+    Private Sub ActivateIssuingAuthority()
+        frmIssuingAuthority.Show()
+        frmIssuingAuthority.Focus()
+    End Sub
+    Private Sub ActivateAuditTrail()
+        frmAuditTrailHistory.Show()
+        frmAuditTrailHistory.Focus()
+    End Sub
+    Private Sub ActivateFormI9()
+        frmFormI9New.Show()
+        frmFormI9New.Focus()
+    End Sub
+    Private Sub ActivateFormW4()
+        frmFormW4.Show()
+        frmFormW4.Focus()
+    End Sub
+    Private Sub ActivatePosition()
+        frmPosition.Show()
+        frmPosition.Focus()
+    End Sub
+    Private Sub ActivateFarm()
+        frmFarm.Show()
+        frmFarm.Focus()
+    End Sub
+    Private Sub ActivateConfiguration()
+        frmConfiguration.Show()
+        frmConfiguration.Focus()
+    End Sub
+    Private Sub ActivateExportToDatatrack()
+        frmExportToDatatrack.Show()
+        frmExportToDatatrack.Focus()
+    End Sub
+    Private Sub ActivateExportToDatatrackWithLargeData()
+        frmExportToDatatrack2.Show()
+        frmExportToDatatrack2.Focus()
+    End Sub
+    Private Sub ActivateUpload()
+        frmUpload.Show()
+        frmUpload.Focus()
+    End Sub
+    Private Sub ActivateSetting()
+        frmSetting.Show()
+        frmSetting.Focus()
+    End Sub
+
+    Private Sub ActivateChangePassword()
+        frmChangePassword.Show()
+        frmChangePassword.Focus()
+    End Sub
+
+    Private Sub ActivateDailyReport()
+        frmReportDaily.Show()
+        frmReportDaily.Focus()
+    End Sub
+    Private Sub ActivateNewHireReport()
+        frmReportNewHire.Show()
+        frmReportNewHire.Focus()
+    End Sub
+    Private Sub ActivateEmployeeIncompleteDataReport()
+        frmReportEmployeeDataIncomplete.Show()
+        frmReportEmployeeDataIncomplete.Focus()
+    End Sub
+    Private Sub ActivateReportQuestionaire()
+        frmReportQuestionaire.Show()
+        frmReportQuestionaire.Focus()
+    End Sub
+    Private Sub ActivateLogError()
+        frmLogImportEmployee.Show()
+        frmLogImportEmployee.Focus()
+    End Sub
+    Private Sub ActivateEmployeeHistory()
+        frmEmployeeHistory.Show()
+        frmEmployeeHistory.Focus()
+    End Sub
+    Private Sub ActivateImportScript()
+        frmImportScript.Show()
+        frmImportScript.Focus()
+    End Sub
+
+    Private Sub ActivateUser()
+        frmUser.Show()
+        frmUser.Focus()
+    End Sub
+    Private Sub ActivateUserGroup()
+        frmUserGroup.Show()
+        frmUserGroup.Focus()
+    End Sub
+    Private Sub ActivateGroupAccess()
+        frmGroupAccess.Show()
+        frmGroupAccess.Focus()
+    End Sub
+    Private Sub ActivateMainMenuAccess()
+        frmMainMenuAccess.Show()
+        frmMainMenuAccess.Focus()
+    End Sub
+    Private Sub ActivateExportToFamousSoftware()
+        frmExportToFamousSoftware.Show()
+        frmExportToFamousSoftware.Focus()
+    End Sub
+
+    Private Sub ActivateSettingFTP()
+        frmSettingFTP.Show()
+        frmSettingFTP.Focus()
+    End Sub
+    Private Sub ActivateSettingExport()
+        frmSettingExport.Show()
+        frmSettingExport.Focus()
+    End Sub
+    Private Sub ActivateExportToPDF()
+        frmExportToPDF.Show()
+        frmExportToPDF.Focus()
+    End Sub
+    Private Sub ActivateSendEmployeeDocuments()
+        frmSendEmployeeDocuments.Show()
+        frmSendEmployeeDocuments.Focus()
+    End Sub
+
+    Private Sub ActivateExportToBadgeOnline()
+        frmExportToBadgeOnline.Show()
+        frmExportToBadgeOnline.Focus()
+    End Sub
+    Private Sub ActivateExportToBadgeOnlineWithLargeData()
+        frmExportToBadgeOnline2.Show()
+        frmExportToBadgeOnline2.Focus()
+    End Sub
+
+    Private Sub ActivateImportEmployeeData()
+        frmImportEmployeeData.Show()
+        frmImportEmployeeData.Focus()
+    End Sub
+    Private Sub ActivateExportToDatatech()
+        frmExportToDatatech2.Show()
+        frmExportToDatatech2.Focus()
+    End Sub
+
+    Private Sub ActivateExportToExcel()
+        frmExportToExcel.Show()
+        frmExportToExcel.Focus()
+    End Sub
+
+    Private Sub ActivateReportTemplate()
+        frmReportTemplateNew.Show()
+        frmReportTemplateNew.Focus()
+    End Sub
+    Private Sub ActivateSettingBadge()
+        frmSettingBadge.Show()
+        frmSettingBadge.Focus()
+    End Sub
+    Private Sub ActivateImportFromExcel()
+        frmImportFromExcel.Show()
+        frmImportFromExcel.Focus()
+    End Sub
+    Private Sub ActivateDownloadListEmployee()
+        frmDownloadListEmployee.Show()
+        frmDownloadListEmployee.Focus()
+    End Sub
+    Private Sub ActivateDownloadEmployeePictures()
+        frmDownloadEmployeePictures.Show()
+        frmDownloadEmployeePictures.Focus()
+    End Sub
+    Private Sub ActivateImportFromCustomDoc()
+        frmImportFromCustomDoc.Show()
+        frmImportFromCustomDoc.Focus()
+    End Sub
+    Private Sub ActivateFixQuestionaireAnswer()
+        frmFixedQuestionaireAnswer.Show()
+        frmFixedQuestionaireAnswer.Focus()
+    End Sub
+    Private Sub ActivateLogin()
+        ' The button text set by ActivateMenu stands for the login state: "Logout" means a user is
+        ' signed in.
+        If btnLogin.Text = "Logout" Then
+            ' The audit record is written before the user ID is cleared, because Username and
+            ' strID are read from it.
+            objAuditTrailData = New MsAuditTrailHistory.AuditTrailHistoryData
+            objAuditTrailData.dtmDate = Now
+            objAuditTrailData.Username = GetUserID()
+            objAuditTrailData.strAction = "Logout"
+            objAuditTrailData.strForm = "Logout"
+            objAuditTrailData.strSubForm = ""
+            objAuditTrailData.strField = ""
+            objAuditTrailData.strID = m_strUserID
+            objAuditTrailData.strOldValue = ""
+            objAuditTrailData.strNewValue = ""
+            objAuditTrailData.strDescription = ""
+            objAuditTrail.Insert(objAuditTrailData)
+
+            ' The module ID is cleared before ActivateMenu(False), so no module routine shows its
+            ' menus after logout.
+            SetUserID(String.Empty)
+            SetUserModuleID(String.Empty)
+            SetCompanyNameInReport(String.Empty)
+            SetCompanyName(String.Empty)
+            ActivateMenu(False)
+
+
+            ' These are default form instances. Closing one that was never opened creates it first
+            ' and then closes it.
+            frmEmployeeEvdaTor.Close()
+            frmPosition.Close()
+            frmUpload.Close()
+            frmConfiguration.Close()
+
+            frmLogin.Close()
+
+            frmChangePassword.Close()
+            frmFormI9New.Close()
+            frmFormW4.Close()
+            frmSetting.Close()
+            frmExportToDatatrack.Close()
+            frmReportDaily.Close()
+            frmReportEmployeeDataIncomplete.Close()
+            frmLogImportEmployee.Close()
+
+            frmEmployeeHistory.Close()
+
+            frmUser.Close()
+            frmUserGroup.Close()
+            frmGroupAccess.Close()
+
+            frmExportToFamousSoftware.Close()
+            frmSettingFTP.Close()
+
+            frmImportEmployeeData.Close()
+            frmImportFromExcel.Close()
+            frmDownloadListEmployee.Close()
+            frmDownloadEmployeePictures.Close()
+            frmAuditTrailHistory.Close()
+            frmTrainingTaskGroup.Close()
+            frmTrainingTrainer.Close()
+            frmFarm.Close()
+            frmSelectFarm.Close()
+
+            frmReportTemplateNew.Close()
+
+        Else
+            ' The login window opens as an MDI child of this form.
+            frmLogin.MdiParent = Me
+            frmLogin.Show()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Two menu items and two buttons share this handler, so all of them follow the module choice
+    ''' in ActivateBadgeEntry.
+    ''' </summary>
+    Private Sub mnuBadgeEntry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBadgeEntry.Click, btnAdsFRBadgeEntry.Click, btnBoBadgeEntry.Click, mnuBoBadgeEntry.Click
+        ActivateBadgeEntry()
+    End Sub
+    Private Sub mnuNewHire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRNewHire.Click
+        frmBadgeEntry.Show()
+        frmBadgeEntry.Focus()
+    End Sub
+
+    Private Sub btnPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ActivatePosition()
+    End Sub
+    Private Sub mnuPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ActivatePosition()
+    End Sub
+    Private Sub mnuConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ActivateConfiguration()
+    End Sub
+    Private Sub btnConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ActivateConfiguration()
+    End Sub
+    Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRExport.Click
+        ActivateExportToDatatrack()
+    End Sub
+    Private Sub mnuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExport.Click
+        ActivateExportToDatatrack()
+    End Sub
+    Private Sub btnUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRExportToFamous.Click
+
+        ActivateExportToFamousSoftware()
+    End Sub
+    Private Sub mnuUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUpload.Click
+        ActivateUpload()
+    End Sub
+    Private Sub mnuSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetting.Click
+        ActivateSetting()
+    End Sub
+    Private Sub btnSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRSetting.Click
+        ActivateSetting()
+    End Sub
+
+    Private Sub mnuChangePassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuChangePassword.Click
+        ActivateChangePassword()
+    End Sub
+    Private Sub btnChangePassword_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ActivateChangePassword()
+    End Sub
+
+    Private Sub btnLogin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLogin.Click
+        ActivateLogin()
+    End Sub
+    Private Sub mnuLogin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuLogin.Click
+        ActivateLogin()
+    End Sub
+    Private Sub mnuFormI9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFormI9.Click
+        ActivateFormI9()
+    End Sub
+
+
+    Private Sub btnFormI9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRFormI9.Click
+        ActivateFormI9()
+    End Sub
+
+    Private Sub mnuFormW4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFormW4.Click
+        ActivateFormW4()
+    End Sub
+
+
+    Private Sub btnFormW4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRFormW4.Click
+        ActivateFormW4()
+    End Sub
+
+    Private Sub mnuRptDailyReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptDailyReport.Click
+        ActivateDailyReport()
+    End Sub
+
+    Private Sub mnuEmployeeIncompleteData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptEmployeeIncompleteData.Click
+        ActivateEmployeeIncompleteDataReport()
+    End Sub
+    Private Sub mnuLogError_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuLogError.Click
+        ActivateLogError()
+    End Sub
+    Private Sub mnuEmployeeHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEmployeeHistory.Click
+        ActivateEmployeeHistory()
+    End Sub
+    Private Sub mnuImportScript_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImportScript.Click
+        ActivateImportScript()
+    End Sub
+    Private Sub mnuUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUser.Click
+        ActivateUser()
+    End Sub
+    Private Sub mnuUserGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUserGroup.Click
+        ActivateUserGroup()
+    End Sub
+    Private Sub mnuGroupAccess_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGroupAccess.Click
+        ActivateGroupAccess()
+    End Sub
+    Private Sub mnuExportToFamous_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExportToFamous.Click
+        ActivateExportToFamousSoftware()
+    End Sub
+    Private Sub mnuSettingFTP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSettingFTP.Click
+        ActivateSettingFTP()
+    End Sub
+
+    Private Sub frmMainMenu_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Dispose runs before the Close calls below. Those calls act on the default instances of
+        ' other forms, not on this form's controls.
+        Dispose()
+        frmEmployeeEvdaTor.Close()
+        frmPosition.Close()
+        frmUpload.Close()
+        frmConfiguration.Close()
+        frmLogin.Close()
+        frmChangePassword.Close()
+        frmFormI9New.Close()
+        frmFormW4.Close()
+        frmSetting.Close()
+        frmExportToDatatrack.Close()
+        frmReportDaily.Close()
+        frmReportEmployeeDataIncomplete.Close()
+        frmLogImportEmployee.Close()
+
+        frmEmployeeHistory.Close()
+
+        frmUser.Close()
+        frmUserGroup.Close()
+        frmGroupAccess.Close()
+
+        frmExportToFamousSoftware.Close()
+        frmSettingFTP.Close()
+
+        frmImportEmployeeData.Close()
+        frmImportFromExcel.Close()
+        frmDownloadListEmployee.Close()
+        frmDownloadEmployeePictures.Close()
+        frmAuditTrailHistory.Close()
+        frmTrainingTaskGroup.Close()
+        frmTrainingTrainer.Close()
+    End Sub
+    Public Sub ShowTooltip(ByVal strTextToShow As String)
+        m_BalTip.ShowNotifyBalloonTip(strTextToShow, "HW - BadgeEntry", 1, 1000)
+    End Sub
+    ''' <summary>
+    ''' The tick only clears the input-password flag. It does not log out or stop the timer, so the
+    ''' flag is cleared again every interval.
+    ''' </summary>
+    Private Sub timerSession_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerSession.Tick
+        SetBolInputPassword(False)
+    End Sub
+
+    ''' <summary>
+    ''' Any runtime error moves on to the next statement. A failed delete, path lookup or server
+    ''' check never stops the startup flow.
+    ''' </summary>
+    Public Sub checkUpdate()
+        On Error Resume Next
+        Dim strFile As String
+        strFile = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
+        strFile = strFile.Replace("file:\", "")
+        ' The stale update script is removed on every call, before the module check, so it happens
+        ' even for module "3".
+        strFile = strFile + "\UpdateScript.upd"
+        If System.IO.File.Exists(strFile) Then
+            System.IO.File.Delete(strFile)
+        End If
+        ' Module "3" (the one that calls modBadgeOffline) never checks the server for new data.
+        If GetUserModuleID() <> "3" Then
+            ' This uses reachability of a public host, not of the data server, as the test for
+            ' being online.
+            If IsConnected() Then
+                ' The user is asked only when checkingFileServer returns a count above zero.
+                If checkingFileServer() > 0 Then
+                    ' DefaultButton2 makes No the default, so pressing Enter does not start a
+                    ' download.
+                    If MsgBox("There is new upload data on server, do you want to download it?", MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, "Confirmation") = MsgBoxResult.Yes Then
+                        frmDownloadData2.Show()
+                        frmDownloadData2.Focus()
+                    End If
+                End If
+            End If
+        End If
+
+    End Sub
+
+
+End Class
