@@ -1,5 +1,5 @@
-Imports ADS.ComponentLib
-Imports ADS.ComponentLib.EnhancedDataGrid
+Imports GARVOVAN.ComponentLib
+Imports GARVOVAN.ComponentLib.EnhancedDataGrid
 Imports BadgeEntry.MsEmployees
 Imports ADS.Utilities.Util
 Imports ADS.Utilities.Util.ModuleUtil

@@ -51,7 +51,7 @@ Partial Class frmEmployeeEvdaTor
     Friend WithEvents Label68 As System.Windows.Forms.Label
     Friend WithEvents txtBadgeNoLoad As System.Windows.Forms.TextBox
     Friend WithEvents txtEmployeeNoLoad As System.Windows.Forms.TextBox
-    Friend WithEvents txtEmployeeIDLoad As ADS.ComponentLib.EnhancedTextBox
+    Friend WithEvents txtEmployeeIDLoad As GARVOVAN.ComponentLib.EnhancedTextBox
     Friend WithEvents Label67 As System.Windows.Forms.Label
     Friend WithEvents txtEmployeeNameLoad As System.Windows.Forms.TextBox
     Friend WithEvents Panel1 As System.Windows.Forms.Panel

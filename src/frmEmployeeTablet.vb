@@ -180,7 +180,7 @@ Public Class frmEmployeeTablet
         frmExportToBadgeOnline.Show()
     End Sub
 
-    Private Sub btnCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckUpdate.Click
+    Friend Sub btnCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckUpdate.Click
 
         If IsConnected() = False Then
             MsgBox("You must have internet connection to update application!")
@@ -195,7 +195,7 @@ Public Class frmEmployeeTablet
         End If
 
         'Update Script
-        dtUpdate = objImportScript.GetDataTable(strLastUpdate)
+        dtUpdate = objImportScript.GetDataTableLastUpdate(strLastUpdate)
         Dim intCount As Integer = 0
         If dtUpdate.Rows.Count > 0 Then
             intCount += 1
@@ -264,7 +264,7 @@ Public Class frmEmployeeTablet
     Public Function IsConnected() As Boolean
         Dim result As Boolean
         Try
-            result = My.Computer.Network.Ping("www.google.com")
+            result = My.Computer.Network.Ping(System.Configuration.ConfigurationManager.AppSettings("PingTarget"))
             Return result
         Catch ex As Exception
             result = False

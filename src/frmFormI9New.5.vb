@@ -17,7 +17,7 @@ Imports DataAccessManager
 
 Imports System.Security.Cryptography
 
-Imports ADS.ComponentLib
+Imports GARVOVAN.ComponentLib
 Imports ADS.ConfigurationConstant
 Imports ADS.CommonFunction
 Imports ADS.ExceptionHandler

@@ -39,7 +39,7 @@ Partial Class frmImportScript
         Me.txtSearchUserID = New System.Windows.Forms.TextBox()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.panelDtg = New System.Windows.Forms.Panel()
-        Me.dtgHeader = New ADS.ComponentLib.EnhancedDataGrid()
+        Me.dtgHeader = New GARVOVAN.ComponentLib.EnhancedDataGrid()
         Me.btnImport = New System.Windows.Forms.Button()
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
         Me.tabMain.SuspendLayout()
@@ -266,7 +266,7 @@ Partial Class frmImportScript
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents panelSearching As System.Windows.Forms.Panel
     Friend WithEvents panelDtg As System.Windows.Forms.Panel
-    Friend WithEvents dtgHeader As ADS.ComponentLib.EnhancedDataGrid
+    Friend WithEvents dtgHeader As GARVOVAN.ComponentLib.EnhancedDataGrid
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label

@@ -19,7 +19,7 @@ Public Class frmImportScript
         ' A non-empty strPass skips the group access check.
         If strPass = "" Then
             If CheckAuthorize() = False Then
-                ADS.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
+                GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
                 Me.Close()
                 Return
             End If
@@ -77,7 +77,7 @@ Public Class frmImportScript
     End Sub
 
     Private Sub p_ShowEx(ByVal objEx As System.Exception)
-        Dim objFrmError As New ADS.ComponentLib.frmExceptionHandlerMsgBox(objEx)
+        Dim objFrmError As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objFrmError.ShowDialog()
     End Sub
 
@@ -203,7 +203,7 @@ Public Class frmImportScript
         Loop
         reader.Close()
         ProgressBar1.Visible = False
-        ADS.ComponentLib.Notification.ShowMessage("Script has been executed successfully")
+        GARVOVAN.ComponentLib.Notification.ShowMessage("Script has been executed successfully")
     End Sub
 
 End Class

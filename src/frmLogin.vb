@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports System.Security.Cryptography
 Imports System.IO
 
-Imports ADS
+Imports GARVOVAN
 Imports BadgeEntry.MsUser
 Imports BadgeEntry.MsAuditTrailHistory
 

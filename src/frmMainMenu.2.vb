@@ -97,7 +97,7 @@ Partial Public Class frmMainMenu
     ''' ActivateAwal runs at load, so no module menu is visible until a login calls ActivateMenu.
     ''' </summary>
     Private Sub frmMainMenu_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        btnAdsFRBadgeEntry.Focus()
+        btnGarvovanFRBadgeEntry.Focus()
 
         ActivateAwal()
     End Sub
@@ -108,7 +108,7 @@ Partial Public Class frmMainMenu
     ''' </summary>
     Function IsConnected() As Boolean
         Try
-            IsConnected = My.Computer.Network.Ping("www.google.com")
+            IsConnected = My.Computer.Network.Ping(System.Configuration.ConfigurationManager.AppSettings("PingTarget"))
         Catch ex As Exception
             IsConnected = False
         End Try
@@ -124,9 +124,9 @@ Partial Public Class frmMainMenu
         mnuTransaction.Visible = False
         mnuUtility.Visible = False
         mnuReports.Visible = False
-        mnuAdsFRBadge.Visible = False
+        mnuGarvovanFRBadge.Visible = False
         pnlBadgeOffline.Visible = False
-        pnlAdsFR.Visible = False
+        pnlGarvovanFR.Visible = False
         mnuAdministration.Visible = False
     End Sub
 
@@ -146,8 +146,8 @@ Partial Public Class frmMainMenu
         ' The farm buttons are hidden on every call and shown again below only when bolUseFarm is
         ' set.
         btnSelectFarm.Visible = False
-        btnAdsFRFarm.Visible = False
-        btnAdsFREmployer.Visible = False
+        btnGarvovanFRFarm.Visible = False
+        btnGarvovanFREmployer.Visible = False
 
         ' An empty user ID, as at logout, skips the user lookup and leaves everything hidden.
         If m_strUserID.Trim <> String.Empty Then
@@ -190,8 +190,8 @@ Partial Public Class frmMainMenu
             End If
             If objSettingParameterData.bolUseFarm = True Then
                 btnSelectFarm.Visible = True
-                btnAdsFRFarm.Visible = True
-                btnAdsFREmployer.Visible = True
+                btnGarvovanFRFarm.Visible = True
+                btnGarvovanFREmployer.Visible = True
             End If
 
 
@@ -402,8 +402,8 @@ Partial Public Class frmMainMenu
         frmSettingBadge.Focus()
     End Sub
     Private Sub ActivateImportFromExcel()
-        frmImportFromExcel.Show()
-        frmImportFromExcel.Focus()
+        frmImportFromExcelCustom2.Show()
+        frmImportFromExcelCustom2.Focus()
     End Sub
     Private Sub ActivateDownloadListEmployee()
         frmDownloadListEmployee.Show()
@@ -477,7 +477,7 @@ Partial Public Class frmMainMenu
             frmSettingFTP.Close()
 
             frmImportEmployeeData.Close()
-            frmImportFromExcel.Close()
+            frmImportFromExcelCustom2.Close()
             frmDownloadListEmployee.Close()
             frmDownloadEmployeePictures.Close()
             frmAuditTrailHistory.Close()
@@ -498,33 +498,33 @@ Partial Public Class frmMainMenu
     ''' Two menu items and two buttons share this handler, so all of them follow the module choice
     ''' in ActivateBadgeEntry.
     ''' </summary>
-    Private Sub mnuBadgeEntry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBadgeEntry.Click, btnAdsFRBadgeEntry.Click, btnBoBadgeEntry.Click, mnuBoBadgeEntry.Click
+    Private Sub mnuBadgeEntry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBadgeEntry.Click, btnGarvovanFRBadgeEntry.Click, btnBoBadgeEntry.Click, mnuBoBadgeEntry.Click
         ActivateBadgeEntry()
     End Sub
-    Private Sub mnuNewHire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRNewHire.Click
+    Private Sub mnuNewHire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRNewHire.Click
         frmBadgeEntry.Show()
         frmBadgeEntry.Focus()
     End Sub
 
-    Private Sub btnPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRPosition.Click
         ActivatePosition()
     End Sub
     Private Sub mnuPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ActivatePosition()
     End Sub
-    Private Sub mnuConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuConfiguration.Click
         ActivateConfiguration()
     End Sub
     Private Sub btnConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ActivateConfiguration()
     End Sub
-    Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRExport.Click
+    Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRExport.Click
         ActivateExportToDatatrack()
     End Sub
     Private Sub mnuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExport.Click
         ActivateExportToDatatrack()
     End Sub
-    Private Sub btnUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRExportToFamous.Click
+    Private Sub btnUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRExportToFamous.Click
 
         ActivateExportToFamousSoftware()
     End Sub
@@ -534,14 +534,14 @@ Partial Public Class frmMainMenu
     Private Sub mnuSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetting.Click
         ActivateSetting()
     End Sub
-    Private Sub btnSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRSetting.Click
+    Private Sub btnSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRSetting.Click
         ActivateSetting()
     End Sub
 
     Private Sub mnuChangePassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuChangePassword.Click
         ActivateChangePassword()
     End Sub
-    Private Sub btnChangePassword_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnChangePassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBoChangePassword.Click
 
         ActivateChangePassword()
     End Sub
@@ -557,7 +557,7 @@ Partial Public Class frmMainMenu
     End Sub
 
 
-    Private Sub btnFormI9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRFormI9.Click
+    Private Sub btnFormI9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRFormI9.Click
         ActivateFormI9()
     End Sub
 
@@ -566,7 +566,7 @@ Partial Public Class frmMainMenu
     End Sub
 
 
-    Private Sub btnFormW4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdsFRFormW4.Click
+    Private Sub btnFormW4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRFormW4.Click
         ActivateFormW4()
     End Sub
 
@@ -630,7 +630,7 @@ Partial Public Class frmMainMenu
         frmSettingFTP.Close()
 
         frmImportEmployeeData.Close()
-        frmImportFromExcel.Close()
+        frmImportFromExcelCustom2.Close()
         frmDownloadListEmployee.Close()
         frmDownloadEmployeePictures.Close()
         frmAuditTrailHistory.Close()
@@ -665,8 +665,8 @@ Partial Public Class frmMainMenu
         End If
         ' Module "3" (the one that calls modBadgeOffline) never checks the server for new data.
         If GetUserModuleID() <> "3" Then
-            ' This uses reachability of a public host, not of the data server, as the test for
-            ' being online.
+            ' This uses reachability of the PingTarget setting's host, not of the data server, as
+            ' the test for being online.
             If IsConnected() Then
                 ' The user is asked only when checkingFileServer returns a count above zero.
                 If checkingFileServer() > 0 Then
@@ -680,6 +680,199 @@ Partial Public Class frmMainMenu
             End If
         End If
 
+    End Sub
+
+
+    ''' <summary>
+    ''' Module "1": the field registration panel and its menus.
+    ''' </summary>
+    Private Sub modEvdaTor()
+        pnlGarvovanFR.Visible = True
+        mnuTransaction.Visible = True
+        mnuUtility.Visible = True
+        mnuReports.Visible = True
+        mnuGarvovanFRBadge.Visible = True
+    End Sub
+    ''' <summary>
+    ''' Module "2": the Form I-9 module works from the menus only.
+    ''' </summary>
+    Private Sub modI9()
+        mnuTransaction.Visible = True
+        mnuUtility.Visible = True
+        mnuReports.Visible = True
+    End Sub
+    ''' <summary>
+    ''' Module "3": the badge offline panel and its menus.
+    ''' </summary>
+    Private Sub modBadgeOffline()
+        pnlBadgeOffline.Visible = True
+        mnuBoTransaction.Visible = True
+        mnuBoUtility.Visible = True
+    End Sub
+    ''' <summary>
+    ''' Shows or hides the main menu buttons by the Main Menu Access rights of the user's module.
+    ''' </summary>
+    Private Sub SetMainMenuAccess()
+        Dim objMainMenuAccess As New MsMainMenuAccess.MainMenuAccess
+        Dim objData As MsMainMenuAccess.MainMenuAccessData = objMainMenuAccess.getDatByID(GetUserModuleID())
+        If GetUserModuleID() = "1" Then
+            btnGarvovanFRBadgeEntry.Visible = objData.bolBadgeEntry
+            btnGarvovanFRFormI9.Visible = objData.bolFormI9
+            btnGarvovanFRFormW4.Visible = objData.bolFormW4
+            btnGarvovanFRSetting.Visible = objData.bolSetting
+            btnGarvovanFRExportToDatatech.Visible = objData.bolDelimitedExport
+            btnGarvovanFRSettingBadge.Visible = objData.bolSettingBadge
+            btnGarvovanFRExport.Visible = objData.bolExportToDT
+            btnGarvovanFRExportToFamous.Visible = objData.bolExportToFamousSoftware
+            btnGarvovanFRExportPDF.Visible = objData.bolExportToPDF
+            mnuExportToBadgeOnline.Visible = objData.bolExportToBadgeOnline
+            btnGarvovanFRReportTemplate.Visible = objData.bolReportTemplate
+            btnGarvovanFRNewHire.Visible = objData.bolNewHire
+            btnGarvovanFRCrew.Visible = objData.bolCrew
+            btnGarvovanFRTaskGroup.Visible = objData.bolTaskGroup
+            btnGarvovanFRTrainer.Visible = objData.bolTrainer
+            btnGarvovanFRPosition.Visible = objData.bolPosition
+            mnuAuditTrail.Visible = objData.bolAuditTrail
+            btnGarvovanFRCompanyName.Visible = objData.bolCompanyName
+        ElseIf GetUserModuleID() = "2" Then
+            mnuBadgeEntry.Visible = objData.bolBadgeEntry
+            mnuSetting.Visible = objData.bolSetting
+            mnuExport.Visible = objData.bolExportToDT
+            mnuExportToBadgeOnline.Visible = objData.bolExportToBadgeOnline
+            mnuFormI9.Visible = objData.bolFormI9
+            mnuFormW4.Visible = objData.bolFormW4
+            mnuExportToDatatech.Visible = objData.bolDelimitedExport
+            mnuExportToFamous.Visible = objData.bolExportToFamousSoftware
+            mnuExportToPDF.Visible = objData.bolExportToPDF
+        ElseIf GetUserModuleID() = "3" Then
+            btnBoBadgeEntry.Visible = objData.bolBadgeEntry
+            btnBoSetting.Visible = objData.bolSetting
+            btnBoExportToDataTrack.Visible = objData.bolExportToDT
+            btnBoExportToBadgeOnline.Visible = objData.bolExportToBadgeOnline
+            btnBoReportTemplate.Visible = objData.bolReportTemplate
+        End If
+    End Sub
+    ''' <summary>
+    ''' Lets the user choose the farm and employer of the session.
+    ''' </summary>
+    Public Sub ActivateSelectFarm()
+        frmSelectFarm.ShowDialog()
+    End Sub
+    ''' <summary>
+    ''' The number of files waiting in the server folder of the settings; 0 when there is none.
+    ''' </summary>
+    Public Function checkingFileServer() As Integer
+        Dim strFolder As String = objSettingParameter.getData.strDirectoryOnServer.Trim
+        If strFolder = String.Empty OrElse Not System.IO.Directory.Exists(strFolder) Then Return 0
+        Return System.IO.Directory.GetFiles(strFolder).Length
+    End Function
+    Private Sub ActivateEmployer()
+        frmEmployer.Show()
+        frmEmployer.Focus()
+    End Sub
+    Private Sub ActivateUpdate()
+        frmEmployeeTablet.Show()
+        frmEmployeeTablet.btnCheckUpdate_Click(btnLogin, EventArgs.Empty)
+    End Sub
+    Private Sub ActivateImportFromExcelCustom()
+        frmImportFromExcelCustom.Show()
+        frmImportFromExcelCustom.Focus()
+    End Sub
+    Private Sub btnSelectFarm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSelectFarm.Click
+        ActivateSelectFarm()
+    End Sub
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ActivateImportFromExcelCustom()
+    End Sub
+    Private Sub btnCompanyName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRCompanyName.Click
+        ActivateCompanyName()
+    End Sub
+    Private Sub btnCrew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRCrew.Click
+        ActivateCrew()
+    End Sub
+    Private Sub btnEmployer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFREmployer.Click
+        ActivateEmployer()
+    End Sub
+    Private Sub btnExportPDF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRExportPDF.Click, mnuExportToPDF.Click
+        ActivateExportToPDF()
+    End Sub
+    Private Sub btnExportToDatatech_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRExportToDatatech.Click, mnuExportToDatatech.Click
+        ActivateExportToDatatech()
+    End Sub
+    Private Sub btnFarm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRFarm.Click
+        ActivateFarm()
+    End Sub
+    Private Sub btnReportTemplate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRReportTemplate.Click, btnBoReportTemplate.Click, mnuGarvovanFrReportTemplate.Click, mnuBoReportTemplate.Click
+        ActivateReportTemplate()
+    End Sub
+    Private Sub btnSettingBadge_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRSettingBadge.Click, mnuGarvovanFrSettingBadge.Click
+        ActivateSettingBadge()
+    End Sub
+    Private Sub btnTaskGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRTaskGroup.Click
+        ActivateTaskGroup()
+    End Sub
+    Private Sub btnTrainer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGarvovanFRTrainer.Click
+        ActivateTrainer()
+    End Sub
+    Private Sub btnBoExportToBadgeOnline_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBoExportToBadgeOnline.Click, mnuBoExportToBadgeOnline.Click, mnuExportToBadgeOnline.Click
+        ActivateExportToBadgeOnline()
+    End Sub
+    Private Sub mnuBoExportToBadgeOnline2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBoExportToBadgeOnline2.Click, mnuExportToBadgeOnlineWithLargeData.Click
+        ActivateExportToBadgeOnlineWithLargeData()
+    End Sub
+    Private Sub btnBoExportToDataTrack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBoExportToDataTrack.Click, mnuBoExportToDatatrack.Click
+        ActivateExportToDatatrack()
+    End Sub
+    Private Sub mnuBoExportToDatatrack2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBoExportToDatatrack2.Click, mnuExportToDTWithLargeData.Click
+        ActivateExportToDatatrackWithLargeData()
+    End Sub
+    Private Sub btnBoSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBoSetting.Click, mnuBoSetting.Click
+        ActivateSetting()
+    End Sub
+    Private Sub btnSendEmployeeDocuments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSendEmployeeDocuments.Click
+        ActivateSendEmployeeDocuments()
+    End Sub
+    Private Sub mnuAuditTrail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAuditTrail.Click
+        ActivateAuditTrail()
+    End Sub
+    Private Sub mnuDownloadEmployeePictures_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDownloadEmployeePictures.Click, mnuBoDownloadEmployeePicture.Click
+        ActivateDownloadEmployeePictures()
+    End Sub
+    Private Sub mnuDownloadListOfEmployee_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDownloadListOfEmployee.Click, mnuBoDownloadListOfEmployee.Click
+        ActivateDownloadListEmployee()
+    End Sub
+    Private Sub mnuImportFromExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImportFromExcel.Click, mnuBoImportFromExcel.Click
+        ActivateImportFromExcel()
+    End Sub
+    Private Sub mnuExcelExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExcelExport.Click, mnuExcelExportBO.Click
+        ActivateExportToExcel()
+    End Sub
+    Private Sub mnuSettingExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSettingExport.Click, mnuSettingExportBO.Click
+        ActivateSettingExport()
+    End Sub
+    Private Sub mnuUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUpdate.Click, mnuBoUpdate.Click
+        ActivateUpdate()
+    End Sub
+    Private Sub mnuFixQuestionaireAnswer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFixQuestionaireAnswer.Click
+        ActivateFixQuestionaireAnswer()
+    End Sub
+    Private Sub mnuImportCustomDoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImportCustomDoc.Click
+        ActivateImportFromCustomDoc()
+    End Sub
+    Private Sub mnuIssuingAuthority_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuIssuingAuthority.Click
+        ActivateIssuingAuthority()
+    End Sub
+    Private Sub mnuListI9Documents_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuListI9Documents.Click
+        ActivateListI9Documents()
+    End Sub
+    Private Sub mnuMainMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMainMenu.Click
+        ActivateMainMenuAccess()
+    End Sub
+    Private Sub mnuRptNewHire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptNewHire.Click
+        ActivateNewHireReport()
+    End Sub
+    Private Sub mnuRptQuestionaire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptQuestionaire.Click
+        ActivateReportQuestionaire()
     End Sub
 
 

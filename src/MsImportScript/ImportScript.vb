@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 
 Namespace MsImportScript
 Public Class ImportScript
-    Private Const SqlConnStr As String = "Persist Security Info=False;User ID=sa;Password=<password>;Initial Catalog=EvdaTor;Data Source=sqlserver.example;"
+    Private ReadOnly SqlConnStr As String = System.Configuration.ConfigurationManager.AppSettings("UpdateServerConnection")
 
     Public Function GetDataTableLastUpdate(ByVal dtmDate As DateTime) As DataTable
         Dim result As New DataTable
