@@ -536,6 +536,243 @@ Partial Public Class frmBadgeEntry
 
     End Sub
 
+
+    Private Sub p_BtnUpdateClick()
+        Try
+            p_NonActiveEditButton()
+            ' bolEdit True makes save update by txtID and check only changed numbers.
+            bolEdit = True
+            If tabMain.SelectedTab Is tabData Then
+                tabMain.SelectedTab = tabDetail
+            End If
+            txtEmployeeNo.Focus()
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub p_BtnCancelClick()
+        Try
+            p_ActiveEditButton()
+            p_SetUIValuesFromDataGrid()
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub p_BtnDeleteClick()
+        Try
+            If MessageBox.Show("Do You Want To Delete Badge # " & txtBadgeNo.Text & " ?", "GARVOVAN", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                ' The grid row goes only after the database delete has returned.
+                objEmployee.Delete(txtID.Text)
+                dtgHeader.DeleteCurrentRowView()
+                frmMainMenu.ShowTooltip("Data has been deleted successfully")
+            End If
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub p_btnClearEmployeeClick()
+        Try
+            ' A blank ID is an unsaved record; a stored one keeps its ID.
+            If txtID.Text.Trim = String.Empty Then
+                p_BlanksToUI()
+            Else
+                p_BlanksToUIUpdate()
+            End If
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub p_BtnRefreshClick()
+        Try
+            p_ActiveEditButton()
+            p_RefreshDataGrid()
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Edit mode is set before the checks, so a failed check leaves the entry open for correction.
+    ''' </summary>
+    Private Sub p_BtnSaveClick()
+        Try
+            p_NonActiveEditButton()
+            If Not p_ValidateAllMandatoryField() Then
+                Exit Sub
+            End If
+
+            p_UIToData()
+            If bolEdit Then
+                objEmployeeData.ID = CInt(txtID.Text)
+                objEmployee.Update(objEmployeeData)
+                p_SetCurrentRowViewFromData()
+            Else
+                objEmployeeData.dtmCreatedDate = Today.Date
+                objEmployee.Insert(objEmployeeData)
+                dtgHeader.AddNewToCurrentRowView()
+                p_SetCurrentRowViewFromData()
+                dtgHeader.EndCurrentRowViewEdit()
+                lblTotalEmployee.Text = "Total Data : " + dtgHeader.GetRecordCount.ToString
+            End If
+            ' Insert leaves the new row's ID in objEmployeeData.ID.
+            txtID.Text = objEmployeeData.ID
+            p_SetUIValuesFromDataGrid()
+            dtgHeader.Select(dtgHeader.CurrentCell.RowNumber)
+            p_ActiveEditButton()
+            frmMainMenu.ShowTooltip("data has been saved successfully")
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A save that stopped leaves the form in edit mode, so the entry is kept for correction.
+    ''' </summary>
+    Private Sub p_BtnSaveNewClick()
+        p_BtnSaveClick()
+        If Not btnSave.Visible Then p_BtnNewClick()
+    End Sub
+
+    Private Sub p_BtnPrintClick()
+        Try
+            If txtID.Text = String.Empty Then
+                ShowMessage("Employee data cant be empty")
+                Exit Sub
+            End If
+
+            If MessageBox.Show("Do You Want To Print Badge # " & txtBadgeNo.Text & " ?", "GARVOVAN", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                PrintBadge(txtID.Text.Trim, objSettingParameterData)
+            End If
+
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Prints the badge of employee strID (frmEmployee prints through this too): the print goes
+    ''' into the badge print history, which also raises the employee's sequence; the badge printer
+    ''' is the Windows default while the company's badge layout (CompanyInformation.ReportID) is
+    ''' previewed, then the document printer is the default again. A blank or unknown layout
+    ''' prints nothing.
+    ''' </summary>
+    Friend Shared Sub PrintBadge(ByVal strID As String, ByVal objSettingParameterData As MsSettingParameter.SettingParameterData)
+        Dim objEmployee As New MsEmployees.Employees
+        Dim objEmployeeData As MsEmployees.EmployeesData = objEmployee.getDatByID(strID)
+        Dim objCompanyInformationData As MsCompanyInformation.CompanyInformationData = New MsCompanyInformation.CompanyInformation().getData()
+        Dim objPrintBadgeHistoryData As New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistoryData
+        Dim strUseCompanyName As String = objCompanyInformationData.UseCompanyNameInReport
+        Dim bolCustom As Boolean = objCompanyInformationData.CompanyName.ToUpper.Contains("FENSAVAN FARMS")
+        Dim xBadge As DevExpress.XtraReports.UI.XtraReport
+
+        Select Case objCompanyInformationData.ReportID
+            Case "1" : xBadge = New xrBadgeTemplate1(strUseCompanyName, objCompanyInformationData.strCrew)
+            Case "2" : xBadge = New xrBadgeTemplate2(strUseCompanyName)
+            Case "3" : xBadge = New xrBadgeTemplate3(strUseCompanyName)
+            Case "4" : xBadge = New xrBadgeTemplate4(strUseCompanyName, objCompanyInformationData.strCrew)
+            Case "5" : xBadge = New xrBadgeTemplate5(strUseCompanyName)
+            Case "6" : xBadge = New xrBadgeTemplate6(strUseCompanyName)
+            Case "7" : xBadge = New xrBadgeTemplate7(strUseCompanyName)
+            Case "8" : xBadge = New xrBadgeTemplate8(strUseCompanyName)
+            Case "9" : xBadge = New xrBadgeTemplate9(strUseCompanyName)
+            Case "10" : xBadge = New xrBadgeTemplate10(strUseCompanyName)
+            Case "11" : xBadge = New xrBadgeTemplate11(strUseCompanyName)
+            Case "12" : xBadge = New xrBadgeTemplate12(strUseCompanyName)
+            Case "13" : xBadge = New xrBadgeTemplate13(strUseCompanyName)
+            Case "14" : xBadge = New xrBadgeTemplate14(strUseCompanyName)
+            Case "15"
+                If bolCustom Then
+                    xBadge = New xrBadgeTemplateFensavanCustom1(strUseCompanyName)
+                Else
+                    xBadge = New xrBadgeTemplate15(strUseCompanyName, objEmployeeData.strFoodEligible)
+                End If
+            Case "16"
+                If bolCustom Then
+                    xBadge = New xrBadgeTemplateFensavanCustom2(strUseCompanyName)
+                Else
+                    ' Layout 16 also shows the employer's name and the farm's phone number.
+                    Dim strCompanyName As String = objCompanyInformationData.CompanyName
+                    If frmMainMenu.GetCompanyNameInReport() <> String.Empty Then strCompanyName = frmMainMenu.GetCompanyNameInReport()
+                    xBadge = New xrBadgeTemplate16(strUseCompanyName, objEmployeeData.strFoodEligible)
+                    If frmMainMenu.GetEmployerID <> "" And frmMainMenu.GetEmployerID <> "0" Then
+                        xBadge.Parameters("prmCompanyName").Value = New MsEmployer.Employer().getDatByID(frmMainMenu.GetEmployerID).EmployerBusinessOrganizationName
+                    End If
+                    xBadge.Parameters("prmPhoneNo").Value = New MsFarm.Farm().getPhoneNoByFarm(strCompanyName)
+                End If
+            Case "17" : xBadge = New xrBadgeTemplate17(strUseCompanyName)
+            Case "18" : xBadge = New xrBadgeTemplate18(strUseCompanyName)
+            Case "19" : xBadge = New xrBadgeTemplate19(strUseCompanyName)
+            Case "20" : xBadge = New xrBadgeTemplate20(strUseCompanyName, objEmployeeData.strFoodEligible)
+            Case "21" : xBadge = New xrBadgeTemplate21(strUseCompanyName, objEmployeeData.strFoodEligible)
+            Case "22" : xBadge = New xrBadgeTemplate22(strUseCompanyName)
+            Case "23" : xBadge = New xrBadgeTemplate23(strUseCompanyName)
+            Case "24" : xBadge = New xrBadgeTemplate24(strUseCompanyName)
+            Case "25" : xBadge = New xrBadgeTemplate25(strUseCompanyName)
+            Case Else : Exit Sub
+        End Select
+
+        objPrintBadgeHistoryData.Username = frmMainMenu.m_strUserID
+        objPrintBadgeHistoryData.EmployeeID = strID
+        objPrintBadgeHistoryData.EmployeeNo = objEmployeeData.EmployeeNo
+        objPrintBadgeHistoryData.BadgeNo = objEmployeeData.BadgeNo
+        objPrintBadgeHistoryData.EmployeeName = objEmployeeData.LastName & ", " & objEmployeeData.FirstName & " " & objEmployeeData.MiddleName
+        objPrintBadgeHistoryData.dtmDate = Now()
+        ' The history comes first, so the badge shows the raised sequence.
+        Call New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory().Insert(objPrintBadgeHistoryData)
+
+        If objSettingParameterData.strPrinterBadge.Trim <> String.Empty Then
+            Shell(String.Format("rundll32 printui.dll,PrintUIEntry /y /n ""{0}""", objSettingParameterData.strPrinterBadge.Trim), AppWinStyle.MinimizedFocus)
+        End If
+
+        xBadge.DataSource = objEmployee.GetBadgeReportTemplateByEmployeeID(strID)
+        xBadge.ShowPrintMarginsWarning = False
+        xBadge.CreateDocument()
+        Using tool As New DevExpress.XtraReports.UI.ReportPrintTool(xBadge)
+            tool.ShowRibbonPreviewDialog()
+        End Using
+
+        If objSettingParameterData.strPrinterDocument.Trim <> String.Empty Then
+            Shell(String.Format("rundll32 printui.dll,PrintUIEntry /y /n ""{0}""", objSettingParameterData.strPrinterDocument.Trim), AppWinStyle.MinimizedFocus)
+        End If
+    End Sub
+
+    Private Sub p_BtnPrintMultiEmployeeClick()
+        frmPrintMultiBadge.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Each move reloads the fields from the new current row.
+    ''' </summary>
+    Private Sub p_BtnPrevClick()
+        dtgHeader.GoToPrevious()
+        p_SetUIValuesFromDataGrid()
+    End Sub
+
+    Private Sub p_BtnNextClick()
+        dtgHeader.GoToNext()
+        p_SetUIValuesFromDataGrid()
+    End Sub
+
+    Private Sub p_BtnFirstClick()
+        dtgHeader.GoToFirst()
+        p_SetUIValuesFromDataGrid()
+    End Sub
+
+    Private Sub p_BtnLastClick()
+        dtgHeader.GoToLast()
+        p_SetUIValuesFromDataGrid()
+    End Sub
+
 #End Region
 
 End Class

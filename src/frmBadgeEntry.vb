@@ -92,6 +92,129 @@ Partial Public Class frmBadgeEntry
 
         EnableConnectionControls(True)
     End Sub
+
+    Private Sub EnableConnectionControls(ByVal enable As Boolean)
+        devicesCombo.Enabled = enable
+        videoResolutionsCombo.Enabled = enable
+        snapshotResolutionsCombo.Enabled = enable
+
+        connectButton.Enabled = enable
+        disconnectButton.Enabled = Not enable
+        triggerButton.Enabled = Not enable
+    End Sub
+
+    Private Sub devicesCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles devicesCombo.SelectedIndexChanged
+        ' The placeholder entry of an empty device list has no device behind it.
+        If videoDevices.Count <> 0 Then
+            videoDevice = New VideoCaptureDevice(videoDevices(devicesCombo.SelectedIndex).MonikerString)
+            EnumeratedSupportedFrameSizes(videoDevice)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the device's frame sizes in the order of its capability arrays, so a combo index is
+    ''' also an array index.
+    ''' </summary>
+    Private Sub EnumeratedSupportedFrameSizes(ByVal videoDevice As VideoCaptureDevice)
+        videoResolutionsCombo.Items.Clear()
+        snapshotResolutionsCombo.Items.Clear()
+        videoCapabilities = videoDevice.VideoCapabilities
+        snapshotCapabilities = videoDevice.SnapshotCapabilities
+
+        For Each capabilty As VideoCapabilities In videoCapabilities
+            videoResolutionsCombo.Items.Add(String.Format("{0} x {1}", capabilty.FrameSize.Width, capabilty.FrameSize.Height))
+        Next
+        For Each capabilty As VideoCapabilities In snapshotCapabilities
+            snapshotResolutionsCombo.Items.Add(String.Format("{0} x {1}", capabilty.FrameSize.Width, capabilty.FrameSize.Height))
+        Next
+        If videoCapabilities.Length = 0 Then videoResolutionsCombo.Items.Add("Not supported")
+        If snapshotCapabilities.Length = 0 Then snapshotResolutionsCombo.Items.Add("Not supported")
+
+        videoResolutionsCombo.SelectedIndex = 0
+        snapshotResolutionsCombo.SelectedIndex = 0
+    End Sub
+
+    Private Sub connectButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles connectButton.Click
+        If videoDevice IsNot Nothing Then
+            If videoCapabilities IsNot Nothing AndAlso videoCapabilities.Length <> 0 Then
+                videoDevice.VideoResolution = videoCapabilities(videoResolutionsCombo.SelectedIndex)
+            End If
+            EnableConnectionControls(False)
+            videoSourcePlayer.VideoSource = videoDevice
+            videoSourcePlayer.Start()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Does nothing when no source is attached, so it serves the button and the form closing.
+    ''' </summary>
+    Private Sub Disconnect()
+        If videoSourcePlayer.VideoSource IsNot Nothing Then
+            videoSourcePlayer.SignalToStop()
+            videoSourcePlayer.WaitForStop()
+            videoSourcePlayer.VideoSource = Nothing
+            EnableConnectionControls(True)
+        End If
+    End Sub
+
+    Private Sub disconnectButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles disconnectButton.Click
+        Disconnect()
+    End Sub
+
+    Private Sub frmBadgeEntry_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Disconnect()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the frame shown in pictureBox (oWebCam's preview) as the employee's photo.
+    ''' </summary>
+    Private Sub triggerButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles triggerButton.Click
+        SaveImage()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the frame as "Employee Image/[employee no].JPG", relative to the current directory;
+    ''' p_UIToData copies the file from there into the program's Employee Image folder.
+    ''' </summary>
+    Public Sub SaveImage()
+        Dim fileName = "Employee Image/" + txtEmployeeNo.Text + ".JPG"
+        Try
+            Dim btmp As Bitmap = pictureBox.Image
+            btmp.Save(fileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Catch ex As Exception
+            MessageBox.Show("Failed saving the snapshot." + vbLf + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.[Error])
+        End Try
+
+        imgEmployee.ImageLocation = fileName
+    End Sub
+
+    Private Sub btnShowPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowPicture.Click
+        ' The caption records whether the webcam panel is open.
+        lblMessageWebcam.Text = String.Empty
+        panelWebcam.Visible = (btnShowPicture.Text = "Show Webcam")
+        btnShowPicture.Text = If(panelWebcam.Visible, "Close Webcam", "Show Webcam")
+    End Sub
+
+    Private Sub btnBrowseImageEmployee_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowseImageEmployee.Click
+        Try
+            Dim openFileDialog As New OpenFileDialog
+            openFileDialog.RestoreDirectory = True
+            openFileDialog.InitialDirectory = Application.StartupPath + "\Employee Image"
+            openFileDialog.Filter = "BMP Files(*.bmp)|*.bmp|GIF Files(*.gif)|*.gif|JPG Files(*.jpg)|*.jpg"
+            openFileDialog.FilterIndex = 3
+            openFileDialog.ShowDialog(Me)
+            If openFileDialog.FileName <> String.Empty Then
+                imgEmployee.ImageLocation = openFileDialog.FileName
+            End If
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub btnImageClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImageClear.Click
+        imgEmployee.ImageLocation = String.Empty
+        imgEmployee.Image = Nothing
+    End Sub
 #End Region
 
     ''' <summary>
@@ -129,6 +252,13 @@ Partial Public Class frmBadgeEntry
             btnPrintMulti.Visible = objGroupAccessData.strPrint
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The form's lists are the camera lists (filled by LoadWebCam and oWebCam); its crew, custom
+    ''' fields and numbers are typed, so no list is filled from the database.
+    ''' </summary>
+    Private Sub p_FillCombo()
     End Sub
 
     Private Sub p_RefreshDataGrid()

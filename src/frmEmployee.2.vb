@@ -150,6 +150,19 @@ Partial Public Class frmEmployee
         cmbState.ValueMember = "strAbbreviation"
     End Sub
 
+    ''' <summary>
+    ''' Fills the employee pick list of ddBtnEmployeeID (the Load box of the information tab). The
+    ''' picked row's first column is the ID that ddBtnEmployeeID_OnSelected looks up.
+    ''' </summary>
+    Private Sub p_FillCombo()
+        ddBtnEmployeeID.ParentForm = Me
+        ddBtnEmployeeID.MainForm = "frmEmployee"
+        ddBtnEmployeeID.ColumnName = "Emp ID,Emp #,Badge #, First Name, Middle Name, Last Name, Address, Email, Phone No"
+        ddBtnEmployeeID.ColumnSize = "70,100,100,100,100,100,250,100,100"
+        ddBtnEmployeeID.RelatedControl = txtEmployeeIDLoad
+        ddBtnEmployeeID.DataSource = objEmployee.GetEmployeeTableForCombo
+    End Sub
+
     Private Sub p_RefreshDataGrid()
         ' Resets the grid to the full list, replacing any duplicate view, and recounts the total.
         dtgHeader.DataSource = objEmployee.GetDataTable

@@ -623,6 +623,37 @@ Partial Public Class frmEmployee
     End Sub
 
     ''' <summary>
+    ''' A save that stopped (a failed check or an error) leaves the form in edit mode, so the entry
+    ''' is kept for correction instead of being blanked for the next one.
+    ''' </summary>
+    Private Sub p_BtnSaveNewClick()
+        p_BtnSaveClick()
+        If Not btnSave.Visible Then p_BtnNewClick()
+    End Sub
+
+    ''' <summary>
+    ''' Prints the badge of the employee shown, through the badge print of frmBadgeEntry.
+    ''' </summary>
+    Private Sub p_BtnPrintClick()
+        Try
+            If txtID.Text = String.Empty Then
+                Notification.ShowMessage("Employee data cant be empty")
+                Exit Sub
+            End If
+
+            If MessageBox.Show("Do You Want To Print Badge # " & txtBadgeNo.Text & " ?", "GARVOVAN", MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                frmBadgeEntry.PrintBadge(txtID.Text.Trim, New MsSettingParameter.SettingParameter().getData())
+            End If
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub p_BtnPrintMultiEmployeeClick()
+        frmPrintMultiBadge.Show()
+    End Sub
+
+    ''' <summary>
     ''' Each move reloads the fields from the new current row.
     ''' </summary>
     Private Sub p_BtnPrevClick()

@@ -536,12 +536,12 @@ Partial Public Class frmEmployeeEvdaTor
                 ' Positions must be read before RemoveField, because the removed field has no
                 ' positions left to read. Only the first widget is used, so a field with several
                 ' widgets gets one image.
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 ' The replacement takes a new "_new" name at the same rectangle. It is icon-only,
                 ' stretched to fill the box (ProportionalIcon False ignores the aspect ratio) and
                 ' read-only. It copies the original's rotation so the image lines up on rotated
                 ' pages.
-                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                 FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 FieldPushButton.Image = iTextSharp.text.Image.GetInstance(strEmployeeSignature)
                 FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -549,7 +549,7 @@ Partial Public Class frmEmployeeEvdaTor
                 FieldPushButton.Options = BaseField.READ_ONLY
                 FieldPushButton.Rotation = NewPushButton.Rotation
                 stamper.AcroFields.RemoveField(fieldName)
-                stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
             End If
         End If
 
@@ -561,8 +561,8 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                 FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 FieldPushButton.Image = iTextSharp.text.Image.GetInstance(strPreparerSignature)
                 FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -570,7 +570,7 @@ Partial Public Class frmEmployeeEvdaTor
                 FieldPushButton.Options = BaseField.READ_ONLY
                 FieldPushButton.Rotation = NewPushButton.Rotation
                 stamper.AcroFields.RemoveField(fieldName)
-                stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
             End If
         End If
 
@@ -586,8 +586,8 @@ Partial Public Class frmEmployeeEvdaTor
                 Dim radioOption As String = fields.GetField(fieldName)
                 If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                     Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                    Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                    Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                    Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                    Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                     FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     FieldPushButton.Image = iTextSharp.text.Image.GetInstance(strPreparerSignature)
                     FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -595,7 +595,7 @@ Partial Public Class frmEmployeeEvdaTor
                     FieldPushButton.Options = BaseField.READ_ONLY
                     FieldPushButton.Rotation = NewPushButton.Rotation
                     stamper.AcroFields.RemoveField(fieldName)
-                    stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                    stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
                 End If
             End If
         Else
@@ -607,8 +607,8 @@ Partial Public Class frmEmployeeEvdaTor
                 Dim radioOption As String = fields.GetField(fieldName)
                 If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                     Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                    Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                    Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                    Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                    Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                     FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     FieldPushButton.Image = iTextSharp.text.Image.GetInstance(strEmployerSignature)
                     FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -616,7 +616,7 @@ Partial Public Class frmEmployeeEvdaTor
                     FieldPushButton.Options = BaseField.READ_ONLY
                     FieldPushButton.Rotation = NewPushButton.Rotation
                     stamper.AcroFields.RemoveField(fieldName)
-                    stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                    stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
                 End If
             End If
         End If
@@ -636,8 +636,8 @@ Partial Public Class frmEmployeeEvdaTor
                     Dim radioOption As String = fields.GetField(fieldName)
                     If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                         Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                        Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                        Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                        Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                        Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                         FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                         FieldPushButton.Image = iTextSharp.text.Image.GetInstance(strEmployerSignature)
                         FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -645,7 +645,7 @@ Partial Public Class frmEmployeeEvdaTor
                         FieldPushButton.Options = BaseField.READ_ONLY
                         FieldPushButton.Rotation = NewPushButton.Rotation
                         stamper.AcroFields.RemoveField(fieldName)
-                        stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                        stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
                     End If
                 End If
 
@@ -655,7 +655,7 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 stamper.AcroFields.RemoveField(fieldName)
             End If
         End If
@@ -670,16 +670,16 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                 FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
-                FieldPushButton.Image = getBarcode2D_Page1(strID)
+                FieldPushButton.Image = frmFormI9New.getBarcode2D_Page1(strID, cmbPreparer.SelectedValue)
                 FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
                 FieldPushButton.ProportionalIcon = False
                 FieldPushButton.Options = BaseField.READ_ONLY
                 FieldPushButton.Rotation = NewPushButton.Rotation
                 stamper.AcroFields.RemoveField(fieldName)
-                stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
             End If
         End If
 
@@ -691,16 +691,16 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
-                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, FieldPositions.position, newFieldName)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
+                Dim FieldPushButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(FieldPositions(1), FieldPositions(2), FieldPositions(3), FieldPositions(4)), newFieldName)
                 FieldPushButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
-                FieldPushButton.Image = getBarcode2D_Page2(strID)
+                FieldPushButton.Image = frmFormI9New.getBarcode2D_Page2(strID, cmbPreparer.SelectedValue)
                 FieldPushButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
                 FieldPushButton.ProportionalIcon = False
                 FieldPushButton.Options = BaseField.READ_ONLY
                 FieldPushButton.Rotation = NewPushButton.Rotation
                 stamper.AcroFields.RemoveField(fieldName)
-                stamper.AddAnnotation(FieldPushButton.Field, FieldPositions.page)
+                stamper.AddAnnotation(FieldPushButton.Field, CInt(FieldPositions(0)))
             End If
         End If
 
@@ -716,7 +716,7 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 stamper.AcroFields.RemoveField(fieldName)
             End If
 
@@ -724,7 +724,7 @@ Partial Public Class frmEmployeeEvdaTor
             radioOption = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 stamper.AcroFields.RemoveField(fieldName)
             End If
 
@@ -741,7 +741,7 @@ Partial Public Class frmEmployeeEvdaTor
             Dim radioOption As String = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 stamper.AcroFields.RemoveField(fieldName)
             End If
 
@@ -749,7 +749,7 @@ Partial Public Class frmEmployeeEvdaTor
             radioOption = fields.GetField(fieldName)
             If Not radioOption Is Nothing And radioOption <> "Nothing" Then
                 Dim NewPushButton As PushbuttonField = fields.GetNewPushbuttonFromField(fieldName)
-                Dim FieldPositions As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(fieldName)(0)
+                Dim FieldPositions As Single() = stamper.AcroFields.GetFieldPositions(fieldName)
                 stamper.AcroFields.RemoveField(fieldName)
             End If
 

@@ -227,8 +227,8 @@ Partial Public Class frmEmployeeEvdaTor
                 ' be read before RemoveField. The new button takes a different name so it does not
                 ' clash with the removed field. Only the field's first widget position is used.
                 Dim pb As PushbuttonField = form.GetNewPushbuttonFromField(strFieldSignature)
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(strFieldSignature)(0)
-                Dim newButton As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, strFieldSignature_New)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(strFieldSignature)
+                Dim newButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), strFieldSignature_New)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(SourceRT1)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -236,7 +236,7 @@ Partial Public Class frmEmployeeEvdaTor
                 newButton.Options = BaseField.READ_ONLY
                 newButton.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(strFieldSignature)
-                stamper.AddAnnotation(newButton.Field, position.page)
+                stamper.AddAnnotation(newButton.Field, CInt(position(0)))
             End If
         End If
 
@@ -481,8 +481,8 @@ Partial Public Class frmEmployeeEvdaTor
                 ' Read the old field's rotation and position before RemoveField, as in the federal
                 ' form. The replacement gets a new name so the two do not clash.
                 Dim pb As PushbuttonField = form.GetNewPushbuttonFromField(strFieldSignature)
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(strFieldSignature)(0)
-                Dim newButton As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, strFieldSignature_New)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(strFieldSignature)
+                Dim newButton As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), strFieldSignature_New)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(SourceRT1)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -490,7 +490,7 @@ Partial Public Class frmEmployeeEvdaTor
                 newButton.Options = BaseField.READ_ONLY
                 newButton.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(strFieldSignature)
-                stamper.AddAnnotation(newButton.Field, position.page)
+                stamper.AddAnnotation(newButton.Field, CInt(position(0)))
             End If
         End If
 

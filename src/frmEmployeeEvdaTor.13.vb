@@ -449,7 +449,7 @@ Partial Public Class frmEmployeeEvdaTor
         dtps2CertificationDate.Value = dtp.Value
     End Sub
 
-    Private Sub btnSign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSign.Click
         Dim frm As frmShowSignature = New frmShowSignature
         Dim dlgresult As DialogResult
         ' A new signature gets a name from the current time to the second. An existing one reuses

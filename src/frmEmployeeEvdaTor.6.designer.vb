@@ -512,6 +512,7 @@ Partial Class frmEmployeeEvdaTor
         '
         Me.imgListToolbox.ImageStream = CType(resources.GetObject("imgListToolbox.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.imgListToolbox.TransparentColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(221, Byte), Integer), CType(CType(238, Byte), Integer))
+        For intBlank As Integer = 0 To 16 : Me.imgListToolbox.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next ' blank images: the image stream is not in the .resx on Mono
         Me.imgListToolbox.Images.SetKeyName(0, "icon_Tambah.gif")
         Me.imgListToolbox.Images.SetKeyName(1, "Icon_Cancel.bmp")
         Me.imgListToolbox.Images.SetKeyName(2, "Icon_GO02.bmp")

@@ -526,12 +526,12 @@ Partial Public Class frmEmployeeEvdaTor
             If snapshotCapabilities IsNot Nothing AndAlso snapshotCapabilities.Length <> 0 Then
                 videoDeviceI9.ProvideSnapshots = True
                 videoDeviceI9.SnapshotResolution = snapshotCapabilities(snapshotResolutionsComboI9.SelectedIndex)
-                AddHandler videoDevice.SnapshotFrame, New NewFrameEventHandler(AddressOf videoDeviceI9_SnapshotFrame)
+                AddHandler videoDeviceI9.SnapshotFrame, New NewFrameEventHandler(AddressOf videoDeviceI9_SnapshotFrame)
             End If
 
             EnableConnectionControls(False, "A")
 
-            videoSourceA.VideoSource = videoDevice
+            videoSourceA.VideoSource = videoDeviceI9
             videoSourceA.Start()
         End If
 
@@ -613,7 +613,7 @@ Partial Public Class frmEmployeeEvdaTor
     ''' </summary>
     Private Sub ShowSnapshotI9(ByVal snapshot As Bitmap)
         If Me.InvokeRequired Then
-            Me.Invoke(New Action(Of Bitmap)(AddressOf ShowSnapshot), snapshot)
+            Me.Invoke(New Action(Of Bitmap)(AddressOf ShowSnapshotI9), snapshot)
         Else
             ' srcTakePicture is set by the trigger button just before SimulateTrigger. It decides
             ' which preview receives the image and which list it is saved under. Any value other

@@ -24,7 +24,7 @@ Partial Public Class frmEmployeeInput
     ''' photo, 35 signature, 36 created date, 37 last update, 38 crew, 39 apt no, 40 new hire,
     ''' 41 PDF name, 42 hire date, 43 training.
     ''' </summary>
-    Private Sub p_Import(ByVal strLine As String)
+    Friend Sub p_Import(ByVal strLine As String)
 
         Dim sTemp As String
         sTemp = objLogImportEmployee.GetLastImportLogCount + 1
@@ -595,7 +595,7 @@ Partial Public Class frmEmployeeInput
             "Employment Authorization Document"
         }
 
-        For Each val In srtListA
+        For Each val As String In srtListA
             If val.Contains(strDocumentTitle) Then
                 strImigrationStatus = "A"
                 Exit For
@@ -604,13 +604,13 @@ Partial Public Class frmEmployeeInput
         ' The lists are checked A, B, C, and a later match overwrites an earlier one. "Native
         ' American Tribal Document" is in B and C, and "Employment Authorization Doc" is
         ' contained in a C entry, so both give "C".
-        For Each val In srtListB
+        For Each val As String In srtListB
             If val.Contains(strDocumentTitle) Then
                 strImigrationStatus = "B"
                 Exit For
             End If
         Next
-        For Each val In srtListC
+        For Each val As String In srtListC
             If val.Contains(strDocumentTitle) Then
                 strImigrationStatus = "C"
                 Exit For

@@ -16,6 +16,11 @@ Partial Public Class frmExportToPDF
 #Region "[Main Program]"
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If CheckAuthorize() = False Then
+            GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
+            Me.Close()
+            Exit Sub
+        End If
         If strID.Trim <> "" Then
             If strTypePDF.Trim = "I9" Then
                 chkI9.Checked = True

@@ -491,10 +491,10 @@ Partial Public Class frmExportToPDF
                 Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
                 ' Only the first widget of the field is used. If the template gives this field
                 ' more than one widget, only that one spot receives the image.
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
                 ' The "_new" name keeps the added button distinct from the placeholder while both
                 ' exist in the form. The clearing blocks further down look for these "_new" names.
-                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                 newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 Dim img As Image = Image.GetInstance(strEmployerSign)
                 newPb.Image = img
@@ -505,7 +505,7 @@ Partial Public Class frmExportToPDF
                 newPb.Options = BaseField.READ_ONLY
                 newPb.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(nameImage)
-                stamper.AddAnnotation(newPb.Field, position.page)
+                stamper.AddAnnotation(newPb.Field, CInt(position(0)))
             End If
         End If
 
@@ -516,8 +516,8 @@ Partial Public Class frmExportToPDF
             Dim valueField As String = pdfFormFields.GetField(nameImage)
             If IsNothing(valueField) = False And valueField <> "Nothing" Then
                 Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                 newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 Dim img As Image = Image.GetInstance(strImagePath1)
                 newPb.Image = img
@@ -526,7 +526,7 @@ Partial Public Class frmExportToPDF
                 newPb.Options = BaseField.READ_ONLY
                 newPb.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(nameImage)
-                stamper.AddAnnotation(newPb.Field, position.page)
+                stamper.AddAnnotation(newPb.Field, CInt(position(0)))
             End If
         End If
 
@@ -540,8 +540,8 @@ Partial Public Class frmExportToPDF
                 Dim valueField As String = pdfFormFields.GetField(nameImage)
                 If IsNothing(valueField) = False And valueField <> "Nothing" Then
                     Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                    Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                    Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                    Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                    Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                     newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     Dim img As Image = Image.GetInstance(strImagePath1)
                     newPb.Image = img
@@ -550,7 +550,7 @@ Partial Public Class frmExportToPDF
                     newPb.Options = BaseField.READ_ONLY
                     newPb.Rotation = pb.Rotation
                     stamper.AcroFields.RemoveField(nameImage)
-                    stamper.AddAnnotation(newPb.Field, position.page)
+                    stamper.AddAnnotation(newPb.Field, CInt(position(0)))
                 End If
             End If
         Else
@@ -561,8 +561,8 @@ Partial Public Class frmExportToPDF
                 Dim valueField As String = pdfFormFields.GetField(nameImage)
                 If IsNothing(valueField) = False And valueField <> "Nothing" Then
                     Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                    Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                    Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                    Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                    Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                     newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     Dim img As Image = Image.GetInstance(strImagePath2)
                     newPb.Image = img
@@ -571,7 +571,7 @@ Partial Public Class frmExportToPDF
                     newPb.Options = BaseField.READ_ONLY
                     newPb.Rotation = pb.Rotation
                     stamper.AcroFields.RemoveField(nameImage)
-                    stamper.AddAnnotation(newPb.Field, position.page)
+                    stamper.AddAnnotation(newPb.Field, CInt(position(0)))
                 End If
             End If
         End If
@@ -587,8 +587,8 @@ Partial Public Class frmExportToPDF
                     Dim valueField As String = pdfFormFields.GetField(nameImage)
                     If IsNothing(valueField) = False And valueField <> "Nothing" Then
                         Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                        Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                        Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                        Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                        Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                         newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                         Dim img As Image = Image.GetInstance(strImagePath2)
                         newPb.Image = img
@@ -597,7 +597,7 @@ Partial Public Class frmExportToPDF
                         newPb.Options = BaseField.READ_ONLY
                         newPb.Rotation = pb.Rotation
                         stamper.AcroFields.RemoveField(nameImage)
-                        stamper.AddAnnotation(newPb.Field, position.page)
+                        stamper.AddAnnotation(newPb.Field, CInt(position(0)))
                     End If
                 End If
             End If
@@ -609,7 +609,7 @@ Partial Public Class frmExportToPDF
             Dim valueField_clear As String = pdfFormFields.GetField(nameImage_clear)
             If IsNothing(valueField_clear) = False And valueField_clear <> "Nothing" Then
                 Dim pb_clear As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage_clear)
-                Dim position_clear As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage_clear)(0)
+                Dim position_clear As Single() = stamper.AcroFields.GetFieldPositions(nameImage_clear)
                 stamper.AcroFields.RemoveField(nameImage_clear)
 
             End If
@@ -623,12 +623,12 @@ Partial Public Class frmExportToPDF
             Dim valueField As String = pdfFormFields.GetField(nameImage)
             If IsNothing(valueField) = False And valueField <> "Nothing" Then
                 Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                 newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 ' The barcode images are generated from strID, one per page, and are not read from
                 ' files. Only a missing template field skips them.
-                Dim img As Image = getBarcode2D_Page1(strID)
+                Dim img As Image = frmFormI9New.getBarcode2D_Page1(strID, cmbPreparer.SelectedValue)
                 newPb.Image = img
 
                 newPb.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -636,7 +636,7 @@ Partial Public Class frmExportToPDF
                 newPb.Options = BaseField.READ_ONLY
                 newPb.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(nameImage)
-                stamper.AddAnnotation(newPb.Field, position.page)
+                stamper.AddAnnotation(newPb.Field, CInt(position(0)))
             End If
         End If
 
@@ -648,10 +648,10 @@ Partial Public Class frmExportToPDF
             Dim valueField As String = pdfFormFields.GetField(nameImage)
             If IsNothing(valueField) = False And valueField <> "Nothing" Then
                 Dim pb As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage)
-                Dim position As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage)(0)
-                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, position.position, nameImage_new)
+                Dim position As Single() = stamper.AcroFields.GetFieldPositions(nameImage)
+                Dim newPb As PushbuttonField = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(position(1), position(2), position(3), position(4)), nameImage_new)
                 newPb.Layout = PushbuttonField.LAYOUT_ICON_ONLY
-                Dim img As Image = getBarcode2D_Page2(strID)
+                Dim img As Image = frmFormI9New.getBarcode2D_Page2(strID, cmbPreparer.SelectedValue)
                 newPb.Image = img
 
                 newPb.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -659,7 +659,7 @@ Partial Public Class frmExportToPDF
                 newPb.Options = BaseField.READ_ONLY
                 newPb.Rotation = pb.Rotation
                 stamper.AcroFields.RemoveField(nameImage)
-                stamper.AddAnnotation(newPb.Field, position.page)
+                stamper.AddAnnotation(newPb.Field, CInt(position(0)))
             End If
         End If
 
@@ -674,7 +674,7 @@ Partial Public Class frmExportToPDF
             Dim valueField_clear As String = pdfFormFields.GetField(nameImage_clear)
             If IsNothing(valueField_clear) = False And valueField_clear <> "Nothing" Then
                 Dim pb_clear As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage_clear)
-                Dim position_clear As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage_clear)(0)
+                Dim position_clear As Single() = stamper.AcroFields.GetFieldPositions(nameImage_clear)
                 stamper.AcroFields.RemoveField(nameImage_clear)
 
             End If
@@ -683,7 +683,7 @@ Partial Public Class frmExportToPDF
             valueField_clear = pdfFormFields.GetField(nameImage_clear)
             If IsNothing(valueField_clear) = False And valueField_clear <> "Nothing" Then
                 Dim pb_clear As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage_clear)
-                Dim position_clear As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage_clear)(0)
+                Dim position_clear As Single() = stamper.AcroFields.GetFieldPositions(nameImage_clear)
                 stamper.AcroFields.RemoveField(nameImage_clear)
 
             End If
@@ -700,7 +700,7 @@ Partial Public Class frmExportToPDF
             Dim valueField_clear As String = pdfFormFields.GetField(nameImage_clear)
             If IsNothing(valueField_clear) = False And valueField_clear <> "Nothing" Then
                 Dim pb_clear As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage_clear)
-                Dim position_clear As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage_clear)(0)
+                Dim position_clear As Single() = stamper.AcroFields.GetFieldPositions(nameImage_clear)
                 stamper.AcroFields.RemoveField(nameImage_clear)
 
             End If
@@ -709,7 +709,7 @@ Partial Public Class frmExportToPDF
             valueField_clear = pdfFormFields.GetField(nameImage_clear)
             If IsNothing(valueField_clear) = False And valueField_clear <> "Nothing" Then
                 Dim pb_clear As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(nameImage_clear)
-                Dim position_clear As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(nameImage_clear)(0)
+                Dim position_clear As Single() = stamper.AcroFields.GetFieldPositions(nameImage_clear)
                 stamper.AcroFields.RemoveField(nameImage_clear)
 
             End If

@@ -201,8 +201,8 @@ Partial Public Class frmExportToPDF
                 Dim pushbutton As PushbuttonField = objAcroFields.GetNewPushbuttonFromField(strOriginalSignatureFieldName)
                 ' Uses only the first widget of the field. The new button takes its rectangle and
                 ' page.
-                Dim fieldPosition As AcroFields.FieldPosition = objPDFStamper.AcroFields.GetFieldPositions(strOriginalSignatureFieldName)(0)
-                Dim signatureField As New PushbuttonField(objPDFStamper.Writer, fieldPosition.position, strNewSignatureFieldName)
+                Dim fieldPosition As Single() = objPDFStamper.AcroFields.GetFieldPositions(strOriginalSignatureFieldName)
+                Dim signatureField As New PushbuttonField(objPDFStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strNewSignatureFieldName)
                 signatureField.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 signatureField.Image = iTextSharp.text.Image.GetInstance(strPathSignatureImage)
                 signatureField.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -216,7 +216,7 @@ Partial Public Class frmExportToPDF
                 ' The old field is removed before the new button is added under a different name,
                 ' so only one signature field remains.
                 objPDFStamper.AcroFields.RemoveField(strOriginalSignatureFieldName)
-                objPDFStamper.AddAnnotation(signatureField.Field, fieldPosition.page)
+                objPDFStamper.AddAnnotation(signatureField.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -439,8 +439,8 @@ Partial Public Class frmExportToPDF
             Dim strValue As String = objAcroFields.GetField(strOriginalSignatureFieldName)
             If Not strValue Is Nothing And Not strValue = "Nothing" Then
                 Dim pushbutton As PushbuttonField = objAcroFields.GetNewPushbuttonFromField(strOriginalSignatureFieldName)
-                Dim fieldPosition As AcroFields.FieldPosition = objPDFStamper.AcroFields.GetFieldPositions(strOriginalSignatureFieldName)(0)
-                Dim signatureField As New PushbuttonField(objPDFStamper.Writer, fieldPosition.position, strNewSignatureFieldName)
+                Dim fieldPosition As Single() = objPDFStamper.AcroFields.GetFieldPositions(strOriginalSignatureFieldName)
+                Dim signatureField As New PushbuttonField(objPDFStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strNewSignatureFieldName)
                 signatureField.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 signatureField.Image = iTextSharp.text.Image.GetInstance(strPathSignatureImage)
                 signatureField.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -448,7 +448,7 @@ Partial Public Class frmExportToPDF
                 signatureField.Options = BaseField.READ_ONLY
                 signatureField.Rotation = pushbutton.Rotation
                 objPDFStamper.AcroFields.RemoveField(strOriginalSignatureFieldName)
-                objPDFStamper.AddAnnotation(signatureField.Field, fieldPosition.page)
+                objPDFStamper.AddAnnotation(signatureField.Field, CInt(fieldPosition(0)))
             End If
         End If
 

@@ -132,11 +132,11 @@ Partial Public Class frmExportToPDF
                     Dim pushbutton As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField("imgSignature")
                     ' Only the first widget's position is used. A field that repeats on several
                     ' pages is stamped on the first one only.
-                    Dim fd As AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(fieldName)(0)
+                    Dim fd As Single() = pdfStamper.AcroFields.GetFieldPositions(fieldName)
                     ' The replacement gets a different name, so it cannot clash with the field it
                     ' replaces. The old field is removed before the new annotation is added at the
                     ' same spot.
-                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, fd.position, newfieldName)
+                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fd(1), fd(2), fd(3), fd(4)), newfieldName)
                     newPB.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     newPB.Image = iTextSharp.text.Image.GetInstance(strImgSignature)
                     newPB.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -146,7 +146,7 @@ Partial Public Class frmExportToPDF
                     newPB.Options = BaseField.READ_ONLY
                     newPB.Rotation = pushbutton.Rotation
                     pdfStamper.AcroFields.RemoveField(fieldName)
-                    pdfStamper.AddAnnotation(newPB.Field, fd.page)
+                    pdfStamper.AddAnnotation(newPB.Field, CInt(fd(0)))
                 End If
             End If
         End If
@@ -264,8 +264,8 @@ Partial Public Class frmExportToPDF
                 Dim fieldKey As String = pdfFormFields.GetField(fieldName)
                 If fieldKey IsNot Nothing And fieldKey <> "Nothing" Then
                     Dim pushbutton As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(fieldName)
-                    Dim fd As AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(fieldName)(0)
-                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, fd.position, newfieldName)
+                    Dim fd As Single() = pdfStamper.AcroFields.GetFieldPositions(fieldName)
+                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fd(1), fd(2), fd(3), fd(4)), newfieldName)
                     newPB.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     newPB.Image = iTextSharp.text.Image.GetInstance(strPreparerSignature)
                     newPB.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -273,7 +273,7 @@ Partial Public Class frmExportToPDF
                     newPB.Options = BaseField.READ_ONLY
                     newPB.Rotation = pushbutton.Rotation
                     pdfStamper.AcroFields.RemoveField(fieldName)
-                    pdfStamper.AddAnnotation(newPB.Field, fd.page)
+                    pdfStamper.AddAnnotation(newPB.Field, CInt(fd(0)))
                 End If
             Next
         End If
@@ -286,8 +286,8 @@ Partial Public Class frmExportToPDF
                 Dim fieldKey As String = pdfFormFields.GetField(fieldName)
                 If fieldKey IsNot Nothing And fieldKey <> "Nothing" Then
                     Dim pushbutton As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(fieldName)
-                    Dim fd As AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(fieldName)(0)
-                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, fd.position, newfieldName)
+                    Dim fd As Single() = pdfStamper.AcroFields.GetFieldPositions(fieldName)
+                    Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fd(1), fd(2), fd(3), fd(4)), newfieldName)
                     newPB.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     newPB.Image = iTextSharp.text.Image.GetInstance(strEmployerSignature)
                     newPB.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -295,7 +295,7 @@ Partial Public Class frmExportToPDF
                     newPB.Options = BaseField.READ_ONLY
                     newPB.Rotation = pushbutton.Rotation
                     pdfStamper.AcroFields.RemoveField(fieldName)
-                    pdfStamper.AddAnnotation(newPB.Field, fd.page)
+                    pdfStamper.AddAnnotation(newPB.Field, CInt(fd(0)))
                 End If
             Next
         End If
@@ -313,8 +313,8 @@ Partial Public Class frmExportToPDF
                         Dim fieldKey As String = pdfFormFields.GetField(fieldName)
                         If fieldKey IsNot Nothing And fieldKey <> "Nothing" Then
                             Dim pushbutton As PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(fieldName)
-                            Dim fd As AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(fieldName)(0)
-                            Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, fd.position, newfieldName)
+                            Dim fd As Single() = pdfStamper.AcroFields.GetFieldPositions(fieldName)
+                            Dim newPB As PushbuttonField = New PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fd(1), fd(2), fd(3), fd(4)), newfieldName)
                             newPB.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                             newPB.Image = iTextSharp.text.Image.GetInstance(strImgSource)
                             newPB.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -322,7 +322,7 @@ Partial Public Class frmExportToPDF
                             newPB.Options = BaseField.READ_ONLY
                             newPB.Rotation = pushbutton.Rotation
                             pdfStamper.AcroFields.RemoveField(fieldName)
-                            pdfStamper.AddAnnotation(newPB.Field, fd.page)
+                            pdfStamper.AddAnnotation(newPB.Field, CInt(fd(0)))
                         End If
                     Next
                 End If

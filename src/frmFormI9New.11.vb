@@ -578,7 +578,7 @@ Partial Public Class frmFormI9New
     ''' <summary>
     ''' Pressing Enter in the password box calls Login.
     ''' </summary>
-    Private Sub txtPassword_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtPassword_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPassword.KeyDown
         If e.KeyCode = Keys.Enter Then
             Login()
         End If

@@ -31,7 +31,7 @@ Partial Public Class frmFormI9New
         End If
 
         ' This instance is replaced by the result of getDatByID on the next line.
-        Dim objFormI9Data = New MsFormI9.FormI9Data()
+        objFormI9Data = New MsFormI9.FormI9Data()
 
         objFormI9Data = objFormI9.getDatByID(strEmployeeID.Trim)
 

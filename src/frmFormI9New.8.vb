@@ -345,10 +345,10 @@ Partial Public Class frmFormI9New
                 Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgEmployeeSignatureName)
 
                 ' GetFieldPositions must be read before RemoveField, because the field and its
-                ' rectangle are gone afterwards. Only the first widget, index 0, is used. If the
+                ' rectangle are gone afterwards. Only the first widget, the first 5 values, is used. If the
                 ' template field has several widgets, only that one gets the image.
-                Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgEmployeeSignatureName)(0)
-                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgEmployeeSignatureNameNew)
+                Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgEmployeeSignatureName)
+                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgEmployeeSignatureNameNew)
                 buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
                 ' Image.GetInstance throws if the file is not a readable image, which aborts the
                 ' whole form.
@@ -363,7 +363,7 @@ Partial Public Class frmFormI9New
                 buttonFieldNew.Rotation = buttonField.Rotation
 
                 pdfStamper.AcroFields.RemoveField(imgEmployeeSignatureName)
-                pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -376,8 +376,8 @@ Partial Public Class frmFormI9New
             If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                 Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgPreparerSignatureName)
 
-                Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgPreparerSignatureName)(0)
-                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgPreparerSignatureNameNew)
+                Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgPreparerSignatureName)
+                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgPreparerSignatureNameNew)
                 buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
                 buttonFieldNew.Image = iTextSharp.text.Image.GetInstance(strPreparerSignature)
                 buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
@@ -386,7 +386,7 @@ Partial Public Class frmFormI9New
                 buttonFieldNew.Rotation = buttonField.Rotation
 
                 pdfStamper.AcroFields.RemoveField(imgPreparerSignatureName)
-                pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -401,8 +401,8 @@ Partial Public Class frmFormI9New
                 If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                     Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgEmployerSignatureName)
 
-                    Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)(0)
-                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgEmployerSignatureNameNew)
+                    Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)
+                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgEmployerSignatureNameNew)
                     buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
                     buttonFieldNew.Image = iTextSharp.text.Image.GetInstance(strPreparerSignature)
                     buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
@@ -411,7 +411,7 @@ Partial Public Class frmFormI9New
                     buttonFieldNew.Rotation = buttonField.Rotation
 
                     pdfStamper.AcroFields.RemoveField(imgEmployerSignatureName)
-                    pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                    pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
                 End If
             End If
         Else
@@ -422,8 +422,8 @@ Partial Public Class frmFormI9New
                 If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                     Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgEmployerSignatureName)
 
-                    Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)(0)
-                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgEmployerSignatureNameNew)
+                    Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)
+                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgEmployerSignatureNameNew)
                     buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
                     buttonFieldNew.Image = iTextSharp.text.Image.GetInstance(strEmployerSignature)
                     buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
@@ -432,7 +432,7 @@ Partial Public Class frmFormI9New
                     buttonFieldNew.Rotation = buttonField.Rotation
 
                     pdfStamper.AcroFields.RemoveField(imgEmployerSignatureName)
-                    pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                    pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
                 End If
             End If
         End If
@@ -446,8 +446,8 @@ Partial Public Class frmFormI9New
                 If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                     Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgEmployerSignatureName)
 
-                    Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)(0)
-                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgEmployerSignatureNameNew)
+                    Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)
+                    Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgEmployerSignatureNameNew)
                     buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
                     buttonFieldNew.Image = iTextSharp.text.Image.GetInstance(strEmployerSignature)
                     buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
@@ -456,7 +456,7 @@ Partial Public Class frmFormI9New
                     buttonFieldNew.Rotation = buttonField.Rotation
 
                     pdfStamper.AcroFields.RemoveField(imgEmployerSignatureName)
-                    pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                    pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
                 End If
             End If
         Else
@@ -467,7 +467,7 @@ Partial Public Class frmFormI9New
             If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                 Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgEmployerSignatureName)
 
-                Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)(0)
+                Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgEmployerSignatureName)
                 pdfStamper.AcroFields.RemoveField(imgEmployerSignatureName)
             End If
         End If
@@ -481,17 +481,17 @@ Partial Public Class frmFormI9New
             If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                 Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgBarcode1Name)
 
-                Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgBarcode1Name)(0)
-                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgBarcode1NameNew)
+                Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgBarcode1Name)
+                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgBarcode1NameNew)
                 buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
-                buttonFieldNew.Image = getBarcode2D_Page1(strID)
+                buttonFieldNew.Image = getBarcode2D_Page1(strID, cmbPreparer.SelectedValue)
                 buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
                 buttonFieldNew.ProportionalIcon = False
                 buttonFieldNew.Options = iTextSharp.text.pdf.TextField.READ_ONLY
                 buttonFieldNew.Rotation = buttonField.Rotation
 
                 pdfStamper.AcroFields.RemoveField(imgBarcode1Name)
-                pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -504,17 +504,17 @@ Partial Public Class frmFormI9New
             If fieldValue IsNot Nothing And Not fieldValue = "Nothing" Then
                 Dim buttonField As iTextSharp.text.pdf.PushbuttonField = pdfFormFields.GetNewPushbuttonFromField(imgBarcode1Name)
 
-                Dim fieldPosition As iTextSharp.text.pdf.AcroFields.FieldPosition = pdfStamper.AcroFields.GetFieldPositions(imgBarcode1Name)(0)
-                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, fieldPosition.position, imgBarcode1NameNew)
+                Dim fieldPosition As Single() = pdfStamper.AcroFields.GetFieldPositions(imgBarcode1Name)
+                Dim buttonFieldNew As iTextSharp.text.pdf.PushbuttonField = New iTextSharp.text.pdf.PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), imgBarcode1NameNew)
                 buttonFieldNew.Layout = iTextSharp.text.pdf.PushbuttonField.LAYOUT_ICON_ONLY
-                buttonFieldNew.Image = getBarcode2D_Page2(strID)
+                buttonFieldNew.Image = getBarcode2D_Page2(strID, cmbPreparer.SelectedValue)
                 buttonFieldNew.ScaleIcon = iTextSharp.text.pdf.PushbuttonField.SCALE_ICON_ALWAYS
                 buttonFieldNew.ProportionalIcon = False
                 buttonFieldNew.Options = iTextSharp.text.pdf.TextField.READ_ONLY
                 buttonFieldNew.Rotation = buttonField.Rotation
 
                 pdfStamper.AcroFields.RemoveField(imgBarcode1Name)
-                pdfStamper.AddAnnotation(buttonFieldNew.Field, fieldPosition.page)
+                pdfStamper.AddAnnotation(buttonFieldNew.Field, CInt(fieldPosition(0)))
             End If
         End If
 

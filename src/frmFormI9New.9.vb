@@ -13,15 +13,16 @@ Partial Public Class frmFormI9New
     ''' identity details, the fixed values 3 and 1, the preparer and the employee name, in that
     ''' order.
     ''' </summary>
-    Private Function getBarcode2D_Page1(strID As String) As iTextSharp.text.Image
+    Friend Shared Function getBarcode2D_Page1(strID As String, strPreparer As Object) As iTextSharp.text.Image
+        Dim objFormI9 As New MsFormI9.FormI9
         Dim barcode As New BarcodeLib.Barcode.QRCode.QRCode
         Dim objdt As DataTable
         Dim barcodeInBytes As IO.MemoryStream
         Dim msg As String
         msg = ""
-        ' The record is looked up by both the trimmed employee ID and the selected preparer, so
+        ' The record is looked up by both the trimmed employee ID and the given preparer, so
         ' strID must not be Nothing.
-        objdt = objFormI9.GetReportByEmployeeID(strID.Trim(), cmbPreparer.SelectedValue)
+        objdt = objFormI9.GetReportByEmployeeID(strID.Trim(), strPreparer)
         'EMPLOYEE INFORMATION
         Dim strState, strZipCode, strLastName, strFirstName, strMiddleName, strMaidenName, strStreetAddress, strCity, strAptNo As String
         Dim strPhoneNo, strEmailAddress, strAlienNo, strExpirationDate, strDOB, strI94AdmissionNo, strForeignPassportNo, strCountryofIssuance As String
@@ -102,15 +103,15 @@ Partial Public Class frmFormI9New
     ''' Builds the page 2 QR code from the same record. It holds the identity documents, the
     ''' employer and the rehire or new-name fields.
     ''' </summary>
-    Private Function getBarcode2D_Page2(strID As String) As iTextSharp.text.Image
+    Friend Shared Function getBarcode2D_Page2(strID As String, strPreparer As Object) As iTextSharp.text.Image
+        Dim objFormI9 As New MsFormI9.FormI9
         Dim barcode As New BarcodeLib.Barcode.QRCode.QRCode
         Dim objdt As DataTable
         Dim barcodeInBytes As IO.MemoryStream
         Dim msg As String
         msg = ""
-        ' Uses the same lookup as page 1, so both codes depend on the preparer selected at the
-        ' time of the call.
-        objdt = objFormI9.GetReportByEmployeeID(strID.Trim(), cmbPreparer.SelectedValue)
+        ' Uses the same lookup as page 1, so both codes depend on the preparer passed in.
+        objdt = objFormI9.GetReportByEmployeeID(strID.Trim(), strPreparer)
         'EMPLOYEE INFORMATION
         Dim strExpDate, strExpDate3, strDOB, strCreatedDate As String
         Dim strDocTitle, strDocNo, strIssueAuth As String

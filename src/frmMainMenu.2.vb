@@ -759,12 +759,10 @@ Partial Public Class frmMainMenu
         frmSelectFarm.ShowDialog()
     End Sub
     ''' <summary>
-    ''' The number of files waiting in the server folder of the settings; 0 when there is none.
+    ''' The number of files in the server folder of the settings that are not downloaded yet.
     ''' </summary>
     Public Function checkingFileServer() As Integer
-        Dim strFolder As String = objSettingParameter.getData.strDirectoryOnServer.Trim
-        If strFolder = String.Empty OrElse Not System.IO.Directory.Exists(strFolder) Then Return 0
-        Return System.IO.Directory.GetFiles(strFolder).Length
+        Return frmDownloadData2.GetNewServerFiles().Count
     End Function
     Private Sub ActivateEmployer()
         frmEmployer.Show()
@@ -870,6 +868,13 @@ Partial Public Class frmMainMenu
     End Sub
     Private Sub mnuRptNewHire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptNewHire.Click
         ActivateNewHireReport()
+    End Sub
+    ''' <summary>
+    ''' Supervisor cards are badges: they print from the multi-badge screen.
+    ''' </summary>
+    Private Sub mnuRptSupervisorCard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptSupervisorCard.Click
+        frmPrintMultiBadge.Show()
+        frmPrintMultiBadge.Focus()
     End Sub
     Private Sub mnuRptQuestionaire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptQuestionaire.Click
         ActivateReportQuestionaire()

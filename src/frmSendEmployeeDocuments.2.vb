@@ -7,7 +7,12 @@ Partial Public Class frmSendEmployeeDocuments
     Inherits System.Windows.Forms.Form
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        IO.File.SetLastWriteTime("EASendMail45.dll", DateTime.Now)
+        If CheckAuthorize() = False Then
+            GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
+            Me.Close()
+            Exit Sub
+        End If
+        IO.File.SetLastWriteTime(IO.Path.Combine(Application.StartupPath, "EASendMail.dll"), DateTime.Now)
 
         Dim intUserDefaultPreparer As Integer
 

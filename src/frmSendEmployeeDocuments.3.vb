@@ -64,7 +64,7 @@ Partial Public Class frmSendEmployeeDocuments
         Try
             Dim strSubject As String
 
-            oServer = New SmtpServer("smtp.gmail.com")
+            oServer = New SmtpServer(System.Configuration.ConfigurationManager.AppSettings("SmtpServer"))
             oServer.User = "noreply.sender"
             oServer.Password = "<SMTP_PASSWORD>"
             oServer.ConnectType = SmtpConnectType.ConnectSSLAuto

@@ -533,9 +533,9 @@ Partial Public Class frmSendEmployeeDocuments
                 ' to the replacement.
                 Dim employeeSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployeeSignatureOld)
                 ' Only the first widget position of the field is used.
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployeeSignatureOld)(0)
-                Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strEmployeeSignatureNew)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployeeSignatureOld)
+                Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strEmployeeSignatureNew)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(strEmployeeSignature)
                 ' SCALE_ICON_ALWAYS with ProportionalIcon False stretches the image to fill the
@@ -547,7 +547,7 @@ Partial Public Class frmSendEmployeeDocuments
                 newButton.Rotation = employeeSignature.Rotation
 
                 stamper.AcroFields.RemoveField(strEmployeeSignatureOld)
-                stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
             End If 'If C
         End If 'If B
 
@@ -561,9 +561,9 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim preparerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strPreparerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strPreparerSignatureOld)(0)
-                Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strPreparerSignatureNew)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strPreparerSignatureOld)
+                Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strPreparerSignatureNew)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(strSignaturePreparer)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -572,7 +572,7 @@ Partial Public Class frmSendEmployeeDocuments
                 newButton.Rotation = preparerSignature.Rotation
 
                 stamper.AcroFields.RemoveField(strPreparerSignatureOld)
-                stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
             End If 'If C
         End If 'If B
 
@@ -588,9 +588,9 @@ Partial Public Class frmSendEmployeeDocuments
                 If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                     Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                    Dim fieldPosition As AcroFields.FieldPosition =
-                            stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
-                    Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strEmployerSignatureNew)
+                    Dim fieldPosition As Single() =
+                            stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
+                    Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strEmployerSignatureNew)
                     newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     newButton.Image = iTextSharp.text.Image.GetInstance(strSignaturePreparer)
                     newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -599,7 +599,7 @@ Partial Public Class frmSendEmployeeDocuments
                     newButton.Rotation = employerSignature.Rotation
 
                     stamper.AcroFields.RemoveField(strEmployerSignatureOld)
-                    stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                    stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
                 End If 'If C
             End If 'If B
         Else 'Check Preparer
@@ -612,9 +612,9 @@ Partial Public Class frmSendEmployeeDocuments
                 If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                     Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                    Dim fieldPosition As AcroFields.FieldPosition =
-                            stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
-                    Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strEmployerSignatureNew)
+                    Dim fieldPosition As Single() =
+                            stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
+                    Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strEmployerSignatureNew)
                     newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     newButton.Image = iTextSharp.text.Image.GetInstance(strSignatureEmployer)
                     newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -623,7 +623,7 @@ Partial Public Class frmSendEmployeeDocuments
                     newButton.Rotation = employerSignature.Rotation
 
                     stamper.AcroFields.RemoveField(strEmployerSignatureOld)
-                    stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                    stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
                 End If 'If C
             End If 'If B
         End If
@@ -643,9 +643,9 @@ Partial Public Class frmSendEmployeeDocuments
                     If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                         Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                        Dim fieldPosition As AcroFields.FieldPosition =
-                                stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
-                        Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strEmployerSignatureNew)
+                        Dim fieldPosition As Single() =
+                                stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
+                        Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strEmployerSignatureNew)
                         newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                         newButton.Image = iTextSharp.text.Image.GetInstance(strSignatureEmployer)
                         newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -654,7 +654,7 @@ Partial Public Class frmSendEmployeeDocuments
                         newButton.Rotation = employerSignature.Rotation
 
                         stamper.AcroFields.RemoveField(strEmployerSignatureOld)
-                        stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                        stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
                     End If 'If C
                 End If 'If B
             End If 'bolNaForSection3
@@ -667,8 +667,8 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
 
                 stamper.AcroFields.RemoveField(strEmployerSignatureOld)
             End If 'If C
@@ -687,18 +687,18 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strBarcodeOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                            stamper.AcroFields.GetFieldPositions(strBarcodeOld)(0)
-                Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strBarcodeNew)
+                Dim fieldPosition As Single() =
+                            stamper.AcroFields.GetFieldPositions(strBarcodeOld)
+                Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strBarcodeNew)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
-                newButton.Image = getBarcode2D_Page1(strID)
+                newButton.Image = frmFormI9New.getBarcode2D_Page1(strID, cmbPreparer.SelectedValue)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
                 newButton.ProportionalIcon = False
                 newButton.Options = iTextSharp.text.pdf.BaseField.READ_ONLY
                 newButton.Rotation = employerSignature.Rotation
 
                 stamper.AcroFields.RemoveField(strBarcodeOld)
-                stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -712,18 +712,18 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strBarcodeOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                            stamper.AcroFields.GetFieldPositions(strBarcodeOld)(0)
-                Dim newButton = New PushbuttonField(stamper.Writer, fieldPosition.position, strBarcodeNew)
+                Dim fieldPosition As Single() =
+                            stamper.AcroFields.GetFieldPositions(strBarcodeOld)
+                Dim newButton = New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(fieldPosition(1), fieldPosition(2), fieldPosition(3), fieldPosition(4)), strBarcodeNew)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
-                newButton.Image = getBarcode2D_Page2(strID)
+                newButton.Image = frmFormI9New.getBarcode2D_Page2(strID, cmbPreparer.SelectedValue)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
                 newButton.ProportionalIcon = False
                 newButton.Options = iTextSharp.text.pdf.BaseField.READ_ONLY
                 newButton.Rotation = employerSignature.Rotation
 
                 stamper.AcroFields.RemoveField(strBarcodeOld)
-                stamper.AddAnnotation(newButton.Field, fieldPosition.page)
+                stamper.AddAnnotation(newButton.Field, CInt(fieldPosition(0)))
             End If
         End If
 
@@ -741,8 +741,8 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
 
                 stamper.AcroFields.RemoveField(strEmployerSignatureOld)
             End If 'If C
@@ -753,8 +753,8 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
 
                 stamper.AcroFields.RemoveField(strEmployerSignatureOld)
             End If 'If C
@@ -773,8 +773,8 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
                 stamper.AcroFields.RemoveField(strEmployerSignatureOld)
             End If 'If C
 
@@ -784,8 +784,8 @@ Partial Public Class frmSendEmployeeDocuments
             If Not strField Is Nothing And strField <> "Nothing" Then 'If C
                 Dim employerSignature As PushbuttonField = acroForm.GetNewPushbuttonFromField(strEmployerSignatureOld)
 
-                Dim fieldPosition As AcroFields.FieldPosition =
-                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)(0)
+                Dim fieldPosition As Single() =
+                        stamper.AcroFields.GetFieldPositions(strEmployerSignatureOld)
                 stamper.AcroFields.RemoveField(strEmployerSignatureOld)
             End If 'If C
         End If

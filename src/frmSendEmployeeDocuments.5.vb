@@ -237,7 +237,7 @@ Partial Public Class frmSendEmployeeDocuments
                 Dim positions = stamper.AcroFields.GetFieldPositions(strSignatureName)
                 Dim position = positions(0)
                 ' add a button with a new name in the same position:
-                Dim newButton As New PushbuttonField(stamper.Writer, position.position, strNewSignatureName)
+                Dim newButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(positions(1), positions(2), positions(3), positions(4)), strNewSignatureName)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(strEmployeeSignature)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -248,7 +248,7 @@ Partial Public Class frmSendEmployeeDocuments
                 ' remove the old field (widgets):
                 stamper.AcroFields.RemoveField(strSignatureName)
                 ' append the pushbutton to the page    
-                stamper.AddAnnotation(newButton.Field, position.page)
+                stamper.AddAnnotation(newButton.Field, CInt(positions(0)))
             End If
         End If
 
@@ -492,7 +492,7 @@ Partial Public Class frmSendEmployeeDocuments
                 Dim positions = stamper.AcroFields.GetFieldPositions(strSignatureName)
                 Dim position = positions(0)
                 ' add a button with a new name in the same position:
-                Dim newButton As New PushbuttonField(stamper.Writer, position.position, strNewSignatureName)
+                Dim newButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(positions(1), positions(2), positions(3), positions(4)), strNewSignatureName)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                 newButton.Image = iTextSharp.text.Image.GetInstance(strEmployeeSignature)
                 newButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -503,7 +503,7 @@ Partial Public Class frmSendEmployeeDocuments
                 ' remove the old field (widgets):
                 stamper.AcroFields.RemoveField(strSignatureName)
                 ' append the pushbutton to the page    
-                stamper.AddAnnotation(newButton.Field, position.page)
+                stamper.AddAnnotation(newButton.Field, CInt(positions(0)))
             End If
         End If
 

@@ -120,11 +120,11 @@ Partial Public Class frmSendEmployeeDocuments
                     ' find the current position of the sig field
                     ' it might be better to do this once and save the result
                     ' in a static variable so you only have to do this once
-                    Dim pos As AcroFields.FieldPosition = pdfStamper. _
-                        AcroFields.GetFieldPositions(strSignatureField)(0)
+                    Dim pos As Single() = pdfStamper. _
+                        AcroFields.GetFieldPositions(strSignatureField)
 
                     ' create a new form field (button)
-                    Dim button As PushbuttonField = New PushbuttonField(pdfStamper.Writer, pos.position, strNewPdButtonField)
+                    Dim button As PushbuttonField = New PushbuttonField(pdfStamper.Writer, New iTextSharp.text.Rectangle(pos(1), pos(2), pos(3), pos(4)), strNewPdButtonField)
 
                     ' this must be set, else LayoutLT errors with IndexOutOfRangeException
                     button.Layout = 2
@@ -141,7 +141,7 @@ Partial Public Class frmSendEmployeeDocuments
                     ' The original field is removed before the new annotation is added, so only
                     ' one signature button remains.
                     pdfStamper.AcroFields.RemoveField(strSignatureField)
-                    pdfStamper.AddAnnotation(button.Field, pos.page)
+                    pdfStamper.AddAnnotation(button.Field, CInt(pos(0)))
 
                 End If
 

@@ -281,10 +281,10 @@ Public Class frmShowCustomOption
                     ' Only the first widget's position is reused. RemoveField drops every widget
                     ' of the field, so a field placed on several pages keeps the image on the
                     ' first one only.
-                    Dim signaturePosition As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(strFieldName)(0)
+                    Dim signaturePosition As Single() = stamper.AcroFields.GetFieldPositions(strFieldName)
                     ' The "New" suffix keeps the replacement from colliding with the placeholder's
                     ' name.
-                    Dim imageButton As New PushbuttonField(stamper.Writer, signaturePosition.position, strNewFieldName)
+                    Dim imageButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(signaturePosition(1), signaturePosition(2), signaturePosition(3), signaturePosition(4)), strNewFieldName)
                     imageButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     imageButton.Image = iTextSharp.text.Image.GetInstance(strSignatureFile)
                     imageButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -295,7 +295,7 @@ Public Class frmShowCustomOption
                     ' Rotation must be copied before the old field is removed below.
                     imageButton.Rotation = oldButton.Rotation
                     stamper.AcroFields.RemoveField(strFieldName)
-                    stamper.AddAnnotation(imageButton.Field, signaturePosition.page)
+                    stamper.AddAnnotation(imageButton.Field, CInt(signaturePosition(0)))
                 End If
             Next
         End If
@@ -309,8 +309,8 @@ Public Class frmShowCustomOption
                 Dim strFieldValue As String = formFields.GetField(strFieldName)
                 If strFieldValue IsNot Nothing And strFieldValue <> "Nothing" Then
                     Dim oldButton As PushbuttonField = formFields.GetNewPushbuttonFromField(strFieldName)
-                    Dim signaturePosition As AcroFields.FieldPosition = stamper.AcroFields.GetFieldPositions(strFieldName)(0)
-                    Dim imageButton As New PushbuttonField(stamper.Writer, signaturePosition.position, strNewFieldName)
+                    Dim signaturePosition As Single() = stamper.AcroFields.GetFieldPositions(strFieldName)
+                    Dim imageButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(signaturePosition(1), signaturePosition(2), signaturePosition(3), signaturePosition(4)), strNewFieldName)
                     imageButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
                     imageButton.Image = iTextSharp.text.Image.GetInstance(strEmployerSignatureFile)
                     imageButton.ScaleIcon = PushbuttonField.SCALE_ICON_ALWAYS
@@ -318,7 +318,7 @@ Public Class frmShowCustomOption
                     imageButton.Options = BaseField.READ_ONLY
                     imageButton.Rotation = oldButton.Rotation
                     stamper.AcroFields.RemoveField(strFieldName)
-                    stamper.AddAnnotation(imageButton.Field, signaturePosition.page)
+                    stamper.AddAnnotation(imageButton.Field, CInt(signaturePosition(0)))
                 End If
             Next
         End If

@@ -43,6 +43,36 @@ Public Class DataLayerTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeIsInsertedWithItsFormRowsListedUpdatedAndDeleted()
+        Dim objEmployees As New MsEmployees.Employees
+        Dim objData As New MsEmployees.EmployeesData
+        objData.EmployeeNo = "E100"
+        objData.BadgeNo = "100"
+        objData.FirstName = "Ana"
+        objData.LastName = "Lopez"
+        objData.LastUpdateTime = "20260115120000"
+        objData.dtmCreatedDate = New Date(2026, 1, 15)
+        objEmployees.Insert(objData)
+
+        Dim strID As String = objEmployees.getEmployeeIDByEmployeeNo("E100").ToString
+        Dim objRead As MsEmployees.EmployeesData = objEmployees.getDatByID(strID)
+        Assert.Equal("Ana", objRead.FirstName)
+        Assert.Equal(strID, New MsFormI9.FormI9().getDatByID(strID).EmployeeID.ToString)
+        Assert.Equal("Lopez", New MsFormW4.FormW4().getDatByID(strID).LastName)
+
+        Dim drList As DataRow = objEmployees.GetDataTable().Select("EmployeeNo = 'E100'")(0)
+        Assert.Equal(strID, drList("strID").ToString.Trim)
+        Assert.Equal("01/15/2026", drList("strCreatedDate"))
+
+        objRead.FirstName = "Anna"
+        objEmployees.Update(objRead)
+        Assert.Equal("Anna", objEmployees.getDatByID(strID).FirstName)
+
+        objEmployees.Delete(strID)
+        Assert.Equal(0, objEmployees.getEmployeeIDByEmployeeNo("E100"))
+    End Sub
+
+    <Fact>
     Public Sub AuditTrailRowIsFoundByUserAndDateRange()
         Dim objAudit As New MsAuditTrailHistory.AuditTrailHistory
         Dim objData As New MsAuditTrailHistory.AuditTrailHistoryData

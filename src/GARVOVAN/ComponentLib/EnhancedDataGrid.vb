@@ -181,6 +181,14 @@ Public Class EnhancedDataGrid
 #End Region
 
 #Region "Rows"
+    ''' <summary>
+    ''' Entering the grid starts editing its current cell, which fails when the grid has no row.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        If GetRecordCount() = 0 Then Return
+        MyBase.OnEnter(e)
+    End Sub
+
     Public Function GetRecordCount() As Integer
         Dim objManager As CurrencyManager = GetManager(Me)
         If objManager Is Nothing Then Return 0

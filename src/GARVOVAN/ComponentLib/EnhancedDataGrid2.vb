@@ -23,6 +23,15 @@ Public Class EnhancedDataGrid2
         EnhancedDataGrid.ApplyTableStyle(Me, m_objTableStyle, m_arlColumns)
     End Sub
 
+    ''' <summary>
+    ''' Entering the grid starts editing its current cell, which fails when the grid has no row.
+    ''' </summary>
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        Dim objManager As CurrencyManager = If(DataSource Is Nothing, Nothing, CType(BindingContext(DataSource, DataMember), CurrencyManager))
+        If objManager Is Nothing OrElse objManager.Count = 0 Then Return
+        MyBase.OnEnter(e)
+    End Sub
+
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
         MyBase.OnDataSourceChanged(e)
         If m_objTableStyle IsNot Nothing Then EnhancedDataGrid.ApplyTableStyle(Me, m_objTableStyle, m_arlColumns)
