@@ -252,8 +252,8 @@ Partial Public Class frmBadgeEntry
 
             ' Once the prefix is stripped, a local path keeps its drive colon ("C:\App"). A share
             ' path has no colon ("server\share\App"), so "\\" is added back in front of it.
-            Dim dest As String = currentPath.Replace("file:\", "")
-            If dest.Contains(":") = False Then
+            Dim dest As String = currentPath.Replace("file:\", "").Replace("file:", "")
+            If dest.Contains(":") = False And Not dest.StartsWith("/") Then
                 dest = "\\" & dest
             End If
             Dim TotalFilePath As String = dest & "\" & FilenameDest
@@ -670,6 +670,7 @@ Partial Public Class frmBadgeEntry
         Dim objEmployee As New MsEmployees.Employees
         Dim objEmployeeData As MsEmployees.EmployeesData = objEmployee.getDatByID(strID)
         Dim objCompanyInformationData As MsCompanyInformation.CompanyInformationData = New MsCompanyInformation.CompanyInformation().getData()
+        Dim objPrintBadgeHistory As New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory
         Dim objPrintBadgeHistoryData As New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistoryData
         Dim strUseCompanyName As String = objCompanyInformationData.UseCompanyNameInReport
         Dim bolCustom As Boolean = objCompanyInformationData.CompanyName.ToUpper.Contains("FENSAVAN FARMS")
@@ -728,7 +729,7 @@ Partial Public Class frmBadgeEntry
         objPrintBadgeHistoryData.EmployeeName = objEmployeeData.LastName & ", " & objEmployeeData.FirstName & " " & objEmployeeData.MiddleName
         objPrintBadgeHistoryData.dtmDate = Now()
         ' The history comes first, so the badge shows the raised sequence.
-        Call New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory().Insert(objPrintBadgeHistoryData)
+        objPrintBadgeHistory.Insert(objPrintBadgeHistoryData)
 
         If objSettingParameterData.strPrinterBadge.Trim <> String.Empty Then
             Shell(String.Format("rundll32 printui.dll,PrintUIEntry /y /n ""{0}""", objSettingParameterData.strPrinterBadge.Trim), AppWinStyle.MinimizedFocus)

@@ -107,9 +107,9 @@ Public Class frmDownloadEmployeePictures
             ' local folder still has its drive colon, but a network share has none and gets its
             ' leading "\\" back.
             Dim strPath_Web = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase)
-            strPath_Web = strPath_Web.Replace("file:\", "")
+            strPath_Web = strPath_Web.Replace("file:\", "").Replace("file:", "")
 
-            If Not strPath_Web.Contains(":") Then 'pengecekan utk path backend jika sdh diperbaharui dgn localpath
+            If Not strPath_Web.Contains(":") And Not strPath_Web.StartsWith("/") Then 'pengecekan utk path backend jika sdh diperbaharui dgn localpath
                 strPath_Web = "\\" + strPath_Web
             End If
 

@@ -42,11 +42,11 @@ Partial Public Class frmEmployee
             strImgFileName = strImgFileName.Replace("Employee Image/", "")
             Dim strImgLoc As String = "Employee Image" & "\" & strImgFileName
 
-            Dim strRptPathValidation As String = strReportPath.Replace("file:\", "")
+            Dim strRptPathValidation As String = strReportPath.Replace("file:\", "").Replace("file:", "")
 
             ' After stripping, a local path still has a drive colon. A path without one is taken
             ' as a network share and gets the leading "\\".
-            If strRptPathValidation.Contains(":") = False Then
+            If strRptPathValidation.Contains(":") = False And Not strRptPathValidation.StartsWith("/") Then
                 strRptPathValidation = "\\" & strRptPathValidation
             End If
 
@@ -126,9 +126,9 @@ Partial Public Class frmEmployee
             strImgFileName = strImgFileName.Replace("Employee Image/", "")
             Dim strImgLoc As String = "Employee Image" & "\" & strImgFileName
 
-            Dim strRptPathValidation As String = strReportPath.Replace("file:\", "")
+            Dim strRptPathValidation As String = strReportPath.Replace("file:\", "").Replace("file:", "")
 
-            If strRptPathValidation.Contains(":") = False Then
+            If strRptPathValidation.Contains(":") = False And Not strRptPathValidation.StartsWith("/") Then
                 strRptPathValidation = "\\" & strRptPathValidation
             End If
 

@@ -575,67 +575,67 @@ Partial Class frmEmployee
         '
         'txtSearchBadgeNo
         '
-        Me.txtSearchBadgeNo.Location = New System.Drawing.Point(147, 6)
+        Me.txtSearchBadgeNo.Location = New System.Drawing.Point(145, 6)
         Me.txtSearchBadgeNo.Name = "txtSearchBadgeNo"
         Me.txtSearchBadgeNo.Size = New System.Drawing.Size(70, 20)
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(227, 9)
+        Me.Label8.Location = New System.Drawing.Point(225, 9)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "Employee #"
         '
         'txtSearchEmployeeNo
         '
-        Me.txtSearchEmployeeNo.Location = New System.Drawing.Point(305, 6)
+        Me.txtSearchEmployeeNo.Location = New System.Drawing.Point(301, 6)
         Me.txtSearchEmployeeNo.Name = "txtSearchEmployeeNo"
         Me.txtSearchEmployeeNo.Size = New System.Drawing.Size(70, 20)
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(385, 9)
+        Me.Label9.Location = New System.Drawing.Point(381, 9)
         Me.Label9.Name = "Label9"
         Me.Label9.Text = "First Name"
         '
         'txtSearchFirstName
         '
-        Me.txtSearchFirstName.Location = New System.Drawing.Point(463, 6)
+        Me.txtSearchFirstName.Location = New System.Drawing.Point(457, 6)
         Me.txtSearchFirstName.Name = "txtSearchFirstName"
         Me.txtSearchFirstName.Size = New System.Drawing.Size(90, 20)
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(563, 9)
+        Me.Label10.Location = New System.Drawing.Point(557, 9)
         Me.Label10.Name = "Label10"
         Me.Label10.Text = "Middle Name"
         '
         'txtSearchMiddleName
         '
-        Me.txtSearchMiddleName.Location = New System.Drawing.Point(648, 6)
+        Me.txtSearchMiddleName.Location = New System.Drawing.Point(640, 6)
         Me.txtSearchMiddleName.Name = "txtSearchMiddleName"
         Me.txtSearchMiddleName.Size = New System.Drawing.Size(90, 20)
         '
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(748, 9)
+        Me.Label11.Location = New System.Drawing.Point(740, 9)
         Me.Label11.Name = "Label11"
         Me.Label11.Text = "Last Name"
         '
         'txtSearchLastName
         '
-        Me.txtSearchLastName.Location = New System.Drawing.Point(819, 6)
+        Me.txtSearchLastName.Location = New System.Drawing.Point(809, 6)
         Me.txtSearchLastName.Name = "txtSearchLastName"
         Me.txtSearchLastName.Size = New System.Drawing.Size(90, 20)
         '
         'btnSearch
         '
-        Me.btnSearch.Location = New System.Drawing.Point(919, 4)
+        Me.btnSearch.Location = New System.Drawing.Point(909, 4)
         Me.btnSearch.Name = "btnSearch"
-        Me.btnSearch.Size = New System.Drawing.Size(80, 25)
+        Me.btnSearch.Size = New System.Drawing.Size(70, 25)
         Me.btnSearch.Text = "Search"
         '
         'Label27
@@ -785,21 +785,21 @@ Partial Class frmEmployee
         'txtBadgeNo
         '
         Me.txtBadgeNo.MaxLength = 10
-        Me.txtBadgeNo.Location = New System.Drawing.Point(130, 15)
+        Me.txtBadgeNo.Location = New System.Drawing.Point(180, 15)
         Me.txtBadgeNo.Name = "txtBadgeNo"
         Me.txtBadgeNo.Size = New System.Drawing.Size(140, 20)
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(300, 18)
+        Me.Label1.Location = New System.Drawing.Point(340, 18)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = "ID"
         '
         'txtID
         '
         Me.txtID.ReadOnly = True
-        Me.txtID.Location = New System.Drawing.Point(325, 15)
+        Me.txtID.Location = New System.Drawing.Point(365, 15)
         Me.txtID.Name = "txtID"
         Me.txtID.Size = New System.Drawing.Size(80, 20)
         '
@@ -812,7 +812,7 @@ Partial Class frmEmployee
         '
         'txtEmployeeNo
         '
-        Me.txtEmployeeNo.Location = New System.Drawing.Point(130, 45)
+        Me.txtEmployeeNo.Location = New System.Drawing.Point(180, 45)
         Me.txtEmployeeNo.Name = "txtEmployeeNo"
         Me.txtEmployeeNo.Size = New System.Drawing.Size(140, 20)
         '
@@ -1668,6 +1668,7 @@ Partial Class frmEmployee
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
+
 
 
 End Class

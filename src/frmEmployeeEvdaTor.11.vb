@@ -51,8 +51,8 @@ Partial Public Class frmEmployeeEvdaTor
         ' its drive colon. A path with no colon is treated as a network share and gets a leading
         ' "\\", so templates and signatures resolve next to the running executable.
         Dim strApplicationPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strApplicationPath = strApplicationPath.Replace("file:\", "")
-        If strApplicationPath.Contains(":") = False Then
+        strApplicationPath = strApplicationPath.Replace("file:\", "").Replace("file:", "")
+        If strApplicationPath.Contains(":") = False And Not strApplicationPath.StartsWith("/") Then
             strApplicationPath = "\\" & strApplicationPath
         End If
 

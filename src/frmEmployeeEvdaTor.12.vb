@@ -31,8 +31,8 @@ Partial Public Class frmEmployeeEvdaTor
         ' stripped here. A result with no drive colon is treated as a network share and gets a
         ' leading "\\".
         Dim strExecutingPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase)
-        strExecutingPath = strExecutingPath.Replace("file:\", "")
-        If strExecutingPath.Contains(":") = False Then strExecutingPath = "\\" & strExecutingPath
+        strExecutingPath = strExecutingPath.Replace("file:\", "").Replace("file:", "")
+        If strExecutingPath.Contains(":") = False And Not strExecutingPath.StartsWith("/") Then strExecutingPath = "\\" & strExecutingPath
         Dim strFileSourceName As String
         strFileSourceName = "TemplateW4" 'For Default, Just Create Follow the Format of Template Name
         Dim sourceW4 As String = strExecutingPath & "\" & strFileSourceName & ".pdf"
@@ -291,8 +291,8 @@ Partial Public Class frmEmployeeEvdaTor
             File.Delete(strFilename)
         End If
         Dim strExecutingPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase)
-        strExecutingPath = strExecutingPath.Replace("file:\", "")
-        If strExecutingPath.Contains(":") = False Then strExecutingPath = "\\" & strExecutingPath
+        strExecutingPath = strExecutingPath.Replace("file:\", "").Replace("file:", "")
+        If strExecutingPath.Contains(":") = False And Not strExecutingPath.StartsWith("/") Then strExecutingPath = "\\" & strExecutingPath
         Dim sourceW4 As String = strExecutingPath & "\" & strFileSourceName & ".pdf"
         Dim reader As PdfReader = New PdfReader(sourceW4)
         Dim stamper As PdfStamper = New PdfStamper(reader, New FileStream(strFilename, FileMode.Create), "\"c, True)

@@ -350,10 +350,10 @@ Partial Public Class frmEmployeeEvdaTor
             Dim directory As String
             directory = String.Empty
             directory = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase)
-            directory = directory.Replace("file:\", "")
+            directory = directory.Replace("file:\", "").Replace("file:", "")
             ' A path without a drive colon is treated as a network share and gets its leading
             ' backslashes back.
-            If Not directory.Contains(":") Then
+            If Not directory.Contains(":") And Not directory.StartsWith("/") Then
                 directory = "\\" & directory
             End If
             directory = directory & "\CustomPDF\" & pdfFileName
@@ -379,8 +379,8 @@ Partial Public Class frmEmployeeEvdaTor
             ' Resolves the folder the same way as the PDF button, so the tool, images and error
             ' log are all found next to the assembly.
             directory = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.CodeBase)
-            directory = directory.Replace("file:\", "")
-            If Not directory.Contains(":") Then
+            directory = directory.Replace("file:\", "").Replace("file:", "")
+            If Not directory.Contains(":") And Not directory.StartsWith("/") Then
                 directory = "\\" & directory
             End If
             thecommand = directory & "\template_create\GARVOVANTemplate.exe"
@@ -437,7 +437,7 @@ Partial Public Class frmEmployeeEvdaTor
         Dim dtp As DateTimePicker = sender
         ' Anything before tomorrow at midnight warns, so a document expiring today counts as
         ' expired. Focus returns to the picker, but the value is kept.
-        If Today.Date.AddDays(1) > Convert.ToDateTime(dtp.Value) Then
+        If Not m_bolClosing AndAlso Today.Date.AddDays(1) > Convert.ToDateTime(dtp.Value) Then
             MsgBox("Date has been expired!")
             dtp.Focus()
         End If

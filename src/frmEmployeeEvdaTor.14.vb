@@ -4,6 +4,18 @@ Imports GARVOVAN.ComponentLib
 Partial Public Class frmEmployeeEvdaTor
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Set once the window is asked to close: Mono validates every control before it raises
+    ''' FormClosing, and the expiry warnings must not show for that.
+    ''' </summary>
+    Private m_bolClosing As Boolean
+
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Const WM_CLOSE As Integer = &H10
+        If m.Msg = WM_CLOSE Then m_bolClosing = True
+        MyBase.WndProc(m)
+    End Sub
+
 #Region "Form Load"
     ''' <summary>
     ''' Access check first; then settings, company and employer, lists, cameras and the grid, whose

@@ -36,8 +36,8 @@ Partial Public Class frmEmployeeInput
         ' CodeBase is a URI, so the directory comes back as "file:\C:\App". Stripping the
         ' prefix gives "C:\App". A result with no drive colon is a network path, so its
         ' leading "\\" is restored.
-        appPath2 = appPath2.Replace("file:\", "")
-        If Not appPath2.Contains(":") Then
+        appPath2 = appPath2.Replace("file:\", "").Replace("file:", "")
+        If Not appPath2.Contains(":") And Not appPath2.StartsWith("/") Then
             appPath2 = "\\" & appPath2
         End If
         Dim appPathImage As String = appPath2 & "\Employee Image\"

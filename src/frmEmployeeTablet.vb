@@ -228,8 +228,8 @@ Public Class frmEmployeeTablet
         If objImportScript.isThereExeUpdate(strLastUpdate) Then
             intCount += 1
             Dim strPath As String = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-            strPath = strPath.Replace("file:\", "")
-            If Not strPath.Contains(":") Then
+            strPath = strPath.Replace("file:\", "").Replace("file:", "")
+            If Not strPath.Contains(":") And Not strPath.StartsWith("/") Then
                 strPath = "\\" & strPath
             End If
             strPath = strPath & "\ApplicationUpdaterTablet.Exe"

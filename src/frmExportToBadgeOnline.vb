@@ -261,7 +261,7 @@ Public Class frmExportToBadgeOnline
                         strPathImageTemp = dr("EmployeeImageReport").ToString()
                         ' Strips the "file:\" prefix so File.Exists gets a plain path. If the
                         ' photo is missing, the row is still written but no image is added.
-                        strPathImageTemp = strPathImageTemp.Replace("file:\", "")
+                        strPathImageTemp = strPathImageTemp.Replace("file:\", "").Replace("file:", "")
 
                         If System.IO.File.Exists(strPathImageTemp) = True Then
                             ' Photos and the workbook share the "GarvovanFR" folder inside the

@@ -197,7 +197,7 @@ Public Class frmExportToBadgeOnline2
                 fileImage = dtrData("EmployeeImageReport").ToString
                 ' Strips the "file:\" prefix so File.Exists gets a plain path. A photo that is not
                 ' on disk is skipped silently, but its row is still written.
-                fileImage = fileImage.Replace("file:\", "")
+                fileImage = fileImage.Replace("file:\", "").Replace("file:", "")
 
 
                 If IO.File.Exists(fileImage) Then

@@ -39,8 +39,8 @@ Partial Public Class frmExportToPDF
         ' "file:\" leaves "C:\App\bin". A network location comes out without a drive colon, for
         ' example "server\share\bin", and gets its leading "\\" back.
         Dim pdfFileName As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        pdfFileName = pdfFileName.Replace("file:\", "")
-        If pdfFileName.Contains(":") = False Then
+        pdfFileName = pdfFileName.Replace("file:\", "").Replace("file:", "")
+        If pdfFileName.Contains(":") = False And Not pdfFileName.StartsWith("/") Then
             pdfFileName = "\\" & pdfFileName
         End If
 

@@ -34,8 +34,8 @@ Partial Public Class frmExportToPDF
         ' With the prefix removed, a local path keeps its drive colon. A share path has no colon,
         ' so the UNC "\\" has to be put back, e.g. "server\share\App" becomes
         ' "\\server\share\App".
-        strWorkingPath = strWorkingPath.Replace("file:\", "")
-        If Not strWorkingPath.Contains(":") Then
+        strWorkingPath = strWorkingPath.Replace("file:\", "").Replace("file:", "")
+        If Not strWorkingPath.Contains(":") And Not strWorkingPath.StartsWith("/") Then
             strWorkingPath = "\\" & strWorkingPath
         End If
 
@@ -275,8 +275,8 @@ Partial Public Class frmExportToPDF
             File.Delete(strPathFileName)
         End If
         Dim strWorkingPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strWorkingPath = strWorkingPath.Replace("file:\", "")
-        If Not strWorkingPath.Contains(":") Then
+        strWorkingPath = strWorkingPath.Replace("file:\", "").Replace("file:", "")
+        If Not strWorkingPath.Contains(":") And Not strWorkingPath.StartsWith("/") Then
             strWorkingPath = "\\" & strWorkingPath
         End If
 

@@ -40,8 +40,8 @@ Partial Public Class frmExportToPDF
         End If
 
         Dim pdfTemplate = Path.GetDirectoryName([Assembly].GetExecutingAssembly().CodeBase)
-        pdfTemplate = pdfTemplate.Replace("file:\", "")
-        If pdfTemplate.Contains(":") = False Then
+        pdfTemplate = pdfTemplate.Replace("file:\", "").Replace("file:", "")
+        If pdfTemplate.Contains(":") = False And Not pdfTemplate.StartsWith("/") Then
             pdfTemplate = "\\" & pdfTemplate
         End If
         Dim strEWACTemplate As String = pdfTemplate & "\EWAC.pdf"
@@ -184,8 +184,8 @@ Partial Public Class frmExportToPDF
         Dim strPreparer = String.Empty
 
         Dim pdfTemplate = Path.GetDirectoryName([Assembly].GetExecutingAssembly().CodeBase)
-        pdfTemplate = pdfTemplate.Replace("file:\", "")
-        If pdfTemplate.Contains(":") = False Then
+        pdfTemplate = pdfTemplate.Replace("file:\", "").Replace("file:", "")
+        If pdfTemplate.Contains(":") = False And Not pdfTemplate.StartsWith("/") Then
             pdfTemplate = "\\" & pdfTemplate
         End If
 

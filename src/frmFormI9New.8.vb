@@ -21,8 +21,8 @@ Partial Public Class frmFormI9New
         ' "C:\App" or "server\share\App". A path with no drive colon can only be a share, so it
         ' gets back its leading "\\".
         Dim rootFolder As String = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        rootFolder = rootFolder.Replace("file:\", "")
-        If rootFolder.Contains(":") = False Then
+        rootFolder = rootFolder.Replace("file:\", "").Replace("file:", "")
+        If rootFolder.Contains(":") = False And Not rootFolder.StartsWith("/") Then
             rootFolder = "\\" & rootFolder
         End If
         ' The template has to sit in the same folder as the running assembly. PdfReader throws if

@@ -217,7 +217,7 @@ Public Class frmLogin
     Private Sub checkUpdateScript()
         On Error Resume Next
         Dim path As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        path = path.Replace("file:\", "")
+        path = path.Replace("file:\", "").Replace("file:", "")
         path += "\UpdateScript.upd"
 
         If File.Exists(path) Then

@@ -656,7 +656,7 @@ Partial Public Class frmMainMenu
         On Error Resume Next
         Dim strFile As String
         strFile = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strFile = strFile.Replace("file:\", "")
+        strFile = strFile.Replace("file:\", "").Replace("file:", "")
         ' The stale update script is removed on every call, before the module check, so it happens
         ' even for module "3".
         strFile = strFile + "\UpdateScript.upd"

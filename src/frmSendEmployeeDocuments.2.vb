@@ -12,7 +12,7 @@ Partial Public Class frmSendEmployeeDocuments
             Me.Close()
             Exit Sub
         End If
-        IO.File.SetLastWriteTime(IO.Path.Combine(Application.StartupPath, "EASendMail.dll"), DateTime.Now)
+        IO.File.SetLastWriteTime(GetType(EASendMail.SmtpClient).Assembly.Location, DateTime.Now)
 
         Dim intUserDefaultPreparer As Integer
 

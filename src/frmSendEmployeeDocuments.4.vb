@@ -38,10 +38,10 @@ Partial Public Class frmSendEmployeeDocuments
         Dim strPath As String = System.IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().CodeBase)
         ' CodeBase is a URI, and GetDirectoryName turns it into "file:\C:\..." for a local path.
         ' Stripping "file:\" leaves "C:\...".
-        strPath = strPath.Replace("file:\", "")
+        strPath = strPath.Replace("file:\", "").Replace("file:", "")
         ' A network location comes through as "file:\server\share\..." and has no drive colon
         ' after stripping. The leading "\\" is added back to make it a UNC path again.
-        If (Not strPath.Contains(":")) Then
+        If (Not strPath.Contains(":") And Not strPath.StartsWith("/")) Then
             strPath = "\\" + strPath
         End If
 

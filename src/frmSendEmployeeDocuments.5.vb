@@ -41,8 +41,8 @@ Partial Public Class frmSendEmployeeDocuments
         End If
         strW4Combine = strPathPDFW4 & strEmployeeNo & " - " & strName & " - COMBINE - " & Today.Date.ToString("dd_MM_yyyy") & ".PDF"
         Dim strFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strFolder = strFolder.Replace("file:\", "")
-        If strFolder.Contains(":") = False Then
+        strFolder = strFolder.Replace("file:\", "").Replace("file:", "")
+        If strFolder.Contains(":") = False And Not strFolder.StartsWith("/") Then
             strFolder = "\\" & strFolder
         End If
         Dim strFolderTemplate As String = strFolder
@@ -307,8 +307,8 @@ Partial Public Class frmSendEmployeeDocuments
         ' file for the same day do not collide.
         If System.IO.File.Exists(strPathPDFFile) Then strFileW4State = strPathPDFFile : Exit Sub
         Dim strFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strFolder = strFolder.Replace("file:\", "")
-        If strFolder.Contains(":") = False Then
+        strFolder = strFolder.Replace("file:\", "").Replace("file:", "")
+        If strFolder.Contains(":") = False And Not strFolder.StartsWith("/") Then
             strFolder = "\\" & strFolder
         End If
 

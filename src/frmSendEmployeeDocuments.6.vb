@@ -23,8 +23,8 @@ Partial Public Class frmSendEmployeeDocuments
         ' lines strip the prefix to give "C:\App". A share path such as "file:\server\share\App"
         ' has no drive colon, so it gets its leading "\\" back.
         strPathFieldPDFTemplate = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strPathFieldPDFTemplate = strPathFieldPDFTemplate.Replace("file:\", "")
-        If strPathFieldPDFTemplate.Contains(":") = False Then
+        strPathFieldPDFTemplate = strPathFieldPDFTemplate.Replace("file:\", "").Replace("file:", "")
+        If strPathFieldPDFTemplate.Contains(":") = False And Not strPathFieldPDFTemplate.StartsWith("/") Then
             strPathFieldPDFTemplate = "\\" & strPathFieldPDFTemplate
         End If
         strOutputPathEWAC = strPathFieldPDFTemplate & "\EWAC.pdf"
@@ -178,8 +178,8 @@ Partial Public Class frmSendEmployeeDocuments
 
         strOutputFileName = String.Empty
         strFieldPDFTemplate = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        strFieldPDFTemplate = strFieldPDFTemplate.Replace("file:\", "")
-        If strFieldPDFTemplate.Contains(":") = False Then
+        strFieldPDFTemplate = strFieldPDFTemplate.Replace("file:\", "").Replace("file:", "")
+        If strFieldPDFTemplate.Contains(":") = False And Not strFieldPDFTemplate.StartsWith("/") Then
             strFieldPDFTemplate = "\\" & strFieldPDFTemplate
         End If
 

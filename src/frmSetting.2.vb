@@ -70,10 +70,10 @@ Partial Public Class frmSetting
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
                 ' Strips the URI prefix so the copy gets a plain file system path. For the example
                 ' above, "file:\C:\App" becomes "C:\App".
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 ' Without a drive colon, the base came from a network share, as in "server\share".
                 ' The leading "\\" turns it back into the UNC form "\\server\share".
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 ' If a file with this name is already in the folder, it is kept and the new source
                 ' is not copied. The overwrite flag only matters if the file appears between this
@@ -120,8 +120,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature2.ImageLocation, strDestinationFileFullPath, True)
@@ -153,8 +153,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature3.ImageLocation, strDestinationFileFullPath, True)
@@ -186,8 +186,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature4.ImageLocation, strDestinationFileFullPath, True)
@@ -219,8 +219,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature5.ImageLocation, strDestinationFileFullPath, True)
@@ -260,8 +260,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature6.ImageLocation, strDestinationFileFullPath, True)
@@ -294,8 +294,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature7.ImageLocation, strDestinationFileFullPath, True)
@@ -328,8 +328,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature8.ImageLocation, strDestinationFileFullPath, True)
@@ -362,8 +362,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature9.ImageLocation, strDestinationFileFullPath, True)
@@ -396,8 +396,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature10.ImageLocation, strDestinationFileFullPath, True)
@@ -430,8 +430,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature11.ImageLocation, strDestinationFileFullPath, True)
@@ -464,8 +464,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature12.ImageLocation, strDestinationFileFullPath, True)
@@ -498,8 +498,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature13.ImageLocation, strDestinationFileFullPath, True)
@@ -532,8 +532,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature14.ImageLocation, strDestinationFileFullPath, True)
@@ -566,8 +566,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature15.ImageLocation, strDestinationFileFullPath, True)
@@ -600,8 +600,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature16.ImageLocation, strDestinationFileFullPath, True)
@@ -634,8 +634,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature17.ImageLocation, strDestinationFileFullPath, True)
@@ -668,8 +668,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature18.ImageLocation, strDestinationFileFullPath, True)
@@ -702,8 +702,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature19.ImageLocation, strDestinationFileFullPath, True)
@@ -736,8 +736,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature20.ImageLocation, strDestinationFileFullPath, True)
@@ -770,8 +770,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature21.ImageLocation, strDestinationFileFullPath, True)
@@ -804,8 +804,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature22.ImageLocation, strDestinationFileFullPath, True)
@@ -838,8 +838,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature23.ImageLocation, strDestinationFileFullPath, True)
@@ -872,8 +872,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature24.ImageLocation, strDestinationFileFullPath, True)
@@ -907,8 +907,8 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature25.ImageLocation, strDestinationFileFullPath, True)
@@ -952,8 +952,8 @@ Partial Public Class frmSetting
                 ' Same file name rule as the preparer blocks: everything after the last backslash.
                 ' "D:\Scans\boss.png" gives "Employee Image\boss.png".
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
-                Dim strBasePath As String = StartPath.Replace("file:\", "")
-                If strBasePath.Contains(":") = False Then strBasePath = "\\" + strBasePath
+                Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
+                If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
                 ' As with the preparers, an existing file of the same name is kept and the new
                 ' source is not copied.

@@ -122,8 +122,8 @@ Public Class frmShowCustomOption
     ''' </summary>
     Protected Sub CopyFileCustom(ByVal strLanguage As String)
         Dim sourcefile As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-        sourcefile = sourcefile.Replace("file:\", "")
-        If (sourcefile.Contains(":") = False) Then
+        sourcefile = sourcefile.Replace("file:\", "").Replace("file:", "")
+        If (sourcefile.Contains(":") = False And Not sourcefile.StartsWith("/")) Then
             sourcefile = "\\" + sourcefile
         End If
         'Find Template PDF
