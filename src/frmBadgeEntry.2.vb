@@ -237,10 +237,10 @@ Partial Public Class frmBadgeEntry
             Dim currentPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
 
             Dim filePath As String = imgEmployee.ImageLocation.Trim()
-            ' This cuts off everything up to the last backslash. For "C:\pics\a.jpg", index is 7
-            ' and length is 13, so Substring(8, 5) gives "a.jpg". With no backslash, index is -1
+            ' This cuts off everything up to the last backslash or slash. For "C:\pics\a.jpg", index is 7
+            ' and length is 13, so Substring(8, 5) gives "a.jpg". With neither, index is -1
             ' and the whole string is kept.
-            Dim index As Integer = filePath.LastIndexOf("\")
+            Dim index As Integer = filePath.LastIndexOfAny({"\"c, "/"c})
             Dim length As Integer = filePath.Length
             Dim itemFilename As String = filePath.Substring(index + 1, length - index - 1)
 

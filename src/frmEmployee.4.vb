@@ -32,10 +32,10 @@ Partial Public Class frmEmployee
             ' path keeps that prefix, and only the copy path below strips it.
             Dim strReportPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
             Dim strFilePath As String = imgEmployee.ImageLocation.Trim
-            Dim intLastIndex As Integer = strFilePath.LastIndexOf("\")
+            Dim intLastIndex As Integer = strFilePath.LastIndexOfAny({"\"c, "/"c})
             Dim intLengthPath As Integer = strFilePath.Length
-            ' Keeps only the text after the last backslash, e.g. "C:\Pics\ann.jpg" gives
-            ' "ann.jpg". With no backslash the index is -1, so the whole string is kept.
+            ' Keeps only the text after the last backslash or slash, e.g. "C:\Pics\ann.jpg" gives
+            ' "ann.jpg". With neither the index is -1, so the whole string is kept.
             Dim strImgFileName As String = strFilePath.Substring(intLastIndex + 1, intLengthPath - intLastIndex - 1)
             ' Removes an "Employee Image/" prefix, so a location already inside that folder and
             ' written with a forward slash still yields just the file name.
@@ -120,7 +120,7 @@ Partial Public Class frmEmployee
         If imgSignature.ImageLocation <> "" Then
             Dim strReportPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
             Dim strFilePath As String = imgSignature.ImageLocation.Trim
-            Dim intLastIndex As Integer = strFilePath.LastIndexOf("\")
+            Dim intLastIndex As Integer = strFilePath.LastIndexOfAny({"\"c, "/"c})
             Dim intLengthPath As Integer = strFilePath.Length
             Dim strImgFileName As String = strFilePath.Substring(intLastIndex + 1, intLengthPath - intLastIndex - 1)
             strImgFileName = strImgFileName.Replace("Employee Image/", "")

@@ -259,6 +259,25 @@ Partial Public Class frmEmployee
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Unlocks the employee information with the access password (CompanyInformation.PasswordAccess),
+    ''' as the login panel of frmFormI9New does.
+    ''' </summary>
+    Private Sub btnAccessLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAccessLogin.Click
+        Dim bolValid As Boolean = objEmployee.CheckPassword(txtPassword.Text)
+        lblMessage.Visible = Not bolValid
+        panelInformationDetailData.Visible = bolValid
+        panelInformationDetailLogin.Visible = Not bolValid
+        If bolValid Then frmMainMenu.SetBolInputPassword(True)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the Form I-9 of the employee shown (frmFormI9New.ActivateFormFromEmpID).
+    ''' </summary>
+    Private Sub btnGoToFormI9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGoToFormI9.Click
+        frmFormI9New.ActivateFormFromEmpID(txtID.Text)
+    End Sub
+
     Private Sub txtBadgeNo_Validated(sender As Object, e As EventArgs) Handles txtBadgeNo.Validated
         ' Example: "42" becomes "000042". Values of six or more characters are left unchanged.
         txtBadgeNo.Text = txtBadgeNo.Text.PadLeft(6, "0"c)

@@ -1232,7 +1232,8 @@ Partial Class frmEmployee
         Me.lblMessage.Location = New System.Drawing.Point(15, 68)
         Me.lblMessage.Name = "lblMessage"
         Me.lblMessage.Size = New System.Drawing.Size(260, 20)
-        Me.lblMessage.Text = ""
+        Me.lblMessage.Text = "Wrong password!"
+        Me.lblMessage.Visible = False
         '
         'Label12
         '

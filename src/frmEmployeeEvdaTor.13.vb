@@ -459,7 +459,7 @@ Partial Public Class frmEmployeeEvdaTor
             Dim myfilename As String
             datenow = Now
             myfilename = datenow.ToString("yyyyMMddhhmmss")
-            frm.UseFileName = "Employee Image\" + String.Format("EmpSig_{0}.JPG", myfilename)
+            frm.UseFileName = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", myfilename))
         Else
             frm.UseFileName = imgSignature.ImageLocation.Trim
         End If

@@ -168,6 +168,16 @@ Partial Public Class frmEmployeeEvdaTor
         EnableConnectionControls(True, "BC")
     End Sub
 
+    ''' <summary>
+    ''' The badge number shows on the badge and the information tabs; each copy writes to the
+    ''' other, as the name fields do, so what is typed on either tab is saved.
+    ''' </summary>
+    Private Sub txtBadgeNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBadgeNo.TextChanged, txtEIBadgeNo.TextChanged
+        Dim objTextBox As TextBox = DirectCast(sender, TextBox)
+        txtBadgeNo.Text = objTextBox.Text
+        txtEIBadgeNo.Text = objTextBox.Text
+    End Sub
+
     Private Sub btnAccessLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAccessLogin.Click
         Dim bolValid As Boolean = objEmployee.CheckPassword(txtPassword.Text)
         lblMessage.Visible = Not bolValid

@@ -324,6 +324,8 @@ Partial Public Class frmEmployeeEvdaTor
 
     Private Sub txtSSN_Validation(sender As Object, e As EventArgs) Handles txtSocialSecurityNo.Validating, txtS1SocialSecurityNo.Validating, txtSocialSecurityNoW4.Validating
         Dim objMaskedTextBox As MaskedTextBox = DirectCast(sender, MaskedTextBox)
+        ' Mono validates every control when the window closes; no check then.
+        If m_bolClosing Then Exit Sub
 
         If objMaskedTextBox.Text.Trim.Replace("-", "") = String.Empty And objMaskedTextBox.Text.Trim = "   -  -" Then
         Else

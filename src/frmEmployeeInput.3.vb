@@ -389,6 +389,44 @@ Partial Public Class frmEmployeeInput
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes the boxes as a new tablet row ("Insert") or over the row being edited, then goes
+    ''' back to the tablet list. A social security number that another row already has is refused
+    ''' unless the setup allows duplicates.
+    ''' </summary>
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Try
+            Dim bolInsert As Boolean = strStatus.Trim() = "Insert"
+            Dim strOldSS As String = String.Empty
+            If bolInsert Then
+                objEmployeeData = New MsEmployeesTablet.EmployeesTabletData
+            Else
+                strOldSS = objEmployeeData.SS.Trim
+            End If
+            uiToData()
+            If objSetupData.strAllowDuplicateSSNo <> "1" AndAlso objEmployeeData.SS <> String.Empty AndAlso _
+               objEmployeeData.SS <> strOldSS AndAlso objEmployee.isDatExist(objEmployeeData.SS, "SSNo") Then
+                MsgBox("Social Security No already exist", vbOKOnly, "Warning")
+                Exit Sub
+            End If
+
+            If bolInsert Then
+                objEmployee.Insert(objEmployeeData)
+                InsertToAuditTrail("Insert", "New Hire", "", "", "", "", "", "")
+            Else
+                objEmployee.Update(objEmployeeData)
+                InsertToAuditTrail("Update", "New Hire", "", "", "", "", "", "")
+            End If
+            bolIsEdit = False
+            WinFunction.StartKeyboard(1)
+            frmEmployeeTablet.RefreshData()
+            SetAlertControl(frmEmployeeTablet, frmEmployeeTablet.alert, frmEmployeeTablet.Text, "Data has been saved successfully")
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly, "Error")
+        End Try
+    End Sub
+
 #End Region
 
 

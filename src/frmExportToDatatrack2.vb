@@ -213,7 +213,7 @@ Public Class frmExportToDatatrack2
 
                     strTandem = String.Empty
                     Dim objPositionData As PositionData
-                    objPositionData = objPosition.getDatByName(dtr("Position"))
+                    objPositionData = objPosition.getDatByID(dtr("Position").ToString)
                     If Not objPositionData Is Nothing Then
                         strTandem = objPositionData.Tandem
                     End If

@@ -133,7 +133,9 @@ Public Class frmImportScript
             ctr = strPathFileName.Length
             If strPathFileName.Substring(ctr - 4, 4) <> "." & str.Trim.ToUpper Then strPathFileName = strPathFileName & "." & str.Trim
 
-            p_Import(strPathFileName)
+            ' Windows ignores the case and the trailing dot of the name built above; other systems
+            ' don't, so the file is read by the name as chosen.
+            p_Import(fd.FileName.Trim)
 
             ' This is reached only when the import returns without an exception, so a failed
             ' import shows the error and writes no audit entry.

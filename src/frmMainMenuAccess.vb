@@ -202,6 +202,7 @@ Public Class frmMainMenuAccess
                 objDataMainMenuAccessData1.bolTrainer = drTemp("bolTrainer")
                 objDataMainMenuAccessData1.bolPosition = drTemp("bolPosition")
                 objDataMainMenuAccessData1.bolAuditTrail = drTemp("bolAuditTrail")
+                objDataMainMenuAccessData1.bolCompanyName = drTemp("bolCompanyName")
                 objMainMenuAccess.Insert(objDataMainMenuAccessData1)
             Next
             ' The "Update" audit entry is written only after every row has been inserted.

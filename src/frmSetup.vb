@@ -96,6 +96,8 @@ Public Class frmSetup
             .strHideH2A = IIf(chkHideH2A.Checked, "1", "0")
             .strAllowDuplicateSSNo = IIf(chkAllowDuplicateSSNo.Checked, "1", "0")
         End With
+        ' The changes are logged against the stored values, so before they are written.
+        AuditTrailUpdate(objSetupData)
         objSetup.Update(objSetupData)
 
         ' The stored override list is cleared and rebuilt from the grid, so the grid becomes the
@@ -112,7 +114,6 @@ Public Class frmSetup
 
         Next
         SetAlertControl(Me, alertControl, Me.Text, "Data has been saved successfully")
-        AuditTrailUpdate(objSetupData)
     End Sub
 
     ''' <summary>

@@ -96,8 +96,9 @@ Public Class frmShowCameraEmployee
 
     Private Sub btnTakePicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTakePicture.Click
 
-        ' The path is relative, so it resolves against the process working directory.
-        Dim sSourceImagePath As String = "Employee Image\" + String.Format("Emp_{0}.JPG", frmEmployeeEvdaTor.txtEmployeeNo.Text.Trim())
+        ' The path is relative, so it resolves against the process working directory (Path.Combine
+        ' puts the separator of the platform, which the picture save needs under Mono).
+        Dim sSourceImagePath As String = IO.Path.Combine("Employee Image", String.Format("Emp_{0}.JPG", frmEmployeeEvdaTor.txtEmployeeNo.Text.Trim()))
         Dim objFileInfo As New IO.FileInfo(sSourceImagePath)
 
         ' The old file for this employee number is deleted first so the JPEG below replaces it.

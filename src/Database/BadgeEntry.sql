@@ -1114,13 +1114,14 @@ GO
 -- ---------------------------------------------------------------------------------------------
 
 -- ReportID 2 = badge layout xrBadgeTemplate2. PasswordAccess (unlocks employee data) = admin.
+-- Export/import folders relative to the current directory ("./" so Mono resolves them).
 INSERT INTO CompanyInformation (CompanyName, ExportToDatatrackPath, ExportToPDF, ExportToBadgeOnline, ExportToDatatech, ExportToFamousPath, ExportToExcel, ImportEmployeePath, CompanyLogo, CompanyLogoImage, UseCompanyNameInReport, strYear, strTopLeftColumnType, strCrew, strPhoneNo, strDescription, strJob, ReportID, PasswordAccess, LogImportCount)
-VALUES ('Company', '', '', '', '', '', '', '', '', '', '1', '', '1', '', '', '', '', '2', 'admin', 0)
+VALUES ('Company', './Export/Datatrack', './Export/PDF', './Export/BadgeOnline', './Export/Datatech', './Export/Famous', './Export/Excel', './Import', '', '', '1', '', '1', '', '', '', '', '2', 'admin', 0)
 GO
 
 -- No session timeout (bolUseSession 0; intSessionLimit 30 minutes when it is turned on).
 INSERT INTO SettingParameter (bolUseSession, bitParam1, bitParam2, bitParam3, bolBadgeTabLast, bolShowDataFromAllCompany, bolDefaultTranslator, bolNaForSection3, bolHidePrintMultiBadge, bolEmployeeNoOnForms, bolDontAutoCreateMrg, bolCreateMrgOnSave, bolInactiveSSNValidation, bolNotUseNAForSection2, bolInactiveMaritalStatusValidation, bolUseBlankForSection3, bolUseFarm, bolRemoveStateCode, bolSupervisor, bolTempWorker, bolDisableEnglishPacket, bolDisableSpanishPacket, bolNotUseNAForSection1, bolUsePreparerAsDefault, bolBlankOnSection1No3, bolBlankOnSection1No1No2, intSessionLimit, intParam1, intParam2, intParam3, monParam1, monParam2, monParam3, strParam1, strParam2, strParam3, strParam4, strParam5, strDirectoryOnServer, strDirectoryArchieveOnServer, strPrinterBadge, strPrinterDocument, strFTPServer, strFTPLogin, strFTPPassword, strDefaultWebcamResolution)
-VALUES (0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 30, 0, 0, 0, 0, 0, 0, '', '', '', '', '', '', '', '', '', '', '', '', '')
+VALUES (0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 30, 0, 0, 0, 0, 0, 0, '', 'importemp.dat', '', '', '', '', '', '', '', '', '', '', '')
 GO
 
 INSERT INTO SettingPreparerAndEmployer (

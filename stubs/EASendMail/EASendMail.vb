@@ -48,7 +48,8 @@ Namespace EASendMail
             objMessage.Subject = Subject
             Dim objBody As New MimeKit.BodyBuilder With {.TextBody = TextBody}
             For Each strFile As String In m_lstAttachments
-                objBody.Attachments.Add(strFile)
+                ' Named by the part after the last "\" or "/" (the program builds Windows paths).
+                objBody.Attachments.Add(strFile.Substring(strFile.LastIndexOfAny({"\"c, "/"c}) + 1), IO.File.ReadAllBytes(strFile))
             Next
             objMessage.Body = objBody.ToMessageBody()
             Return objMessage

@@ -279,6 +279,9 @@ Public Class EnhancedDataGrid
 
         Me.Focus()
         Me.CurrentCell = New DataGridCell(objHit.Row, objHit.Column)
+        ' Making the cell current starts Mono's edit of it with the old value, which its commit
+        ' would write back: that edit is dropped before the value is toggled.
+        Me.EndEdit(objColumn, objHit.Row, True)
         Dim objItem As Object = objManager.List(objHit.Row)
         Dim objValue As Object = objColumn.PropertyDescriptor.GetValue(objItem)
         Dim bolValue As Boolean = TypeOf objValue Is Boolean AndAlso CBool(objValue)
