@@ -35,6 +35,10 @@ Partial Public Class frmBadgeEntry
             objArrColStyle.Add(.DataGridColumnStyle("dtmCreatedDate", "Created Date", 120))
             objArrColStyle.Add(.DataGridColumnStyle("dtmLastUpdateTime", "Last Update", 120))
             .ApplyColumnStyleSetting(objArrColStyle)
+            ' Quick Search looks in the columns of the list.
+            For intCol As Integer = 0 To objArrColStyle.Count - 1
+                m_strColNameField(intCol) = CType(objArrColStyle(intCol), DataGridColumnStyle).MappingName
+            Next
 
         End With
     End Sub

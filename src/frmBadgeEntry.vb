@@ -270,4 +270,72 @@ Partial Public Class frmBadgeEntry
 
     End Sub
 
+#Region "Search"
+    Private Sub txtFilter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilter.TextChanged, btnFilter.Click
+        Try
+            frmEmployeeEvdaTor.ApplyQuickSearch(dtgHeader, m_strColNameField, txtFilter, lblTotalEmployee)
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+        Try
+            dtgHeader.DataSource = objEmployee.GetDataTableSearch(txtSearchBadgeNo.Text.Trim, txtSearchEmployeeNo.Text.Trim, txtSearchFirstName.Text.Trim,
+                                                                  txtSearchMiddleName.Text.Trim, txtSearchLastName.Text.Trim, dtmStartDate.Value.Date, dtmEndDate.Value.Date, "")
+            lblTotalEmployee.Text = "Total Data : " + dtgHeader.GetRecordCount.ToString
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Empties the search boxes, puts the dates back to the Load values and lists every employee.
+    ''' </summary>
+    Private Sub btnClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        For Each txt As TextBox In New TextBox() {txtSearchBadgeNo, txtSearchEmployeeNo, txtSearchFirstName, txtSearchMiddleName, txtSearchLastName, txtFilter}
+            txt.Text = String.Empty
+        Next
+        dtmStartDate.Text = "01/01/1990"
+        dtmEndDate.Text = Today.Date
+        p_RefreshDataGrid()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the import of the employee data files (import log and employee history).
+    ''' </summary>
+    Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
+        frmImportEmployeeData.Show()
+        frmImportEmployeeData.Focus()
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' The camera stops when its tab is left.
+    ''' </summary>
+    Private Sub tabMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.SelectedIndexChanged
+        If tabMain.SelectedTab IsNot tabDetail Then Disconnect()
+    End Sub
+
+    Private Sub txtBadgeNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBadgeNo.KeyPress, txtEmployeeNo.KeyPress
+        ' Allows only Enter (13), backspace (8) and digits.
+        If Not (Asc(e.KeyChar) = 13 OrElse Asc(e.KeyChar) = 8 OrElse IsNumeric(e.KeyChar)) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub txtFirstName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFirstName.KeyPress, txtMiddleName.KeyPress, txtLastName.KeyPress, txtSecondLastName.KeyPress
+        ' Allows only backspace and the letters a-z, A-Z.
+        Select Case Asc(e.KeyChar)
+            Case 8, Asc("a") To Asc("z"), Asc("A") To Asc("Z")
+            Case Else
+                e.Handled = True
+        End Select
+    End Sub
+
+    Private Sub txtBadgeNo_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles txtBadgeNo.Validated
+        ' "42" becomes "000042"; six or more characters are left as they are.
+        txtBadgeNo.Text = txtBadgeNo.Text.PadLeft(6, "0"c)
+    End Sub
+
 End Class

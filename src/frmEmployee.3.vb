@@ -38,6 +38,10 @@ Partial Public Class frmEmployee
 
         ' Styles take effect only when applied, so this stays after the last Add.
         dtgHeader.ApplyColumnStyleSetting(arrColStyle)
+        ' Quick Search looks in the columns of the list.
+        For intCol As Integer = 0 To arrColStyle.Count - 1
+            m_strColNameField(intCol) = CType(arrColStyle(intCol), DataGridColumnStyle).MappingName
+        Next
     End Sub
 #End Region
 

@@ -286,4 +286,80 @@ Partial Public Class frmEmployee
     Private Sub btnImageClear_Click(sender As Object, e As EventArgs) Handles btnImageClear.Click
         imgEmployee.ImageLocation = String.Empty
     End Sub
+
+#Region " Search "
+    Private Sub txtFilter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilter.TextChanged, btnFilter.Click
+        Try
+            frmEmployeeEvdaTor.ApplyQuickSearch(dtgHeader, m_strColNameField, txtFilter, lblTotalEmployee)
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+        Try
+            dtgHeader.DataSource = objEmployee.GetDataTableSearch(txtSearchBadgeNo.Text.Trim, txtSearchEmployeeNo.Text.Trim, txtSearchFirstName.Text.Trim,
+                                                                  txtSearchMiddleName.Text.Trim, txtSearchLastName.Text.Trim, dtmStartDate.Value.Date, dtmEndDate.Value.Date, "")
+            lblTotalEmployee.Text = "Total Data : " & dtgHeader.GetRecordCount.ToString()
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Empties the search boxes, puts the dates back to the Load values and lists every employee.
+    ''' </summary>
+    Private Sub btnClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        For Each txt As TextBox In New TextBox() {txtSearchBadgeNo, txtSearchEmployeeNo, txtSearchFirstName, txtSearchMiddleName, txtSearchLastName, txtFilter}
+            txt.Text = String.Empty
+        Next
+        dtmStartDate.Text = "01/01/1990"
+        dtmEndDate.Text = Today.Date
+        p_RefreshDataGrid()
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Chooses the signature picture; Save copies it into the Employee Image folder (p_UIToData).
+    ''' </summary>
+    Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+        Try
+            Dim openFileDialog As New OpenFileDialog
+            openFileDialog.Filter = "BMP Files(*.bmp)|*.bmp|GIF Files(*.gif)|*.gif|JPG Files(*.jpg)|*.jpg|PNG Files(*.png)|*.png"
+            openFileDialog.FilterIndex = 3
+            If openFileDialog.ShowDialog(Me) = DialogResult.OK Then imgSignature.ImageLocation = openFileDialog.FileName
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the import of the employee data files (import log and employee history).
+    ''' </summary>
+    Private Sub btnImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImport.Click
+        frmImportEmployeeData.Show()
+        frmImportEmployeeData.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The pick list is read again each time, so employees added since the form opened are in it.
+    ''' </summary>
+    Private Sub ddBtnEmployeeID_BeforeClick(ByVal sender As GARVOVAN.ComponentLib.DropDownTableButton, ByVal e As System.EventArgs) Handles ddBtnEmployeeID.BeforeClick
+        p_FillCombo()
+    End Sub
+
+    ''' <summary>
+    ''' Once the session timer has cleared the access password, the information tab asks for it
+    ''' again.
+    ''' </summary>
+    Private Sub tabMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.SelectedIndexChanged
+        If tabMain.SelectedTab Is tabInformationDetail AndAlso frmMainMenu.GetBolUseSession AndAlso Not frmMainMenu.GetBolInputPassword Then
+            panelInformationDetailData.Visible = False
+            panelInformationDetailLogin.Visible = True
+        End If
+    End Sub
+
+    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPassword.KeyDown
+        If e.KeyCode = Keys.Enter Then btnAccessLogin_Click(sender, e)
+    End Sub
 End Class

@@ -44,6 +44,8 @@ Partial Public Class frmEmployeeEvdaTor
             p_ActiveEditButton()
             p_DGridCustomize()
             p_RefreshDataGrid()
+            dtmStartDate.Text = "01/01/1990"
+            dtmEndDate.Text = Today.Date
             LockDataEmployeeI9()
             LockDataEmployeeW4()
 
@@ -292,6 +294,58 @@ Partial Public Class frmEmployeeEvdaTor
         arrColStyle.Add(dtgHeader.DataGridColumnStyle("strComment", "Comment", 80))
         arrColStyle.Add(dtgHeader.DataGridColumnStyle("strCompanyName", "Company Name", 100))
         dtgHeader.ApplyColumnStyleSetting(arrColStyle)
+        ' Quick Search looks in the columns of the list.
+        For intCol As Integer = 0 To arrColStyle.Count - 1
+            m_strColNameField(intCol) = CType(arrColStyle(intCol), DataGridColumnStyle).MappingName
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Quick Search of the employee lists: keeps the rows where one of the columns holds the typed
+    ''' text, and shows their count.
+    ''' </summary>
+    Friend Shared Sub ApplyQuickSearch(ByVal dtgList As EnhancedDataGrid, ByVal arrColName() As String, ByVal txtText As TextBox, ByVal lblTotal As Label)
+        Dim strFilter As String = String.Empty
+        For Each strColName As String In arrColName
+            If strColName <> String.Empty Then
+                strFilter &= If(strFilter = String.Empty, "", " OR ") & "CONVERT([" & strColName & "], 'System.String') LIKE '%" & txtText.Text.Trim.Replace("'", "''") & "%'"
+            End If
+        Next
+        CType(dtgList.DataSource, DataTable).DefaultView.RowFilter = strFilter
+        lblTotal.Text = "Total Data : " & dtgList.GetRecordCount.ToString()
+        ' Under Mono the list starts editing its current row when its rows change, and takes the
+        ' focus; the typing goes on in Quick Search.
+        txtText.Focus()
+    End Sub
+
+    Private Sub txtFilter_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFilter.TextChanged
+        Try
+            ApplyQuickSearch(dtgHeader, m_strColNameField, txtFilter, lblTotalEmployee)
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+        Try
+            dtgHeader.DataSource = objEmployee.GetDataTableSearch(txtSearchBadgeNo.Text.Trim, txtSearchEmployeeNo.Text.Trim, txtSearchFirstName.Text.Trim,
+                                                                  txtSearchMiddleName.Text.Trim, txtSearchLastName.Text.Trim, dtmStartDate.Value.Date, dtmEndDate.Value.Date, "")
+            lblTotalEmployee.Text = "Total Data : " & dtgHeader.GetRecordCount.ToString()
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Empties the search boxes, puts the dates back to their start values and lists every employee.
+    ''' </summary>
+    Private Sub btnClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.Click
+        For Each txt As TextBox In New TextBox() {txtSearchBadgeNo, txtSearchEmployeeNo, txtSearchFirstName, txtSearchMiddleName, txtSearchLastName, txtFilter}
+            txt.Text = String.Empty
+        Next
+        dtmStartDate.Text = "01/01/1990"
+        dtmEndDate.Text = Today.Date
+        p_RefreshDataGrid()
     End Sub
 
     ''' <summary>

@@ -155,6 +155,31 @@ Public Class EmployeeEntryTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub QuickSearchAndSearchNarrowTheListAndClearBringsItBack()
+        For Each strLetter As String In {"a", "b"}
+            Dim objData As New MsEmployees.EmployeesData With {.BadgeNo = "33020" & strLetter, .EmployeeNo = "33020" & strLetter, .FirstName = "Ana",
+                .LastName = "Findme" & strLetter, .SocialSecurityNo = "123456789", .dtmBOD = New Date(1990, 1, 1), .DateHire = Today,
+                .dtmCreatedDate = If(strLetter = "a", New Date(2001, 2, 3), Today)}
+            m_objEmployee.Insert(objData)
+        Next
+        Dim frm As frmEmployeeEvdaTor = OpenEntry()
+        Dim intAll As Integer = frm.dtgHeader.GetRecordCount
+
+        frm.txtFilter.Text = "findme"
+        Assert.Equal("Total Data : 2", frm.lblTotalEmployee.Text)
+        frm.txtFilter.Text = "Findmeb"
+        Assert.Equal(1, frm.dtgHeader.GetRecordCount)
+        Assert.Equal("Findmeb", frm.txtLastName.Text)
+        ClickButton(frm.btnClear)
+        Assert.Equal({intAll.ToString, ""}, {frm.dtgHeader.GetRecordCount.ToString, frm.txtFilter.Text})
+
+        frm.dtmStartDate.Value = New Date(2001, 2, 3)
+        frm.dtmEndDate.Value = New Date(2001, 2, 3)
+        ClickButton(frm.btnSearch)
+        Assert.Equal({"Findmea"}, CType(frm.dtgHeader.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("LastName").ToString).ToArray)
+    End Sub
+
     ' ---- J37 photo ----
 
     <Fact>

@@ -266,6 +266,47 @@ Public Class FormI9Tests
         Assert.True(File.Exists(Path.Combine(ProgramFolder, "Employee Image", "j35photo.jpg")))
     End Sub
 
+    <Fact>
+    Public Sub EmployeeEntrySearchAndGoNarrowTheListAndClearBringsItBack()
+        AddEmployee("340301", "Searcha")
+        AddEmployee("340302", "Searchb")
+        LogIn("2").mnuBadgeEntry.PerformClick()
+        Dim frm As frmEmployee = Global.BadgeEntry.My.MyProject.Forms.frmEmployee
+        Dim intAll As Integer = frm.dtgHeader.GetRecordCount
+
+        frm.txtSearchLastName.Text = "searchb"
+        Click(frm.btnSearch)
+        Assert.Equal({"1", "340302"}, {frm.dtgHeader.GetRecordCount.ToString, frm.txtBadgeNo.Text})
+        Click(frm.btnClear)
+        Assert.Equal(intAll, frm.dtgHeader.GetRecordCount)
+        frm.txtFilter.Text = "3403"
+        Click(frm.btnFilter)
+        Assert.Equal("Total Data : 2", frm.lblTotalEmployee.Text)
+    End Sub
+
+    <Fact>
+    Public Sub BadgeEntryTakesDigitsForNumbersLettersForNamesAndPadsTheBadge()
+        AddEmployee("350301", "Quick")
+        LogIn("3").mnuBadgeEntry.PerformClick()
+        Dim frm As frmBadgeEntry = Global.BadgeEntry.My.MyProject.Forms.frmBadgeEntry
+        Dim objKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim lstRefused As New List(Of String)
+        For Each objKey As Tuple(Of TextBox, Char) In {Tuple.Create(frm.txtBadgeNo, "7"c), Tuple.Create(frm.txtEmployeeNo, "x"c),
+                                                        Tuple.Create(frm.txtFirstName, "A"c), Tuple.Create(frm.txtSecondLastName, "1"c)}
+            Dim objArgs As New KeyPressEventArgs(objKey.Item2)
+            objKeyPress.Invoke(objKey.Item1, {objArgs})
+            If objArgs.Handled Then lstRefused.Add(objKey.Item1.Name & " " & objKey.Item2)
+        Next
+        Assert.Equal({"txtEmployeeNo x", "txtSecondLastName 1"}, lstRefused)
+
+        frm.txtBadgeNo.Text = "42"
+        GetType(Control).GetMethod("OnValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.txtBadgeNo, {EventArgs.Empty})
+        Assert.Equal("000042", frm.txtBadgeNo.Text)
+
+        frm.txtFilter.Text = "quick"
+        Assert.Equal({"1", "350301"}, {frm.dtgHeader.GetRecordCount.ToString, frm.txtBadgeNo.Text})
+    End Sub
+
     ' ---- J5 access password ----
 
     <Fact>
