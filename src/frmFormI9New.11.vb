@@ -614,6 +614,96 @@ Partial Public Class frmFormI9New
         LoadData(strID)
     End Sub
 
+    ''' <summary>
+    ''' Enter in the employee number box loads that employee, as leaving the box does.
+    ''' </summary>
+    Private Sub txtEmployeeNo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEmployeeNo.KeyPress
+        If e.KeyChar = ChrW(Keys.Enter) Then
+            txtEmployeeNo_Validated(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the employee whose number was typed through ActivateFormFromEmpID, so that Update and
+    ''' Save act on that employee. A number that no employee has blanks the screen and LoadData
+    ''' refuses it ("Data doesn't exist!"); an empty box loads nothing.
+    ''' </summary>
+    Private Sub txtEmployeeNo_Validated(sender As Object, e As EventArgs) Handles txtEmployeeNo.Validated
+        Try
+            If txtEmployeeNo.Text.Trim = String.Empty Then Exit Sub
+            Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo(txtEmployeeNo.Text.Trim)
+            ActivateFormFromEmpID(IIf(intID = 0, String.Empty, intID.ToString))
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the Section 1 preparer fields from the preparer chosen in the list, as LoadData fills
+    ''' them for the first one. The item's strID ("", "2" to "25") names the numbered settings; while
+    ''' the list is being bound the value is not yet a String and nothing is filled.
+    ''' </summary>
+    Private Sub cmbPreparer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbPreparer.SelectedIndexChanged
+        If Not TypeOf cmbPreparer.SelectedValue Is String Then Exit Sub
+        Try
+            Dim strNo As String = cmbPreparer.SelectedValue
+            objSettingData = objSetting.getData
+            txtS1PrintNameFirst.Text = CallByName(objSettingData, "PreparerPrintNameFirst" & strNo, CallType.Get).Trim
+            txtS1PrintNameLast.Text = CallByName(objSettingData, "PreparerPrintName" & strNo, CallType.Get).Trim
+            txtS1PreparerAddressStreetNameNo.Text = CallByName(objSettingData, "PreparerStreetNameAndNo" & strNo, CallType.Get).Trim
+            txtS1PreparerAddressCity.Text = CallByName(objSettingData, "PreparerCity" & strNo, CallType.Get).Trim
+            If CallByName(objSettingData, "PreparerState" & strNo, CallType.Get).Trim = String.Empty Then
+                cmbS1PreparerAddressState.SelectedIndex = 0
+            Else
+                cmbS1PreparerAddressState.SelectedValue = CallByName(objSettingData, "PreparerState" & strNo, CallType.Get).Trim
+            End If
+            txtS1PreparerAddressZipCode.Text = CallByName(objSettingData, "PreparerZipCode" & strNo, CallType.Get).Trim
+            imgPreparerSignature.ImageLocation = CallByName(objSettingData, "PreparerSignature" & strNo, CallType.Get).Trim
+        Catch ex As Exception
+            p_ShowEx(ex)
+        End Try
+    End Sub
+
+    Private Sub dtpS1ResidentAlien_ValueChanged(sender As Object, e As EventArgs) Handles dtpS1ResidentAlien.ValueChanged
+        ' The same fixed month/day/year text as the employee screen, whatever the machine culture.
+        Me.txtS1ResidentAlienDate.Text = dtpS1ResidentAlien.Value.ToString("MM/dd/yyyy")
+    End Sub
+
+    ''' <summary>
+    ''' chkAlien1 and chkAlien2 act as a radio pair, as on the employee screen: changing either one
+    ''' drives the other to the opposite state.
+    ''' </summary>
+    Private Sub chkAlien1_CheckedChanged(sender As Object, e As EventArgs) Handles chkAlien1.CheckedChanged
+        If chkAlien1.Checked = True Then
+            chkAlien2.Checked = False
+            Me.pnlAlien2.Enabled = False
+            Me.txtS1I94AdmissionNumber.Text = String.Empty
+            Me.txtS1ForeignPassportNumber.Text = String.Empty
+            Me.cmbS1CountryOfIssuance.Text = String.Empty
+            Me.txtS1AlienRegistrationNumber.ReadOnly = False
+        Else
+            chkAlien2.Checked = True
+            Me.pnlAlien2.Enabled = True
+            Me.txtS1AlienRegistrationNumber.ReadOnly = True
+        End If
+    End Sub
+
+    Private Sub chkAlien2_CheckedChanged(sender As Object, e As EventArgs) Handles chkAlien2.CheckedChanged
+        If chkAlien2.Checked = True Then
+            chkAlien1.Checked = False
+            Me.pnlAlien2.Enabled = True
+            Me.txtS1AlienRegistrationNumber.Text = String.Empty
+            Me.txtS1AlienRegistrationNumber.ReadOnly = True
+        Else
+            chkAlien1.Checked = True
+            Me.pnlAlien2.Enabled = False
+            Me.txtS1I94AdmissionNumber.Text = String.Empty
+            Me.txtS1ForeignPassportNumber.Text = String.Empty
+            Me.cmbS1CountryOfIssuance.Text = String.Empty
+            Me.txtS1AlienRegistrationNumber.ReadOnly = False
+        End If
+    End Sub
+
 #End Region
 
 End Class

@@ -499,7 +499,6 @@ Partial Class frmFormI9New
         Me.Label68.Text = "Employee # :"
         Me.txtEmployeeNo.Location = New System.Drawing.Point(380, 6)
         Me.txtEmployeeNo.Name = "txtEmployeeNo"
-        Me.txtEmployeeNo.ReadOnly = True
         Me.txtEmployeeNo.Size = New System.Drawing.Size(110, 20)
         Me.Label69.AutoSize = True
         Me.Label69.Location = New System.Drawing.Point(510, 9)

@@ -348,6 +348,54 @@ Public Class FormI9Tests
         Assert.Equal("", New MsFormI9.FormI9().getDatByID(strID).S1AptNo.Trim)
     End Sub
 
+    <Fact>
+    Public Sub FormI9LoadsTheTypedEmployeeNumberAndFillsTheChosenPreparer()
+        Dim strFirst As String = AddEmployee("420300", "Shown")
+        Dim strTyped As String = AddEmployee("420301", "Typed", "4")
+        Dim objSetting As New MsSettingPreparerAndEmployer.SettingPreparerAndEmployer
+        Dim objSettingData As MsSettingPreparerAndEmployer.SettingPreparerAndEmployerData = objSetting.getData()
+        objSettingData.PreparerPrintName2 = "Second"
+        objSettingData.PreparerCity2 = "Salinas"
+        objSetting.Update(objSettingData)
+        LogIn("1")
+        Dim frmI9 As frmFormI9New = Global.BadgeEntry.My.MyProject.Forms.frmFormI9New
+        frmI9.ActivateFormFromEmpID(strFirst)
+        Dim mtdKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+
+        ' Enter in the number box loads that employee; Update + Save then write that employee's I-9 only
+        frmI9.txtEmployeeNo.Text = "E420301"
+        mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+        Assert.Equal(strTyped, frmI9.txtEmployeeID.Text)
+        Assert.Equal("Typed", frmI9.txtS1LastName.Text)
+        Using objWatcher As New MessageBoxWatcher
+            ClickToolbar(frmI9.Toolbar, frmI9.btnUpdate)
+            frmI9.chkAlien2.Checked = True
+            frmI9.chkAlien1.Checked = True
+            Assert.False(frmI9.chkAlien2.Checked)
+            frmI9.dtpS1ResidentAlien.Value = New Date(2030, 6, 1)
+            frmI9.txtS1AptNo.Text = "5C"
+            ClickToolbar(frmI9.Toolbar, frmI9.btnSave)
+            Assert.Empty(objWatcher.Messages)
+        End Using
+        Dim objTyped As MsFormI9.FormI9Data = New MsFormI9.FormI9().getDatByID(strTyped)
+        Assert.Equal("5C", objTyped.S1AptNo.Trim)
+        Assert.Equal("1", objTyped.chkAlienAuthorizedToWork.Trim)
+        Assert.Equal("06/01/2030", objTyped.S1ResidentAlienDate.Trim)
+        Assert.Equal("", New MsFormI9.FormI9().getDatByID(strFirst).S1AptNo.Trim)
+
+        ' a number that no employee has is refused and leaves no employee to update
+        Using objWatcher As New MessageBoxWatcher
+            frmI9.txtEmployeeNo.Text = "E429999"
+            mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+            Assert.Equal({"Data doesn't exist!"}, objWatcher.Messages)
+        End Using
+        Assert.Equal("", frmI9.txtEmployeeID.Text)
+
+        frmI9.cmbPreparer.SelectedValue = "2"
+        Assert.Equal("Second", frmI9.txtS1PrintNameLast.Text)
+        Assert.Equal("Salinas", frmI9.txtS1PreparerAddressCity.Text)
+    End Sub
+
     ' ---- J43 Form W-4 ----
 
     <Fact>
