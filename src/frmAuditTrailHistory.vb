@@ -30,7 +30,7 @@ Public Class frmAuditTrailHistory
         ' Exit Sub keeps any later load steps from running once the form is closing.
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

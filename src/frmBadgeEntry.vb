@@ -32,7 +32,7 @@ Partial Public Class frmBadgeEntry
             ' Exit Sub is needed because Close does not stop this handler; without it the grid,
             ' combos and webcam would still load for a user who was denied.
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

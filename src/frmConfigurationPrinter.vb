@@ -18,7 +18,7 @@ Public Class frmConfigurationPrinter
 
       If CheckAuthorize() = False Then
         GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-        Me.Close()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         ' Return stops the settings objects from being created and the fields from loading once
         ' the form is closing.
         Return

@@ -28,7 +28,7 @@ Public Class frmDownloadEmployeePictures
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

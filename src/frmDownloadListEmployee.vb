@@ -21,7 +21,7 @@ Public Class frmDownloadListEmployee
         ' The check runs during Load, before the form is shown, so a denied user never sees it.
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

@@ -23,7 +23,7 @@ Partial Public Class frmEmployee
         ' rights.
         If Not CheckAuthorize() Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
         Else
             p_ActiveEditButton()
             ' Must run after CheckAuthorize, which loads the objGroupAccessData it reads.

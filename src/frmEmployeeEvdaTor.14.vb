@@ -24,7 +24,7 @@ Partial Public Class frmEmployeeEvdaTor
     Private Sub frmEmployeeEvdaTor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not CheckAuthorize() Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
             Exit Sub
         End If
 

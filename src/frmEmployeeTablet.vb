@@ -49,7 +49,7 @@ Public Class frmEmployeeTablet
 
         If CheckAuthorize() = False Then
             Call Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

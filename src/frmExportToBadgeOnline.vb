@@ -41,7 +41,7 @@ Public Class frmExportToBadgeOnline
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
             ' Closing here stops the grid from loading and skips the view audit entry.
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             p_RefreshDataGrid()
             p_DGridCustomize()

@@ -24,7 +24,7 @@ Public Class frmExportToBadgeOnline2
             Call Notification.ShowMessage("You do not have authorize to access this form!")
             ' A denied user is not audited, because the View entry is written only in the Else
             ' branch.
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             objCompanyInformationData = objCompanyInformation.getData()
             strPathBadgeOnline = objCompanyInformationData.ExportToBadgeOnline.Trim

@@ -59,7 +59,7 @@ Public Class frmExportToDatatech2
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             ' Return is needed because Close does not end this handler. Without it the grid would
             ' still load and a view entry would be written.
             Return

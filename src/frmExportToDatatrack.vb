@@ -27,7 +27,7 @@ Public Class frmExportToDatatrack
         'cek otorisasi
         If Not CheckAuthorize() Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             p_RefreshDataGrid()
             p_DGridCustomize()

@@ -31,7 +31,7 @@ Public Class frmExportToDatatrack2
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

@@ -25,7 +25,7 @@ Public Class frmExportToExcel
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             p_RefreshDataGrid()
             p_DGridCustomize()

@@ -42,7 +42,7 @@ Public Class frmExportToFamousSoftware
         ' is audited.
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             Call p_RefreshDataGrid()
             Call p_DGridCustomize()

@@ -18,7 +18,7 @@ Partial Public Class frmExportToPDF
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         If strID.Trim <> "" Then

@@ -18,7 +18,7 @@ Public Class frmFixedQuestionaireAnswer
         ' Exit Sub after Close keeps the grid from loading for a user without access.
         If Not CheckAuthorize() Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
             Exit Sub
         Else
             p_RefreshDataGrid()

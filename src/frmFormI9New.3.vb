@@ -60,9 +60,10 @@ Partial Public Class frmFormI9New
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
-            ' Close does not end this handler, so without this exit the rest of the load would
-            ' still run on a closing form.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            ' The close runs once Load has returned: Mono raises Load while Show is still creating
+            ' the window, and a form closed there ends Show in error. Without this exit the rest of
+            ' the load would still run.
             Exit Sub
         End If
 

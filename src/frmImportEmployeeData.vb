@@ -29,7 +29,7 @@ Public Class frmImportEmployeeData
     Private Sub frmImportEmployeeData_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If Not frmMasterData.CheckAuthorize(strFormName) Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Try

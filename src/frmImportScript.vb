@@ -20,7 +20,7 @@ Public Class frmImportScript
         If strPass = "" Then
             If CheckAuthorize() = False Then
                 GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-                Me.Close()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Return
             End If
         End If

@@ -219,7 +219,7 @@ Public Class frmMasterData
     Private Sub frmMasterData_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If Not CheckAuthorize(strFormName, m_objGroupAccessData) Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

@@ -13,7 +13,7 @@ Public Class frmReportDaily
     Private Sub frmReportDaily_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         If Not frmMasterData.CheckAuthorize(strFormName) Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         dtmStartDate.Value = Today

@@ -24,7 +24,7 @@ Public Class frmReportEmployeeDataIncomplete
         ' dates.
         If CheckAuthorize() = False Then
             GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Return
         End If
         dtmStartDate.Text = "01/01/1990"

@@ -25,7 +25,7 @@ Public Class frmReportNewHire
         ' is written to the audit trail.
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
 
             ' Both pickers start on today, so the default range covers a single day.

@@ -13,7 +13,7 @@ Public Class frmReportQuestionaire
         ' Exit Sub after Close keeps any later Load code from running on a closing form.
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

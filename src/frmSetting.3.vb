@@ -17,7 +17,7 @@ Partial Public Class frmSetting
             objGroupAccess = New MsGroupAccess.GroupAccess
             If CheckAuthorize() = False Then
                 GARVOVAN.ComponentLib.Notification.ShowMessage("You do not have authorize to access this form!")
-                Me.Close()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
 

@@ -21,7 +21,7 @@ Public Class frmSettingExport
 
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 

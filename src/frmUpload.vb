@@ -29,7 +29,7 @@ Public Class frmUpload
         If CheckAuthorize() = False Then
             Notification.ShowMessage("You do not have authorize to access this form!")
             ' Closing during Load ends the form before the grid is ever filled or styled.
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             p_RefreshDataGrid()
             p_DGridCustomize()

@@ -17,10 +17,10 @@ Public Class FormI9Tests
     Private ReadOnly m_objUser As New MsUser.User
 
     ''' <summary>
-    ''' Logs admin in with the given module (the module is the user's strModuleID).
+    ''' Logs admin (or strUser, password admin) in with the given module (the user's strModuleID).
     ''' </summary>
-    Private Function LogIn(ByVal strModuleID As String) As frmMainMenu
-        Dim objUserData As MsUser.UserData = m_objUser.getDatByID("admin")
+    Private Function LogIn(ByVal strModuleID As String, Optional ByVal strUser As String = "admin") As frmMainMenu
+        Dim objUserData As MsUser.UserData = m_objUser.getDatByID(strUser)
         objUserData.strModuleID = strModuleID
         m_objUser.Update(objUserData)
         Dim frmMain As frmMainMenu = Global.BadgeEntry.My.MyProject.Forms.frmMainMenu
@@ -28,7 +28,7 @@ Public Class FormI9Tests
         If frmMain.btnLogin.Text = "Logout" Then frmMain.btnLogin.PerformClick()
         frmMain.btnLogin.PerformClick()
         Dim frmLogin As frmLogin = Global.BadgeEntry.My.MyProject.Forms.frmLogin
-        frmLogin.txtUsername.Text = "admin"
+        frmLogin.txtUsername.Text = strUser
         frmLogin.txtPassword.Text = "admin"
         Using objWatcher As New MessageBoxWatcher
             frmLogin.btnLogin.PerformClick()
@@ -394,6 +394,21 @@ Public Class FormI9Tests
         frmI9.cmbPreparer.SelectedValue = "2"
         Assert.Equal("Second", frmI9.txtS1PrintNameLast.Text)
         Assert.Equal("Salinas", frmI9.txtS1PreparerAddressCity.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FormI9RefusedToAGroupWithoutTheRightClosesAndTheProgramGoesOn()
+        Dim objUser As New MsUser.User
+        If Not objUser.isUsernameExist("noformi9") Then
+            objUser.Insert(New MsUser.UserData With {.Username = "noformi9", .Password = frmLogin.MD5Hash("ADMIN"), .Profile = "2", .UserGroup = "NoFormI9", .strModuleID = "2"})
+        End If
+        Dim frmMain As frmMainMenu = LogIn("2", "noformi9")
+        Using objWatcher As New MessageBoxWatcher
+            frmMain.mnuFormI9.PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"You do not have authorize to access this form!"}, objWatcher.Messages)
+        End Using
+        Assert.Empty(Application.OpenForms.OfType(Of frmFormI9New))
     End Sub
 
     ' ---- J43 Form W-4 ----
