@@ -250,7 +250,7 @@ Partial Public Class frmEmployeeEvdaTor
             Dim myProcess As Process = New Process
             ' Opens the file with the default PDF handler. Start can return Nothing. Close only
             ' releases the process handle and leaves the viewer open.
-            myProcess = System.Diagnostics.Process.Start(strFilename) 'chrome blocking
+            myProcess = WinFunction.OpenFile(strFilename) 'chrome blocking
             If myProcess IsNot Nothing Then myProcess.Close()
         End If
         ' Logged only after the file has been written.
@@ -500,7 +500,7 @@ Partial Public Class frmEmployeeEvdaTor
         Dim bolIsExisting As Boolean = IO.File.Exists(strFilename)
         If bolIsExisting = True Then
             Dim myProcess As Process = New Process
-            myProcess = System.Diagnostics.Process.Start(strFilename) 'chrome blocking
+            myProcess = WinFunction.OpenFile(strFilename) 'chrome blocking
             If myProcess IsNot Nothing Then myProcess.Close()
         End If
         InsertToAuditTrail("Export", "PDF W4 State", "Export to PDF", "", "", "", datEmployee.EmployeeNo, strName)

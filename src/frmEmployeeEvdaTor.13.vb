@@ -360,7 +360,7 @@ Partial Public Class frmEmployeeEvdaTor
             ' A stored name whose file is gone falls back to the option form, the same as having
             ' no stored name.
             If (System.IO.File.Exists(directory)) Then
-                Process.Start(directory)
+                WinFunction.OpenFile(directory)
             Else
                 AllFilename = txtID.Text & " - " & txtLastName.Text & ", " & txtMiddleName.Text & " " & txtFirstName.Text & ".pdf"
                 frmShowCustomOption.strFileName = AllFilename

@@ -335,7 +335,7 @@ Public Class frmShowCustomOption
         Dim objProcess As New System.Diagnostics.Process()
         ' Opens the file with its associated program. Start can return Nothing when an existing
         ' process handles it, and Close only releases the handle, not the viewer.
-        objProcess = System.Diagnostics.Process.Start(strOutputFile)
+        objProcess = WinFunction.OpenFile(strOutputFile)
         If objProcess IsNot Nothing Then
             objProcess.Close()
         End If

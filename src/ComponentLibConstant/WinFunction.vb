@@ -56,6 +56,16 @@ Public Class WinFunction
     End Sub
 
     ''' <summary>
+    ''' Opens a file with the program that opens its type, as Process.Start(strFile) does on Windows.
+    ''' Mono on Linux fails there ("Access denied") before it hands a document to xdg-open, so on
+    ''' Unix xdg-open itself is started with the file, its "\" turned to "/".
+    ''' </summary>
+    Public Shared Function OpenFile(ByVal strFile As String) As Process
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Return Process.Start(strFile)
+        Return Process.Start("xdg-open", """" & strFile.Replace("\", "/") & """")
+    End Function
+
+    ''' <summary>
     ''' The employee's name as a heading shows it: "First Middle Last", empty parts left out.
     ''' </summary>
     Public Shared Function GenerateName(ByVal strFirstName As String, ByVal strLastName As String, ByVal strMiddleName As String) As String
