@@ -873,6 +873,7 @@ Partial Public Class frmMainMenu
     ''' Supervisor cards are badges: they print from the multi-badge screen.
     ''' </summary>
     Private Sub mnuRptSupervisorCard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptSupervisorCard.Click
+        frmPrintMultiBadge.strSupervisor = "1"
         frmPrintMultiBadge.Show()
         frmPrintMultiBadge.Focus()
     End Sub

@@ -23,6 +23,9 @@ Public Class frmPrintMultiBadge
     Dim strCompanyEmployerName As String = ""
     Private objFarm As New MsFarm.Farm
     Dim objEmployer As New MsEmployer.Employer
+    ' Set by Reports > Supervisor Card before Show: the list holds only the employees whose
+    ' Supervisor mark is this value ("" lists everybody).
+    Public strSupervisor As String = ""
 #End Region
 
     ''' <summary>
@@ -88,7 +91,7 @@ Public Class frmPrintMultiBadge
     ''' </summary>
     Private Sub p_RefreshDataGrid()
         Dim dt As New DataTable
-        dt = objEmployee.GetDataTable()
+        dt = objEmployee.GetDataTable(strSupervisor)
 
         ' The column is added after loading and must be filled for every row; the checkbox column
         ' at 493 binds to it by name.

@@ -119,9 +119,10 @@ Namespace MsEmployees
 
         ''' <summary>
         ''' Lists employees not yet uploaded for the company chosen in the main menu, limited to the
-        ''' selected employer's badge ranges.
+        ''' selected employer's badge ranges; with strSupervisor, only the employees whose Supervisor
+        ''' mark holds that value.
         ''' </summary>
-        Public Function GetDataTable() As DataTable
+        Public Function GetDataTable(Optional ByVal strSupervisor As String = "") As DataTable
             'Get value employee
             Dim cmdWhereBadgeRange As String = ""
             Dim lstBadgeRange As New List(Of String)
@@ -169,6 +170,7 @@ Namespace MsEmployees
                 End If
             End If
             'End get value employee
+            If strSupervisor <> String.Empty Then cmdWhereBadgeRange = cmdWhereBadgeRange & " AND E.strSupervisor = @strSupervisor "
 
             Dim dtList As DataTable = New DataTable
             Try
@@ -201,6 +203,7 @@ Namespace MsEmployees
                 ' wrapped in % signs. An empty name matches every row with a non-NULL
                 ' strCompanyName. Any % or _ inside the name acts as a wildcard.
                 objCommand.Parameters.AddWithValue("@strCompanyName", "%" & frmMainMenu.GetCompanyName & "%")
+                objCommand.Parameters.AddWithValue("@strSupervisor", strSupervisor)
                 ' Parameters are added in list order, so @BadgeRangeN receives lstBadgeRange(N).
                 ' With no ranges the loop adds nothing.
                 For i As Integer = 0 To lstBadgeRange.Count - 1

@@ -256,6 +256,9 @@ Public Class EmployeeEntryTests
         Dim frm As frmEmployeeEvdaTor = OpenEntry()
         Dim strTicked As String = AddThroughForm(frm, "490001")
         Dim strOther As String = AddThroughForm(frm, "490002")
+        Dim objTicked As MsEmployees.EmployeesData = m_objEmployee.getDatByID(strTicked)
+        objTicked.strSupervisor = "1"
+        m_objEmployee.Update(objTicked)
         Click(Sub() Global.BadgeEntry.My.MyProject.Forms.frmMainMenu.mnuRptSupervisorCard.PerformClick())
         Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
         For Each dr As DataRow In CType(frmMulti.dtgHeader.DataSource, DataTable).Rows

@@ -275,4 +275,18 @@ Public Class ReportImportTests
         Assert.Contains("G6UPL", EmployeeNos(dtbRows))
         Assert.True(dtbRows.Rows.Cast(Of DataRow).All(Function(r) CBool(r("bolSelect"))))
     End Sub
+
+    <Fact>
+    Public Sub J72_SupervisorCardListsOnlyTheEmployeesMarkedSupervisor()
+        Dim frmMain As frmMainMenu = LogIn()
+        Execute(BadgeEntry.strConnection, "UPDATE Employee SET strSupervisor = '1' WHERE ID = @p0", AddEmployee("G6SUP", "0"))
+        AddEmployee("G6WRK", "0")
+        frmMain.mnuRptSupervisorCard.PerformClick()
+        Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
+        Dim dtbRows As DataTable = frmMulti.dtgHeader.DataSource
+        frmMulti.Close()
+
+        Assert.Contains("G6SUP", EmployeeNos(dtbRows))
+        Assert.DoesNotContain("G6WRK", EmployeeNos(dtbRows))
+    End Sub
 End Class
