@@ -766,7 +766,7 @@ Partial Public Class frmEmployeeEvdaTor
         ' The file opens with the system's default PDF handler.
         If IO.File.Exists(strExportFileName) = True Then
             Dim proc1 As New Process
-            proc1 = System.Diagnostics.Process.Start(strExportFileName)
+            proc1 = WinFunction.OpenFile(strExportFileName)
             proc1.Close()
         End If
 

@@ -729,7 +729,7 @@ Partial Public Class frmExportToPDF
         If bolOpen = True Then
             If System.IO.File.Exists(strFileName) = True Then
                 Dim ps As New System.Diagnostics.Process
-                ps = System.Diagnostics.Process.Start(strFileName)
+                ps = WinFunction.OpenFile(strFileName)
                 ' Close releases only this process handle; the viewer started by the shell keeps
                 ' running.
                 ps.Close()

@@ -234,7 +234,7 @@ Partial Public Class frmExportToPDF
         If bolOpen Then
             If File.Exists(strPathFileName) Then
                 Dim objStartPDF As New Process
-                objStartPDF = Process.Start(strPathFileName)
+                objStartPDF = WinFunction.OpenFile(strPathFileName)
                 ' Close only releases the process handle. The viewer stays open.
                 objStartPDF.Close()
             End If
@@ -463,7 +463,7 @@ Partial Public Class frmExportToPDF
         If bolOpen Then
             If File.Exists(strPathFileName) Then
                 Dim objStartPDF As New Process
-                objStartPDF = Process.Start(strPathFileName)
+                objStartPDF = WinFunction.OpenFile(strPathFileName)
                 objStartPDF.Close()
             End If
         End If

@@ -159,7 +159,7 @@ Partial Public Class frmExportToPDF
         If bolOpen = True Then
             If File.Exists(f) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
-                proc = System.Diagnostics.Process.Start(f)
+                proc = WinFunction.OpenFile(f)
                 ' This only releases the local process handle. The PDF viewer stays open.
                 proc.Close()
             End If
@@ -418,7 +418,7 @@ Partial Public Class frmExportToPDF
         If bolOpen = True Then
             If File.Exists(strCustomPDFNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
-                proc = System.Diagnostics.Process.Start(strCustomPDFNew)
+                proc = WinFunction.OpenFile(strCustomPDFNew)
                 proc.Close()
             End If
         End If
@@ -484,7 +484,7 @@ Partial Public Class frmExportToPDF
 
             If File.Exists(strQAEnglishNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
-                proc = System.Diagnostics.Process.Start(strQAEnglishNew)
+                proc = WinFunction.OpenFile(strQAEnglishNew)
                 proc.Close()
             End If
         End If
@@ -542,7 +542,7 @@ Partial Public Class frmExportToPDF
         If bolOpen = True Then
             If File.Exists(strQASpanishNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
-                proc = System.Diagnostics.Process.Start(strQASpanishNew)
+                proc = WinFunction.OpenFile(strQASpanishNew)
                 proc.Close()
             End If
         End If

@@ -143,7 +143,7 @@ Partial Public Class frmExportToPDF
                 Dim pdfProcess As New Process()
                 ' Process.Start opens the file with its associated application and may return
                 ' Nothing. Close only releases the handle and leaves the viewer open.
-                pdfProcess = Process.Start(outputPath)
+                pdfProcess = WinFunction.OpenFile(outputPath)
                 If pdfProcess IsNot Nothing Then
                     pdfProcess.Close()
                 End If

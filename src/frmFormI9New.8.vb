@@ -528,7 +528,7 @@ Partial Public Class frmFormI9New
         ' Process.Start opens the PDF with its associated viewer. It can return Nothing when an
         ' already running viewer takes the file. Close only releases the process handle and leaves
         ' the viewer open.
-        myProcess = Process.Start(fPDF)
+        myProcess = WinFunction.OpenFile(fPDF)
         If myProcess IsNot Nothing Then
             myProcess.Close()
         End If

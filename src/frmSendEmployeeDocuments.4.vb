@@ -803,7 +803,7 @@ Partial Public Class frmSendEmployeeDocuments
                 Dim objProcess As New Process
                 ' The PDF opens in the program associated with the extension. Process.Start can
                 ' return Nothing when no new process is started.
-                objProcess = Process.Start(strFinalPDF2)
+                objProcess = WinFunction.OpenFile(strFinalPDF2)
                 If objProcess IsNot Nothing Then
                     ' Close only releases the handle to the process; it does not close the viewer.
                     objProcess.Close()

@@ -270,7 +270,7 @@ Partial Public Class frmSendEmployeeDocuments
                 Dim newProcess As New System.Diagnostics.Process
                 ' Process.Start can return Nothing when an already running viewer takes the file.
                 ' Close only releases this handle and leaves the viewer open.
-                newProcess = Process.Start(strPathPDFFile)
+                newProcess = WinFunction.OpenFile(strPathPDFFile)
                 If newProcess IsNot Nothing Then
                     newProcess.Close()
                 End If
@@ -517,7 +517,7 @@ Partial Public Class frmSendEmployeeDocuments
         If bolOpen = True Then
             If System.IO.File.Exists(strPathPDFFile) = True Then
                 Dim newProcess As New System.Diagnostics.Process
-                newProcess = Process.Start(strPathPDFFile)
+                newProcess = WinFunction.OpenFile(strPathPDFFile)
                 If newProcess IsNot Nothing Then
                     newProcess.Close()
                 End If

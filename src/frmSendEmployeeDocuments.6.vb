@@ -157,7 +157,7 @@ Partial Public Class frmSendEmployeeDocuments
                 Dim p1 As New Diagnostics.Process
                 ' Process.Start opens the file in the default PDF viewer. Close only releases this
                 ' handle and leaves the viewer open.
-                p1 = System.Diagnostics.Process.Start(strOutputPath)
+                p1 = WinFunction.OpenFile(strOutputPath)
                 p1.Close()
             End If
         End If
@@ -234,7 +234,7 @@ Partial Public Class frmSendEmployeeDocuments
         If bolOpen = True Then
             If File.Exists(strOutputPath) Then
                 Dim p As New Diagnostics.Process
-                p = System.Diagnostics.Process.Start(strOutputPath)
+                p = WinFunction.OpenFile(strOutputPath)
                 p.Close()
             End If
         End If
@@ -274,7 +274,7 @@ Partial Public Class frmSendEmployeeDocuments
         If bolOpen = True Then
             If File.Exists(strOutputPath) Then
                 Dim p As New Diagnostics.Process
-                p = System.Diagnostics.Process.Start(strOutputPath)
+                p = WinFunction.OpenFile(strOutputPath)
                 p.Close()
             End If
         End If
@@ -436,7 +436,7 @@ Partial Public Class frmSendEmployeeDocuments
         If bolOpen = True Then
             If File.Exists(outputPath) Then
                 Dim p As New Diagnostics.Process
-                p = System.Diagnostics.Process.Start(outputPath)
+                p = WinFunction.OpenFile(outputPath)
                 p.Close()
             End If
         End If
