@@ -237,6 +237,8 @@ Partial Public Class frmEmployeeInput
         ' case.
         If objEmployeeData.State.Trim() <> "State" And objEmployeeData.State.Trim() <> "" Then
             cmbState.EditValue = objEmployeeData.State.Trim
+        Else
+            cmbState.EditValue = ""
         End If
         txtSSNo.Text = objEmployeeData.SS.Trim
         ' The confirmation box gets the same number so that both boxes agree for a loaded record.

@@ -93,7 +93,7 @@ Public Class frmShowCamera
         Dim objFile As IO.FileInfo
         ' This is a relative path under the working directory, named after the trimmed badge ID.
         ' An existing file is deleted first so that Save writes a fresh file.
-        Dim strFileName As String = "Employee Image\" & String.Format("Emp_{0}.JPG", frmEmployeeInput.txtBadgeID.Text.Trim)
+        Dim strFileName As String = IO.Path.Combine("Employee Image", String.Format("Emp_{0}.JPG", frmEmployeeInput.txtBadgeID.Text.Trim))
 
         objFile = New IO.FileInfo(strFileName)
         If objFile.Exists Then

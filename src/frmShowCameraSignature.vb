@@ -82,7 +82,7 @@ Public Class frmShowCameraSignature
 
         ' The path is relative to the working directory and keyed by the trimmed badge number. Any
         ' earlier image for that badge is deleted, then overwritten.
-        Dim strPath As String = "Employee Image\" & String.Format("EmpSig_{0}.JPG", frmEmployeeInput.txtBadgeID.Text.Trim)
+        Dim strPath As String = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", frmEmployeeInput.txtBadgeID.Text.Trim))
         Dim fi As System.IO.FileInfo = New System.IO.FileInfo(strPath)
         If fi.Exists Then fi.Delete()
         ' Centers a 477x384 window horizontally and takes it from the top row. For a
