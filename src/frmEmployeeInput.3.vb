@@ -173,6 +173,99 @@ Partial Public Class frmEmployeeInput
         bolIsEdit = True
     End Sub
 
+    ''' <summary>
+    ''' The NEXT and PREV buttons of each page and of the header step through the pages of
+    ''' tabControlData.
+    ''' </summary>
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click, btnNext2.Click, btnNext3.Click
+        If tabControlData.SelectedTabPageIndex < tabControlData.TabPages.Count - 1 Then tabControlData.SelectedTabPageIndex += 1
+    End Sub
+
+    Private Sub btnPrev_Click(sender As Object, e As EventArgs) Handles btnPrev2.Click, btnPrev3.Click, btnPrev4.Click
+        If tabControlData.SelectedTabPageIndex > 0 Then tabControlData.SelectedTabPageIndex -= 1
+    End Sub
+
+    Private Sub btnSignatureCamera_Click(sender As Object, e As EventArgs) Handles btnSignatureCamera.Click
+        ' The photographed signature is named after the badge ID, as the photo is.
+        If txtBadgeID.Text.Trim = String.Empty Then
+            MsgBox("Fill Badge ID first", vbOKOnly, "Warning")
+            Return
+        End If
+        frmShowCameraSignature.Show()
+        frmShowCameraSignature.Focus()
+        bolIsEdit = True
+    End Sub
+
+    Private Sub btnSignature_Click(sender As Object, e As EventArgs) Handles btnSignature.Click
+        Dim frm As frmShowSignature = New frmShowSignature
+        ' A new signature gets a name from the current time; an existing one is drawn over.
+        If imgSignature.ImageLocation.Trim = "" Then
+            frm.UseFileName = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", Now.ToString("yyyyMMddhhmmss")))
+        Else
+            frm.UseFileName = imgSignature.ImageLocation.Trim
+        End If
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            imgSignature.ImageLocation = frm.UseFileName
+            bolIsEdit = True
+        End If
+    End Sub
+
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
+        Try
+            If MsgBox("Do you want to delete this data ?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmation") = MsgBoxResult.Yes Then
+                objEmployee.Delete(objEmployeeData.RowID)
+                InsertToAuditTrail("Delete", "New Hire", "", "", "", "", "", "")
+                bolIsEdit = False
+                frmEmployeeTablet.RefreshData()
+                Me.Close()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly, "Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The other forms are the custom documents of this badge, answered on frmCustomDoc.
+    ''' </summary>
+    Private Sub btnOtherForms_Click(sender As Object, e As EventArgs) Handles btnOtherForms.Click
+        Dim frm As frmCustomDoc = New frmCustomDoc
+        frm.StartBadgeID = txtBadgeID.Text.Trim
+        frm.HoldRowID = objEmployeeData.RowID
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the PDF form stored for this row, from the CustomPDF folder beside the program.
+    ''' </summary>
+    Private Sub btnPDFForm_Click(sender As Object, e As EventArgs) Handles btnPDFForm.Click
+        Try
+            Dim strPDFFileName As String = objEmployee.getPDFFileName(objEmployeeData.RowID)
+            Dim strPath As String = IO.Path.Combine(Application.StartupPath, "CustomPDF", strPDFFileName)
+            If strPDFFileName = String.Empty OrElse Not IO.File.Exists(strPath) Then
+                MsgBox("PDF Form isn't exist!", vbOKOnly, "Warning")
+                Return
+            End If
+            Process.Start(strPath)
+            InsertToAuditTrail("Open PDF", "New Hire", "", "", "", "", strID, strPDFFileName)
+        Catch ex As Exception
+            MsgBox(ex.Message, vbOKOnly, "Error")
+        End Try
+    End Sub
+
+    Private Sub txtBadgeID_Validated(sender As Object, e As EventArgs) Handles txtBadgeID.Validated
+        ' An empty box stays empty, so the "Fill Badge ID first" checks still see it.
+        If txtBadgeID.Text.Trim <> String.Empty Then txtBadgeID.Text = FormatBadge(txtBadgeID.Text.Trim)
+    End Sub
+
+    ''' <summary>
+    ''' Both boxes hide what is typed, so the confirmation box of the W-4 page must repeat the SS#.
+    ''' </summary>
+    Private Sub txtSSNo_Validated(sender As Object, e As EventArgs) Handles txtSSNo.Validated, txtConfirmationSSNo.Validated
+        If txtConfirmationSSNo.Text.Trim <> String.Empty AndAlso txtConfirmationSSNo.Text.Trim <> txtSSNo.Text.Trim Then
+            MsgBox("SS# and Confirmation SS# are not the same", vbOKOnly, "Warning")
+        End If
+    End Sub
+
     Private Sub BlanksUI()
         txtBadgeID.Text = String.Empty
         txtEmployeeID.Text = String.Empty

@@ -620,13 +620,13 @@ Partial Public Class frmEmployeeInput
 
     End Function
 
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click, btnAddNew.Click
         ' The status is set before InitData runs.
         strStatus = "Insert"
         InitData()
     End Sub
 
-    Private Sub textbox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLastName.Enter, txtMiddleName.Enter, txtFirstName.Enter, txtEmployeeID.Enter, txtBadgeID.Enter, txtZipCode.Enter, txtCity.Enter, txtAddress.Enter, txtMaidenName.Enter, txtPhoneNo.Enter, txtEmail.Enter, txtDocID1.Enter, txtDocAuthority1.Enter, txtDocID2.Enter, txtDocAuthority2.Enter, txtAllowance.Enter, txtWithold.Enter, txtAlienID.Enter, txtAptNo.Enter
+    Private Sub textbox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLastName.Enter, txtMiddleName.Enter, txtFirstName.Enter, txtEmployeeID.Enter, txtBadgeID.Enter, txtZipCode.Enter, txtCity.Enter, txtAddress.Enter, txtMaidenName.Enter, txtPhoneNo.Enter, txtEmail.Enter, txtDocID1.Enter, txtDocAuthority1.Enter, txtDocID2.Enter, txtDocAuthority2.Enter, txtAllowance.Enter, txtWithold.Enter, txtAlienID.Enter, txtAptNo.Enter, txtSSNo.Enter, txtConfirmationSSNo.Enter
         ' Entering any of these boxes opens the on-screen keyboard and marks the form as
         ' edited.
         WinFunction.StartKeyboard(0)

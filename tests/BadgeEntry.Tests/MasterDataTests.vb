@@ -371,6 +371,7 @@ Public Class MasterDataTests
             ' a double click on the list opens the row; the changes go over it
             Dim intRow As Integer = Array.IndexOf(dtbList.Rows.Cast(Of DataRow).ToArray, dtbList.Select("BadgeID = 'G2T1'")(0))
             Dim dgv As DataGridView = frmTablet.dtgOverview.Controls.OfType(Of DataGridView).Single()
+            dgv.CurrentCell = dgv.Rows(intRow).Cells(0)
             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(0, intRow)})
             Application.DoEvents()
             frm = Forms.frmEmployeeInput

@@ -83,6 +83,13 @@ Namespace DevExpress.XtraTab
             Next
             mobjOwner.ShowPages()
         End Sub
+
+        ''' <summary>Every page, the hidden ones too.</summary>
+        Public ReadOnly Property Count As Integer
+            Get
+                Return mobjOwner.AllPages.Count
+            End Get
+        End Property
     End Class
 
     Public Class XtraTabControl
@@ -119,6 +126,17 @@ Namespace DevExpress.XtraTab
             Set(ByVal value As XtraTabPage)
                 mobjSelectedPage = value
                 If value IsNot Nothing AndAlso MyBase.TabPages.Contains(value) Then SelectedTab = value
+            End Set
+        End Property
+
+        ''' <summary>The place of the page shown among all pages (hidden ones too); a hidden page or a
+        ''' place out of range is not selected.</summary>
+        Public Property SelectedTabPageIndex As Integer
+            Get
+                Return AllPages.IndexOf(SelectedTabPage)
+            End Get
+            Set(ByVal value As Integer)
+                If value >= 0 AndAlso value < AllPages.Count AndAlso AllPages(value).PageVisible Then SelectedTabPage = AllPages(value)
             End Set
         End Property
 
