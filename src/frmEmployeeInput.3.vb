@@ -245,7 +245,7 @@ Partial Public Class frmEmployeeInput
                 MsgBox("PDF Form isn't exist!", vbOKOnly, "Warning")
                 Return
             End If
-            Process.Start(strPath)
+            WinFunction.OpenFile(strPath)
             InsertToAuditTrail("Open PDF", "New Hire", "", "", "", "", strID, strPDFFileName)
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly, "Error")
