@@ -26,8 +26,8 @@ Partial Class frmConfiguration
     Friend WithEvents txtCopyright As System.Windows.Forms.TextBox
     Friend WithEvents btnTest As System.Windows.Forms.Button
     Friend WithEvents btnRun As System.Windows.Forms.Button
-    Friend WithEvents cmbServer As System.Windows.Forms.TextBox
-    Friend WithEvents cmbDatabase As System.Windows.Forms.TextBox
+    Friend WithEvents cmbServer As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbDatabase As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -50,11 +50,12 @@ Partial Class frmConfiguration
         Me.txtLog = New System.Windows.Forms.TextBox()
         Me.btnBrowse = New System.Windows.Forms.Button()
         Me.fbd = New System.Windows.Forms.FolderBrowserDialog()
+        Me.tltMain = New System.Windows.Forms.ToolTip()
         Me.txtCopyright = New System.Windows.Forms.TextBox()
         Me.btnTest = New System.Windows.Forms.Button()
         Me.btnRun = New System.Windows.Forms.Button()
-        Me.cmbServer = New System.Windows.Forms.TextBox()
-        Me.cmbDatabase = New System.Windows.Forms.TextBox()
+        Me.cmbServer = New System.Windows.Forms.ComboBox()
+        Me.cmbDatabase = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()

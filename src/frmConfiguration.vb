@@ -251,7 +251,7 @@ Public Class frmConfiguration
             p_ShowEx(ex)
         End Try
     End Sub
-    Private Sub cmbServer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub cmbServer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbServer.Validating
         Dim strLocalHostName As String
         Dim strLocalIP As String
         Dim bTest As Boolean
@@ -294,7 +294,7 @@ Public Class frmConfiguration
         End Try
     End Sub
 
-    Private Sub ComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cmbServer.KeyDown, cmbDatabase.KeyDown
         Try
             If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Back OrElse e.KeyCode = Keys.Delete Then
                 m_bolDoIt = False
@@ -306,7 +306,7 @@ Public Class frmConfiguration
         End Try
     End Sub
 
-    Private Sub ComboBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbServer.TextChanged, cmbDatabase.TextChanged
         Try
             Dim index As Integer
             Dim selStart As Integer

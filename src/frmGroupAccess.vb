@@ -49,11 +49,15 @@ Public Class frmGroupAccess
         cmbUserGroup.DataSource = objUserGroup.GetDataTableForComboConfiguration()
         cmbUserGroup.DisplayMember = "GroupAccess"
         cmbUserGroup.ValueMember = "GroupAccess"
+        ' Binding picks the first entry, and Mono keeps it picked under a text that matches no
+        ' entry, so the pick is cleared before the placeholder is shown.
+        cmbUserGroup.SelectedIndex = -1
         cmbUserGroup.Text = "-Select-"
 
         cmbUserModule.DataSource = objUserModule.GetDataTableForComboConfiguration()
         cmbUserModule.DisplayMember = "strModuleName"
         cmbUserModule.ValueMember = "strModuleID"
+        cmbUserModule.SelectedIndex = -1
         cmbUserModule.Text = "-Select-"
     End Sub
     ''' <summary>
@@ -75,7 +79,7 @@ Public Class frmGroupAccess
             Dim strFormName As String = drData.Item("FormName").ToString
 
             Dim objGroupAccessData As New MsGroupAccess.GroupAccessData
-            objGroupAccessData = objGroupAccess.getDatByID(cmbUserGroup.SelectedValue.ToString, strFormName, CStr(cmbUserModule.SelectedValue))
+            objGroupAccessData = objGroupAccess.getDatByID(Convert.ToString(cmbUserGroup.SelectedValue), strFormName, CStr(cmbUserModule.SelectedValue))
 
             If objGroupAccessData.strView = True Then
                 drData.Item("bolView") = True
@@ -129,12 +133,12 @@ Public Class frmGroupAccess
     End Sub
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim strgroupaccess As String = String.Empty
-        strgroupaccess = cmbUserGroup.SelectedValue.ToString()
+        strgroupaccess = Convert.ToString(cmbUserGroup.SelectedValue)
         If strgroupaccess = "" Or strgroupaccess = "-Select-" Then
             Return
         End If
         Dim strModuleID As String = String.Empty
-        strModuleID = cmbUserModule.SelectedValue.ToString()
+        strModuleID = Convert.ToString(cmbUserModule.SelectedValue)
         If strModuleID = "" Or strModuleID = "-Select-" Then
             Return
         End If

@@ -711,10 +711,11 @@ Partial Public Class frmMainMenu
     End Sub
     ''' <summary>
     ''' Shows or hides the main menu buttons by the Main Menu Access rights of the user's module.
+    ''' A module without a Main Menu Access row grants none of them.
     ''' </summary>
     Private Sub SetMainMenuAccess()
         Dim objMainMenuAccess As New MsMainMenuAccess.MainMenuAccess
-        Dim objData As MsMainMenuAccess.MainMenuAccessData = objMainMenuAccess.getDatByID(GetUserModuleID())
+        Dim objData As MsMainMenuAccess.MainMenuAccessData = If(objMainMenuAccess.getDatByID(GetUserModuleID()), New MsMainMenuAccess.MainMenuAccessData)
         If GetUserModuleID() = "1" Then
             btnGarvovanFRBadgeEntry.Visible = objData.bolBadgeEntry
             btnGarvovanFRFormI9.Visible = objData.bolFormI9

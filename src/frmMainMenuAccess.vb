@@ -65,7 +65,9 @@ Public Class frmMainMenuAccess
         cmbUserModule.DisplayMember = "strModuleName"
         cmbUserModule.ValueMember = "strModuleID"
         ' The "-Select-" text is a placeholder that btnLoadData rejects, so nothing is queried
-        ' until a module is chosen.
+        ' until a module is chosen. Binding picks the first module, and Mono keeps it picked under
+        ' a text that matches no module, so the pick is cleared first.
+        cmbUserModule.SelectedIndex = -1
         cmbUserModule.Text = "-Select-"
     End Sub
 
@@ -105,7 +107,7 @@ Public Class frmMainMenuAccess
     ''' drops its checkbox from the grid.
     ''' </summary>
     Private Sub p_DGridCustomize()
-        Dim strTempCase As String = cmbUserModule.SelectedValue.ToString().Trim()
+        Dim strTempCase As String = Convert.ToString(cmbUserModule.SelectedValue).Trim()
 
         Dim objColumnArrayList11 As ArrayList = dtgHeader1.DataGridColumnStyles
         objColumnArrayList11.Add(dtgHeader1.DataGridColumnStyle("bolBadgeEntry", "Badge Entry", 100, "", False, HorizontalAlignment.Left, EnhancedDataGrid.GridFieldType.GridCheckBox))
@@ -159,7 +161,7 @@ Public Class frmMainMenuAccess
     ''' </summary>
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
         Dim strTempCase As String = String.Empty
-        strTempCase = cmbUserModule.SelectedValue.ToString().Trim()
+        strTempCase = Convert.ToString(cmbUserModule.SelectedValue).Trim()
         If strTempCase = "" Or strTempCase = "-Select-" Then
 
         Else
@@ -218,7 +220,7 @@ Public Class frmMainMenuAccess
     Private Sub btnSelectAll_Click(sender As System.Object, e As System.EventArgs) Handles btnSelectAll.Click
         Dim dtTemp As New DataTable
         Dim strTempCase As String = String.Empty
-        strTempCase = cmbUserModule.SelectedValue.ToString().Trim()
+        strTempCase = Convert.ToString(cmbUserModule.SelectedValue).Trim()
         ' The rows are fetched again from the data layer rather than taken from the bound grid, so
         ' any hand edits not yet saved are replaced.
         dtTemp = objMainMenuAccess.GetDataTable(strTempCase)
@@ -262,7 +264,7 @@ Public Class frmMainMenuAccess
     Private Sub btnDeselectAll_Click(sender As System.Object, e As System.EventArgs) Handles btnDeselectAll.Click
         Dim dtTemp As New DataTable
         Dim strTempCase As String = String.Empty
-        strTempCase = cmbUserModule.SelectedValue.ToString().Trim()
+        strTempCase = Convert.ToString(cmbUserModule.SelectedValue).Trim()
         dtTemp = objMainMenuAccess.GetDataTable(strTempCase)
         For Each drTemp As DataRow In dtTemp.Rows
             drTemp("bolBadgeEntry") = False

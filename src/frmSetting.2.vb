@@ -58,11 +58,11 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignature = String.Empty
                 m_objSettingData.PreparerSignatureReport = String.Empty
             Else
-                ' The file name is the text after the last backslash. For "D:\Scans\sig.png", X is
-                ' 8 and Y is 16, so Substring(9, 7) gives "sig.png". If there is no backslash, X
+                ' The file name is the text after the last backslash or slash. For "D:\Scans\sig.png",
+                ' X is 8 and Y is 16, so Substring(9, 7) gives "sig.png". If there is neither, X
                 ' is -1 and the whole string is used.
                 Dim strTemp As String = Me.imgPreparerSignature.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 ' Only the bare file name is kept, so two source files with the same name in
@@ -116,7 +116,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport2 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature2.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -149,7 +149,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport3 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature3.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -182,7 +182,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport4 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature4.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -215,7 +215,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport5 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature5.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -256,7 +256,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport6 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature6.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -290,7 +290,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport7 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature7.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -324,7 +324,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport8 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature8.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -358,7 +358,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport9 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature9.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -392,7 +392,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport10 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature10.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -426,7 +426,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport11 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature11.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -460,7 +460,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport12 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature12.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -494,7 +494,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport13 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature13.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -528,7 +528,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport14 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature14.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -562,7 +562,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport15 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature15.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -596,7 +596,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport16 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature16.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -630,7 +630,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport17 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature17.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -664,7 +664,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport18 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature18.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -698,7 +698,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport19 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature19.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -732,7 +732,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport20 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature20.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -766,7 +766,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport21 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature21.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -800,7 +800,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport22 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature22.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -834,7 +834,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport23 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature23.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -868,7 +868,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport24 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature24.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -903,7 +903,7 @@ Partial Public Class frmSetting
                 m_objSettingData.PreparerSignatureReport25 = String.Empty
             Else
                 Dim strTemp As String = Me.imgPreparerSignature25.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
@@ -946,10 +946,10 @@ Partial Public Class frmSetting
                 m_objSettingData.EmployerSignatureReport = String.Empty
             Else
                 Dim strTemp As String = Me.imgEmployerSignature.ImageLocation.Trim
-                Dim X As Integer = strTemp.LastIndexOf("\")
+                Dim X As Integer = strTemp.LastIndexOfAny("\/".ToCharArray())
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
-                ' Same file name rule as the preparer blocks: everything after the last backslash.
+                ' Same file name rule as the preparer blocks: everything after the last backslash or slash.
                 ' "D:\Scans\boss.png" gives "Employee Image\boss.png".
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")

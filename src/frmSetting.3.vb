@@ -182,9 +182,11 @@ Partial Public Class frmSetting
 
     ''' <summary>
     ''' The image is loaded at once (not when its tab is first painted): p_UIToData keeps a
-    ''' signature only when the picture box holds an image.
+    ''' signature only when the picture box holds an image. The stored path is written with "\"
+    ''' ("Employee Image\sig.png"), which is turned into this machine's separator.
     ''' </summary>
     Private Sub p_SetSignature(ByVal imgSignature As PictureBox, ByVal strPath As String)
+        strPath = strPath.Replace("\"c, IO.Path.DirectorySeparatorChar)
         If strPath.Trim <> String.Empty AndAlso IO.File.Exists(strPath.Trim) Then
             imgSignature.Load(strPath.Trim)
         Else

@@ -286,8 +286,8 @@ Public Class AdministrationTests
         Try
             frmMain.mnuGroupAccess.PerformClick()
             Dim frmAccess As frmGroupAccess = Global.BadgeEntry.My.MyProject.Forms.frmGroupAccess
-            ' as a user picks them from the lists
-            frmAccess.cmbUserModule.SelectedValue = "2"
+            ' with nothing chosen yet Save is refused; then as a user picks them from the lists
+            Assert.Empty(p_Click(Sub() frmAccess.btnSave.PerformClick()))
             frmAccess.cmbUserModule.SelectedValue = "1"
             frmAccess.cmbUserGroup.SelectedValue = "Auditors"
             Assert.Empty(p_Click(Sub() frmAccess.btnLoadData.PerformClick()))
@@ -318,6 +318,7 @@ Public Class AdministrationTests
             frmAudit.txtSearchAction.Text = "Login"
             frmAudit.btnSearch.PerformClick()
             Assert.NotEmpty(CType(frmAudit.dtgAuditTrail.DataSource, DataTable).Rows)
+            frmAudit.btnSearch.PerformClick()
             frmAudit.Close()
 
             Assert.Equal({"You do not have authorize to access this form!"}, p_Click(Sub() Global.BadgeEntry.My.MyProject.Forms.frmImportScript.Show()))
@@ -333,7 +334,7 @@ Public Class AdministrationTests
         Dim frmAccess As frmMainMenuAccess = Global.BadgeEntry.My.MyProject.Forms.frmMainMenuAccess
         Try
             frmMain.mnuMainMenu.PerformClick()
-            frmAccess.cmbUserModule.SelectedValue = "2"
+            Assert.Empty(p_Click(Sub() frmAccess.btnSave.PerformClick()))
             frmAccess.cmbUserModule.SelectedValue = "1"
             Assert.Empty(p_Click(Sub() frmAccess.btnLoadData.PerformClick()))
             Assert.True(frmAccess.dtgHeader1.Visible)
@@ -364,13 +365,55 @@ Public Class AdministrationTests
             p_LogIn("admin", "admin")
             frmMain.mnuMainMenu.PerformClick()
             frmAccess = Global.BadgeEntry.My.MyProject.Forms.frmMainMenuAccess
-            frmAccess.cmbUserModule.SelectedValue = "2"
             frmAccess.cmbUserModule.SelectedValue = "1"
             p_Click(Sub() frmAccess.btnLoadData.PerformClick())
             frmAccess.btnSelectAll.PerformClick()
             p_Click(Sub() frmAccess.btnSave.PerformClick())
             frmAccess.Close()
             p_LogOut()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ModuleWithoutMainMenuAccessStillLogsItsUserIn()
+        p_AddUser("norow", "menu", "2", "Administrator")
+        p_Scalar("UPDATE MainMenuAccess SET strModuleID = @p0 WHERE strModuleID = @p1", "1-", "1")
+        Try
+            p_LogIn("norow", "menu")
+            Assert.False(Global.BadgeEntry.My.MyProject.Forms.frmLogin.Visible)
+            Assert.False(frmMain.btnGarvovanFRBadgeEntry.Visible)
+        Finally
+            p_LogOut()
+            p_Scalar("UPDATE MainMenuAccess SET strModuleID = @p0 WHERE strModuleID = @p1", "1", "1-")
+            ' the buttons stay as the last module user left them, so they are shown again
+            p_LogIn("norow", "menu")
+            p_LogOut()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingSavesAPreparerSignatureAndShowsItAgain()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "sig" & Guid.NewGuid().ToString("N") & ".png")
+        Using bmp As New Drawing.Bitmap(40, 20)
+            bmp.Save(strFile, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        p_LogIn("admin", "admin")
+        Try
+            frmMain.btnGarvovanFRSetting.PerformClick()
+            Dim frmSet As frmSetting = Global.BadgeEntry.My.MyProject.Forms.frmSetting
+            ' the picture as Browse loads it (Mono's file dialog can hang when Open is clicked at once)
+            frmSet.imgPreparerSignature.Load(strFile)
+            Assert.Equal({"Data has been save successfully"}, p_Click(Sub() frmSet.btnApply.PerformClick()))
+            frmSet.Close()
+            Assert.Equal("Employee Image\" & Path.GetFileName(strFile), New MsSettingPreparerAndEmployer.SettingPreparerAndEmployer().getData().PreparerSignature)
+            ' opened again, the screen shows the stored signature
+            frmMain.btnGarvovanFRSetting.PerformClick()
+            Assert.NotNull(Global.BadgeEntry.My.MyProject.Forms.frmSetting.imgPreparerSignature.Image)
+            Global.BadgeEntry.My.MyProject.Forms.frmSetting.Close()
+        Finally
+            p_LogOut()
+            File.Delete(strFile)
+            File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Employee Image", Path.GetFileName(strFile)))
         End Try
     End Sub
 
@@ -385,8 +428,9 @@ Public Class AdministrationTests
             Assert.Equal("BadgeEntry", frmConfig.cmbDatabase.Text)
             Assert.Equal({"Successfully established a test connection."}, p_Click(Sub() frmConfig.btnTest.PerformClick()))
 
+            Assert.Empty(p_Click(Sub() frmConfig.btnApply.PerformClick()))
             frmConfig.cmbDatabase.Text = "BadgeEntryCopy"
-            frmConfig.btnApply.Enabled = True
+            Assert.True(frmConfig.btnApply.Enabled)
             Assert.Empty(p_Click(Sub() frmConfig.btnApply.PerformClick()))
             frmConfig.Close()
             Assert.Equal("BadgeEntryCopy", New GARVOVAN.SystemManager.Configuration().GetValue("appSettings", "Initial Catalog"))

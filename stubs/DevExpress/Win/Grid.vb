@@ -751,7 +751,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim dgv As DataGridView = GridControl.Grid
             For Each txt As TextBox In mlstFilterBoxes
                 Dim objGridColumn As DataGridViewColumn = DirectCast(txt.Tag, DataGridViewColumn)
-                If objGridColumn.DataGridView Is Nothing OrElse Not objGridColumn.Visible Then
+                ' Mono's Columns.Clear leaves a removed column its grid and index, so a box left from
+                ' the last binding is known by its column no longer being in the grid.
+                If Not dgv.Columns.Contains(objGridColumn) OrElse Not objGridColumn.Visible Then
                     txt.Visible = False
                     Continue For
                 End If
