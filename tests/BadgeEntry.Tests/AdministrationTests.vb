@@ -374,6 +374,47 @@ Public Class AdministrationTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The dark pixels of a cell as the grid draws it (a ticked box has its tick, an unticked none).
+    ''' </summary>
+    Private Shared Function p_DarkPixels(ByVal dtg As DataGrid, ByVal intRow As Integer, ByVal intColumn As Integer) As Integer
+        Dim rct As Drawing.Rectangle = dtg.GetCellBounds(intRow, intColumn)
+        Dim intDark As Integer = 0
+        Using bmp As New Drawing.Bitmap(dtg.Width, dtg.Height)
+            dtg.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, dtg.Width, dtg.Height))
+            For intX As Integer = rct.X + 2 To rct.Right - 3
+                For intY As Integer = rct.Y + 2 To rct.Bottom - 3
+                    If bmp.GetPixel(intX, intY).GetBrightness() < 0.3 Then intDark += 1
+                Next
+            Next
+        End Using
+        Return intDark
+    End Function
+
+    <Fact>
+    Public Sub MainMenuAccessDrawsTheFirstRowAsStoredAndAClickStoresTheToggle()
+        p_Scalar("UPDATE MainMenuAccess SET bolSetting = 0 WHERE strModuleID = @p0", "3")
+        p_LogIn("admin", "admin")
+        Try
+            frmMain.mnuMainMenu.PerformClick()
+            Dim frmAccess As frmMainMenuAccess = Global.BadgeEntry.My.MyProject.Forms.frmMainMenuAccess
+            frmAccess.cmbUserModule.SelectedValue = "3"
+            Assert.Empty(p_Click(Sub() frmAccess.btnLoadData.PerformClick()))
+            ' one row per module: Badge Entry (column 0) is stored ticked, Setting (column 1) not
+            Assert.True(p_DarkPixels(frmAccess.dtgHeader3, 0, 0) > 0)
+            Assert.Equal(0, p_DarkPixels(frmAccess.dtgHeader3, 0, 1))
+            p_ClickCell(frmAccess.dtgHeader3, 0, 1)
+            Assert.True(p_DarkPixels(frmAccess.dtgHeader3, 0, 1) > 0)
+            Assert.Equal({"Data has been saved successfully"}, p_Click(Sub() frmAccess.btnSave.PerformClick()))
+            frmAccess.Close()
+            Dim objData = New MsMainMenuAccess.MainMenuAccess().getDatByID("3")
+            Assert.True(objData.bolSetting)
+            Assert.True(objData.bolBadgeEntry)
+        Finally
+            p_LogOut()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ModuleWithoutMainMenuAccessStillLogsItsUserIn()
         p_AddUser("norow", "menu", "2", "Administrator")

@@ -285,6 +285,42 @@ Public Class FormI9Tests
     End Sub
 
     <Fact>
+    Public Sub EmployeeEntrySavesIntoAnEmptyOrNarrowedListAndRowsStillLoad()
+        LogIn("2").mnuBadgeEntry.PerformClick()
+        Dim frm As frmEmployee = Global.BadgeEntry.My.MyProject.Forms.frmEmployee
+        frm.txtSearchLastName.Text = "nobody by this name"
+        Click(frm.btnSearch)
+        Assert.Equal(0, frm.dtgHeader.GetRecordCount)
+        Using objWatcher As New MessageBoxWatcher
+            For Each strBadgeNo As String In {"340401", "340402", "340403"}
+                ClickToolbar(frm.Toolbar, frm.btnNew)
+                frm.txtBadgeNo.Text = strBadgeNo
+                frm.txtEmployeeNo.Text = "E" & strBadgeNo
+                frm.txtFirstName.Text = "Eva"
+                frm.txtLastName.Text = "Empty"
+                ClickToolbar(frm.Toolbar, frm.btnSave)
+            Next
+            PickRow(frm.dtgHeader, "340401")
+            Assert.Equal("340401", frm.txtBadgeNo.Text)
+            PickRow(frm.dtgHeader, "340402")
+            Assert.Equal("340402", frm.txtBadgeNo.Text)
+
+            ' a list narrowed by Quick Search, which the saved employee leaves: the save ends
+            frm.txtFilter.Text = "340401"
+            Click(frm.btnFilter)
+            ClickToolbar(frm.Toolbar, frm.btnNew)
+            frm.txtBadgeNo.Text = "340404"
+            frm.txtEmployeeNo.Text = "E340404"
+            frm.txtFirstName.Text = "Eva"
+            frm.txtLastName.Text = "Narrow"
+            ClickToolbar(frm.Toolbar, frm.btnSave)
+            Assert.False(frm.btnSave.Visible)
+            Assert.Empty(objWatcher.Messages)
+            Assert.Empty(objWatcher.Dialogs)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BadgeEntryTakesDigitsForNumbersLettersForNamesAndPadsTheBadge()
         AddEmployee("350301", "Quick")
         LogIn("3").mnuBadgeEntry.PerformClick()

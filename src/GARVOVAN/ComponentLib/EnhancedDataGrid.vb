@@ -157,7 +157,19 @@ Public Class EnhancedDataGrid
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
         MyBase.OnDataSourceChanged(e)
         If m_objTableStyle IsNot Nothing Then ApplyTableStyle(Me, m_objTableStyle, m_arlColumnStyles)
+        p_EndBoolColumnEdits()
         p_HookManager()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's check box column starts as if it were editing row 0 with nothing ticked: that row
+    ''' draws unticked, and a commit of that edit stores False. The edit is ended once rows are bound.
+    ''' </summary>
+    Private Sub p_EndBoolColumnEdits()
+        If m_objTableStyle Is Nothing OrElse Not Me.IsHandleCreated OrElse GetRecordCount() = 0 Then Exit Sub
+        For Each objColumn As System.Windows.Forms.DataGridColumnStyle In m_objTableStyle.GridColumnStyles
+            If TypeOf objColumn Is DataGridBoolColumn Then Me.EndEdit(objColumn, 0, True)
+        Next
     End Sub
 
     Protected Overrides Sub OnBindingContextChanged(ByVal e As EventArgs)
@@ -175,7 +187,14 @@ Public Class EnhancedDataGrid
         RaiseEvent CurrentRowViewChanged()
     End Sub
 
+    ''' <summary>
+    ''' Mono's CurrencyManager moves off a current row that has left the list (a filter, a delete)
+    ''' without telling the grid, whose current row then lies past the end; it is brought back.
+    ''' </summary>
     Private Sub p_Manager_CurrentChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.ReadOnly AndAlso Me.IsHandleCreated AndAlso m_objManager.Count > 0 AndAlso Me.CurrentRowIndex >= m_objManager.Count Then
+            Me.CurrentRowIndex = m_objManager.Position
+        End If
         RaiseEvent CurrentRowViewChanged()
     End Sub
 #End Region
@@ -230,10 +249,20 @@ Public Class EnhancedDataGrid
 
     ''' <summary>
     ''' Adds a new row and makes it current; the caller fills it and calls EndCurrentRowViewEdit.
+    ''' Mono's grid moves to the first row of an empty list before it has made room for it, fails,
+    ''' and then ignores every later row change, so that row is added while the grid is unbound.
     ''' </summary>
     Public Sub AddNewToCurrentRowView()
         Dim objManager As CurrencyManager = GetManager(Me)
-        If objManager IsNot Nothing Then objManager.AddNew()
+        If objManager Is Nothing Then Exit Sub
+        If objManager.Count > 0 Then
+            objManager.AddNew()
+            Exit Sub
+        End If
+        Dim objSource As Object = Me.DataSource
+        Me.DataSource = Nothing
+        objManager.AddNew()
+        Me.DataSource = objSource
     End Sub
 
     Public Sub EndCurrentRowViewEdit()
@@ -252,10 +281,32 @@ Public Class EnhancedDataGrid
 #Region "Keyboard and mouse"
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         If EnterForTab AndAlso keyData = Keys.Enter Then
-            Return MyBase.ProcessDialogKey(Keys.Tab)
+            Return Me.ProcessDialogKey(Keys.Tab)
         End If
+        If keyData = Keys.Escape Then p_EndNewRowEdit()
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
+
+    ''' <summary>
+    ''' Mono's grid fails on the keys of an empty list, as on entering it: there Tab moves on to the
+    ''' next control and the other keys are left alone.
+    ''' </summary>
+    Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+        If GetRecordCount() > 0 Then Return MyBase.ProcessDialogKey(keyData)
+        If (keyData And Keys.KeyCode) <> Keys.Tab OrElse Me.FindForm() Is Nothing Then Return False
+        Return Me.FindForm().SelectNextControl(Me, (keyData And Keys.Shift) = 0, True, True, True)
+    End Function
+
+    ''' <summary>
+    ''' Escape drops a new row, and Mono's grid then commits its column's edit of that row after the
+    ''' row has gone; so that edit is ended first.
+    ''' </summary>
+    Private Sub p_EndNewRowEdit()
+        Dim objRowView As DataRowView = GetCurrentRowView()
+        If objRowView Is Nothing OrElse Not objRowView.IsNew OrElse m_objTableStyle Is Nothing Then Exit Sub
+        If Me.CurrentCell.ColumnNumber >= m_objTableStyle.GridColumnStyles.Count Then Exit Sub
+        Me.EndEdit(m_objTableStyle.GridColumnStyles(Me.CurrentCell.ColumnNumber), Me.CurrentCell.RowNumber, True)
+    End Sub
 
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         If SingleClickForBooleanColumn AndAlso e.Button = MouseButtons.Left AndAlso p_ToggleBoolCell(e) Then Exit Sub
