@@ -752,7 +752,7 @@ Partial Public Class frmBadgeEntry
     End Sub
 
     Private Sub p_BtnPrintMultiEmployeeClick()
-        frmPrintMultiBadge.Show()
+        frmPrintMultiBadge.ShowList("")
     End Sub
 
     ''' <summary>

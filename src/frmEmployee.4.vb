@@ -650,7 +650,7 @@ Partial Public Class frmEmployee
     End Sub
 
     Private Sub p_BtnPrintMultiEmployeeClick()
-        frmPrintMultiBadge.Show()
+        frmPrintMultiBadge.ShowList("")
     End Sub
 
     ''' <summary>

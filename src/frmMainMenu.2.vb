@@ -687,6 +687,7 @@ Partial Public Class frmMainMenu
     ''' Module "1": the field registration panel and its menus.
     ''' </summary>
     Private Sub modEvdaTor()
+        p_ShowFirstLoginAccess()
         pnlGarvovanFR.Visible = True
         mnuTransaction.Visible = True
         mnuUtility.Visible = True
@@ -697,6 +698,7 @@ Partial Public Class frmMainMenu
     ''' Module "2": the Form I-9 module works from the menus only.
     ''' </summary>
     Private Sub modI9()
+        p_ShowFirstLoginAccess()
         mnuTransaction.Visible = True
         mnuUtility.Visible = True
         mnuReports.Visible = True
@@ -705,9 +707,32 @@ Partial Public Class frmMainMenu
     ''' Module "3": the badge offline panel and its menus.
     ''' </summary>
     Private Sub modBadgeOffline()
+        p_ShowFirstLoginAccess()
         pnlBadgeOffline.Visible = True
         mnuBoTransaction.Visible = True
         mnuBoUtility.Visible = True
+    End Sub
+    ''' <summary>
+    ''' The buttons and menu items that Main Menu Access rules, as the first login shows them. Each
+    ''' login starts from here, so nothing that an earlier user's rights hid stays hidden, and
+    ''' SetMainMenuAccess then applies the new user's rights.
+    ''' </summary>
+    Private Sub p_ShowFirstLoginAccess()
+        For Each ctlButton As Control In New Control() {btnGarvovanFRBadgeEntry, btnGarvovanFRSetting, btnGarvovanFRExportToDatatech,
+                btnGarvovanFRSettingBadge, btnGarvovanFRExport, btnGarvovanFRExportToFamous, btnGarvovanFRExportPDF, btnGarvovanFRReportTemplate,
+                btnGarvovanFRNewHire, btnGarvovanFRCrew, btnGarvovanFRTaskGroup, btnGarvovanFRTrainer, btnGarvovanFRPosition, btnGarvovanFRCompanyName,
+                btnBoBadgeEntry, btnBoSetting, btnBoExportToDataTrack, btnBoExportToBadgeOnline, btnBoReportTemplate}
+            ctlButton.Visible = True
+        Next
+        For Each mnuItem As ToolStripItem In New ToolStripItem() {mnuBadgeEntry, mnuSetting, mnuExport, mnuExportToBadgeOnline,
+                mnuExportToDatatech, mnuExportToFamous, mnuExportToPDF}
+            mnuItem.Visible = True
+        Next
+        btnGarvovanFRFormI9.Visible = False
+        btnGarvovanFRFormW4.Visible = False
+        mnuAuditTrail.Visible = False
+        mnuFormI9.Visible = False
+        mnuFormW4.Visible = False
     End Sub
     ''' <summary>
     ''' Shows or hides the main menu buttons by the Main Menu Access rights of the user's module.
@@ -874,9 +899,7 @@ Partial Public Class frmMainMenu
     ''' Supervisor cards are badges: they print from the multi-badge screen.
     ''' </summary>
     Private Sub mnuRptSupervisorCard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptSupervisorCard.Click
-        frmPrintMultiBadge.strSupervisor = "1"
-        frmPrintMultiBadge.Show()
-        frmPrintMultiBadge.Focus()
+        frmPrintMultiBadge.ShowList("1")
     End Sub
     Private Sub mnuRptQuestionaire_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRptQuestionaire.Click
         ActivateReportQuestionaire()

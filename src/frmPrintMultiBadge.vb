@@ -23,10 +23,21 @@ Public Class frmPrintMultiBadge
     Dim strCompanyEmployerName As String = ""
     Private objFarm As New MsFarm.Farm
     Dim objEmployer As New MsEmployer.Employer
-    ' Set by Reports > Supervisor Card before Show: the list holds only the employees whose
-    ' Supervisor mark is this value ("" lists everybody).
+    ' Set by ShowList: the list holds only the employees whose Supervisor mark is this value (""
+    ' lists everybody).
     Public strSupervisor As String = ""
 #End Region
+
+    ''' <summary>
+    ''' Shows the screen with the employees of the Supervisor mark strMark ("" for everybody, "1"
+    ''' for Reports > Supervisor Card); a screen already open lists them anew.
+    ''' </summary>
+    Public Sub ShowList(ByVal strMark As String)
+        strSupervisor = strMark
+        If Visible Then p_RefreshDataGrid()
+        Show()
+        Focus()
+    End Sub
 
     ''' <summary>
     ''' btnPrint relies on objSettingParameterData and the strCompany fields, which are set only in
@@ -521,7 +532,7 @@ Public Class frmPrintMultiBadge
         dt = objEmployee.GetDataTableSearch(txtSearchBadgeNo.Text.Trim, txtSearchEmployeeNo.Text.Trim,
                                                   txtSearchFirstName.Text.Trim, txtSearchMiddleName.Text.Trim,
                                                   txtSearchLastName.Text.Trim, dtmStartDate.Value.Date,
-                                                  dtmEndDate.Value.Date, "")
+                                                  dtmEndDate.Value.Date, "", strSupervisor)
         dt.Columns.Add(New DataColumn("bolSelect", GetType(Boolean)))
         For Each dr As DataRow In dt.Rows
             dr("bolSelect") = True

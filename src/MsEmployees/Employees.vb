@@ -501,7 +501,8 @@ Namespace MsEmployees
         ''' </summary>
         Public Function GetDataTableSearch(ByVal strBadgeNo As String, ByVal strEmployeeNo As String,
                                            ByVal strFirstName As String, ByVal strMiddleName As String, ByVal strLastName As String,
-                                           ByVal dtmStartDate As Date, ByVal dtmEndDate As Date, ByVal strNewHire As String) As DataTable
+                                           ByVal dtmStartDate As Date, ByVal dtmEndDate As Date, ByVal strNewHire As String,
+                                           Optional ByVal strSupervisor As String = "") As DataTable
             Dim dtList As DataTable = New DataTable
             Try
                 Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
@@ -540,6 +541,11 @@ Namespace MsEmployees
                     End If
                 End If
                 'End get value employee
+                ' With strSupervisor, only the employees whose Supervisor mark holds that value.
+                If strSupervisor <> String.Empty Then
+                    cmdWhereBadgeRange = cmdWhereBadgeRange & " AND E.strSupervisor = @strSupervisor "
+                    objCommand.Parameters.AddWithValue("@strSupervisor", strSupervisor)
+                End If
 
                 Dim strSQL As String = "SELECT E.*, STR(ID) as strID, " & _
                 "Address + ', ' + City + ', ' + State + ', ' + PostalCode AS strAddress, " & _

@@ -360,6 +360,12 @@ Public Class AdministrationTests
             Assert.False(frmMain.btnGarvovanFRCrew.Visible)
             Assert.True(frmMain.btnGarvovanFRFormI9.Visible)
             Assert.True(frmMain.btnGarvovanFRCompanyName.Visible)
+            ' the administrator after them sees the buttons of a first login again
+            p_LogOut()
+            p_LogIn("admin", "admin")
+            Assert.True(frmMain.btnGarvovanFRBadgeEntry.Visible)
+            Assert.True(frmMain.btnGarvovanFRCrew.Visible)
+            Assert.False(frmMain.btnGarvovanFRFormI9.Visible)
         Finally
             p_LogOut()
             p_LogIn("admin", "admin")
@@ -426,9 +432,6 @@ Public Class AdministrationTests
         Finally
             p_LogOut()
             p_Scalar("UPDATE MainMenuAccess SET strModuleID = @p0 WHERE strModuleID = @p1", "1", "1-")
-            ' the buttons stay as the last module user left them, so they are shown again
-            p_LogIn("norow", "menu")
-            p_LogOut()
         End Try
     End Sub
 

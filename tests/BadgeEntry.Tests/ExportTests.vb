@@ -370,6 +370,27 @@ Public Class ExportTests
         Assert.Equal(lstPages(5) + lstPages(3) + lstPages(4) + lstPages(0), lstPages(7))
     End Sub
 
+    <Fact>
+    Public Sub J59_AnEmployeeWhoseFormsWereNeverFilledIsExportedToPdf()
+        LogIn()
+        Dim strFolder As String = SetExportFolder()
+        AddEmployee("PD59E", "591")
+        Dim frmExport As frmExportToPDF = Global.BadgeEntry.My.MyProject.Forms.frmExportToPDF
+        Try
+            frmExport.Show()
+            SelectOnly(frmExport.dtgHeader, "PD59E")
+            frmExport.chkI9.Checked = True
+            frmExport.chkW4.Checked = True
+            Dim lstMessages As List(Of String) = Click(frmExport.btnExport)
+            Assert.True(lstMessages.SequenceEqual({"Export to PDF Finish!"}), String.Join(Environment.NewLine, lstMessages))
+        Finally
+            frmExport.Close()
+        End Try
+        Dim strName As String = "PD59E - Lopez, Ana Maria - " & Today.ToString("dd_MM_yyyy") & ".PDF"
+        Assert.True(File.Exists(Path.Combine(strFolder, "I9", strName)))
+        Assert.True(File.Exists(Path.Combine(strFolder, "W4", strName)))
+    End Sub
+
     ''' <summary>
     ''' A plain SMTP receiver on 127.0.0.1:465 (the port the screen sends to) that keeps the data
     ''' of each mail; a connection that opens with TLS is dropped, as a plain server would.

@@ -451,6 +451,9 @@ Public Class FormI9Tests
             Assert.False(frmI9.chkAlien2.Checked)
             frmI9.dtpS1ResidentAlien.Value = New Date(2030, 6, 1)
             frmI9.txtS1AptNo.Text = "5C"
+            ' the number box left unchanged keeps what is being entered
+            mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+            Assert.Equal("5C", frmI9.txtS1AptNo.Text)
             ClickToolbar(frmI9.Toolbar, frmI9.btnSave)
             Assert.Empty(objWatcher.Messages)
         End Using

@@ -284,9 +284,18 @@ Public Class ReportImportTests
         frmMain.mnuRptSupervisorCard.PerformClick()
         Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
         Dim dtbRows As DataTable = frmMulti.dtgHeader.DataSource
+        frmMulti.btnSearch.PerformClick()
+        Dim dtbSearched As DataTable = frmMulti.dtgHeader.DataSource
+        ' Print Multi Badge of the badge entry while the supervisors are listed lists everybody
+        Dim frmEntry As frmBadgeEntry = Global.BadgeEntry.My.MyProject.Forms.frmBadgeEntry
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frmEntry.Toolbar, {New ToolBarButtonClickEventArgs(frmEntry.btnPrintMulti)})
+        Dim dtbEverybody As DataTable = frmMulti.dtgHeader.DataSource
+        frmEntry.Close()
         frmMulti.Close()
 
         Assert.Contains("G6SUP", EmployeeNos(dtbRows))
         Assert.DoesNotContain("G6WRK", EmployeeNos(dtbRows))
+        Assert.Equal(EmployeeNos(dtbRows), EmployeeNos(dtbSearched))
+        Assert.Contains("G6WRK", EmployeeNos(dtbEverybody))
     End Sub
 End Class

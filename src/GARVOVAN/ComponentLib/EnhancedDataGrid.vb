@@ -265,9 +265,15 @@ Public Class EnhancedDataGrid
         Me.DataSource = objSource
     End Sub
 
+    ''' <summary>
+    ''' Stores the current row. Mono's grid shows its current cell in an edit box that was filled
+    ''' when the row was added, still blank; that box is filled again from the stored row.
+    ''' </summary>
     Public Sub EndCurrentRowViewEdit()
         Dim objManager As CurrencyManager = GetManager(Me)
         If objManager IsNot Nothing Then objManager.EndCurrentEdit()
+        Dim objColumn As System.Windows.Forms.DataGridColumnStyle = p_CurrentColumnStyle()
+        If objColumn IsNot Nothing Then Me.BeginEdit(objColumn, Me.CurrentCell.RowNumber)
         Me.Refresh()
     End Sub
 
@@ -283,7 +289,11 @@ Public Class EnhancedDataGrid
         If EnterForTab AndAlso keyData = Keys.Enter Then
             Return Me.ProcessDialogKey(Keys.Tab)
         End If
-        If keyData = Keys.Escape Then p_EndNewRowEdit()
+        ' Escape drops a new row, and Mono's grid then stores its edit of that row after the row
+        ' has gone; so that edit is dropped first.
+        If keyData = Keys.Escape AndAlso GetCurrentRowView() IsNot Nothing AndAlso GetCurrentRowView().IsNew Then
+            Me.EndEdit(p_CurrentColumnStyle(), Me.CurrentCell.RowNumber, True)
+        End If
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
@@ -298,15 +308,12 @@ Public Class EnhancedDataGrid
     End Function
 
     ''' <summary>
-    ''' Escape drops a new row, and Mono's grid then commits its column's edit of that row after the
-    ''' row has gone; so that edit is ended first.
+    ''' The column style of the current cell; Nothing when the grid has no row.
     ''' </summary>
-    Private Sub p_EndNewRowEdit()
-        Dim objRowView As DataRowView = GetCurrentRowView()
-        If objRowView Is Nothing OrElse Not objRowView.IsNew OrElse m_objTableStyle Is Nothing Then Exit Sub
-        If Me.CurrentCell.ColumnNumber >= m_objTableStyle.GridColumnStyles.Count Then Exit Sub
-        Me.EndEdit(m_objTableStyle.GridColumnStyles(Me.CurrentCell.ColumnNumber), Me.CurrentCell.RowNumber, True)
-    End Sub
+    Private Function p_CurrentColumnStyle() As System.Windows.Forms.DataGridColumnStyle
+        If m_objTableStyle Is Nothing OrElse GetRecordCount() = 0 OrElse Me.CurrentCell.ColumnNumber >= m_objTableStyle.GridColumnStyles.Count Then Return Nothing
+        Return m_objTableStyle.GridColumnStyles(Me.CurrentCell.ColumnNumber)
+    End Function
 
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         If SingleClickForBooleanColumn AndAlso e.Button = MouseButtons.Left AndAlso p_ToggleBoolCell(e) Then Exit Sub
