@@ -291,8 +291,9 @@ Public Class EnhancedDataGrid
         End If
         ' Escape drops a new row, and Mono's grid then stores its edit of that row after the row
         ' has gone; so that edit is dropped first.
-        If keyData = Keys.Escape AndAlso GetCurrentRowView() IsNot Nothing AndAlso GetCurrentRowView().IsNew Then
-            Me.EndEdit(p_CurrentColumnStyle(), Me.CurrentCell.RowNumber, True)
+        Dim objColumn As System.Windows.Forms.DataGridColumnStyle = p_CurrentColumnStyle()
+        If keyData = Keys.Escape AndAlso objColumn IsNot Nothing AndAlso GetCurrentRowView() IsNot Nothing AndAlso GetCurrentRowView().IsNew Then
+            Me.EndEdit(objColumn, Me.CurrentCell.RowNumber, True)
         End If
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
