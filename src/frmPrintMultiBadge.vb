@@ -30,11 +30,12 @@ Public Class frmPrintMultiBadge
 
     ''' <summary>
     ''' Shows the screen with the employees of the Supervisor mark strMark ("" for everybody, "1"
-    ''' for Reports > Supervisor Card); a screen already open lists them anew.
+    ''' for Reports > Supervisor Card); a screen already open is cleared as its Clear button does and
+    ''' lists them anew.
     ''' </summary>
     Public Sub ShowList(ByVal strMark As String)
         strSupervisor = strMark
-        If Visible Then p_RefreshDataGrid()
+        If Visible Then btnClear_Click(btnClear, EventArgs.Empty)
         Show()
         Focus()
     End Sub

@@ -470,6 +470,10 @@ Public Class FormI9Tests
             Assert.Equal({"Data doesn't exist!"}, objWatcher.Messages)
         End Using
         Assert.Equal("", frmI9.txtEmployeeID.Text)
+        ' the number of the employee shown before the refusal loads that employee again
+        frmI9.txtEmployeeNo.Text = "E420301"
+        mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+        Assert.Equal(strTyped, frmI9.txtEmployeeID.Text)
 
         frmI9.cmbPreparer.SelectedValue = "2"
         Assert.Equal("Second", frmI9.txtS1PrintNameLast.Text)

@@ -157,18 +157,19 @@ Public Class EnhancedDataGrid
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
         MyBase.OnDataSourceChanged(e)
         If m_objTableStyle IsNot Nothing Then ApplyTableStyle(Me, m_objTableStyle, m_arlColumnStyles)
-        p_EndBoolColumnEdits()
+        p_EndColumnEdits()
         p_HookManager()
     End Sub
 
     ''' <summary>
     ''' Mono's check box column starts as if it were editing row 0 with nothing ticked: that row
-    ''' draws unticked, and a commit of that edit stores False. The edit is ended once rows are bound.
+    ''' draws unticked, and a commit of that edit stores False. A text column's edit box stays where
+    ''' it was, with the old row's text, over the new rows. Each edit is ended once rows are bound.
     ''' </summary>
-    Private Sub p_EndBoolColumnEdits()
-        If m_objTableStyle Is Nothing OrElse Not Me.IsHandleCreated OrElse GetRecordCount() = 0 Then Exit Sub
+    Private Sub p_EndColumnEdits()
+        If m_objTableStyle Is Nothing OrElse Not Me.IsHandleCreated Then Exit Sub
         For Each objColumn As System.Windows.Forms.DataGridColumnStyle In m_objTableStyle.GridColumnStyles
-            If TypeOf objColumn Is DataGridBoolColumn Then Me.EndEdit(objColumn, 0, True)
+            If GetRecordCount() > 0 OrElse Not TypeOf objColumn Is DataGridBoolColumn Then Me.EndEdit(objColumn, 0, True)
         Next
     End Sub
 
