@@ -626,12 +626,15 @@ Partial Public Class frmFormI9New
     ''' <summary>
     ''' Loads the employee whose number was typed through ActivateFormFromEmpID, so that Update and
     ''' Save act on that employee. A number that no employee has blanks the screen and LoadData
-    ''' refuses it ("Data doesn't exist!"); an empty box, or the number of the employee shown (its
-    ''' ID also in the Employee ID box), loads nothing, so leaving the box keeps what is being entered.
+    ''' refuses it ("Data doesn't exist!"). An empty box, a number not typed since it was last read
+    ''' (Modified), or the number of the employee shown (its ID also in the Employee ID box),
+    ''' loads nothing, so leaving the box keeps what is being entered, also after Load of another ID.
     ''' </summary>
     Private Sub txtEmployeeNo_Validated(sender As Object, e As EventArgs) Handles txtEmployeeNo.Validated
         Try
-            If txtEmployeeNo.Text.Trim = String.Empty OrElse (txtEmployeeNo.Text.Trim = objEmployeeData.EmployeeNo?.Trim AndAlso txtEmployeeID.Text.Trim = objEmployeeData.ID?.Trim) Then Exit Sub
+            If txtEmployeeNo.Text.Trim = String.Empty OrElse Not txtEmployeeNo.Modified Then Exit Sub
+            txtEmployeeNo.Modified = False
+            If txtEmployeeNo.Text.Trim = objEmployeeData.EmployeeNo?.Trim AndAlso txtEmployeeID.Text.Trim = objEmployeeData.ID?.Trim Then Exit Sub
             Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo(txtEmployeeNo.Text.Trim)
             ActivateFormFromEmpID(IIf(intID = 0, String.Empty, intID.ToString))
         Catch ex As Exception

@@ -427,7 +427,7 @@ Public Class FormI9Tests
 
     <Fact>
     Public Sub FormI9LoadsTheTypedEmployeeNumberAndFillsTheChosenPreparer()
-        Dim strFirst As String = AddEmployee("420300", "Shown")
+        Dim strFirst As String = AddEmployee("420300", "Shown", "4")
         Dim strTyped As String = AddEmployee("420301", "Typed", "4")
         Dim objSetting As New MsSettingPreparerAndEmployer.SettingPreparerAndEmployer
         Dim objSettingData As MsSettingPreparerAndEmployer.SettingPreparerAndEmployerData = objSetting.getData()
@@ -439,11 +439,15 @@ Public Class FormI9Tests
         frmI9.ActivateFormFromEmpID(strFirst)
         Dim mtdKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
 
-        ' Enter in the number box loads that employee; Update + Save then write that employee's I-9 only
+        ' Enter in the number box loads the typed employee
         frmI9.txtEmployeeNo.Text = "E420301"
+        frmI9.txtEmployeeNo.Modified = True
         mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
         Assert.Equal(strTyped, frmI9.txtEmployeeID.Text)
         Assert.Equal("Typed", frmI9.txtS1LastName.Text)
+        ' Load of another ID leaves the number box as it was; Update + Save then write the loaded employee's I-9 only
+        frmI9.txtEmployeeID.Text = strFirst
+        frmI9.btnLoadData.PerformClick()
         Using objWatcher As New MessageBoxWatcher
             ClickToolbar(frmI9.Toolbar, frmI9.btnUpdate)
             frmI9.chkAlien2.Checked = True
@@ -457,21 +461,23 @@ Public Class FormI9Tests
             ClickToolbar(frmI9.Toolbar, frmI9.btnSave)
             Assert.Empty(objWatcher.Messages)
         End Using
-        Dim objTyped As MsFormI9.FormI9Data = New MsFormI9.FormI9().getDatByID(strTyped)
-        Assert.Equal("5C", objTyped.S1AptNo.Trim)
-        Assert.Equal("1", objTyped.chkAlienAuthorizedToWork.Trim)
-        Assert.Equal("06/01/2030", objTyped.S1ResidentAlienDate.Trim)
-        Assert.Equal("", New MsFormI9.FormI9().getDatByID(strFirst).S1AptNo.Trim)
+        Dim objLoaded As MsFormI9.FormI9Data = New MsFormI9.FormI9().getDatByID(strFirst)
+        Assert.Equal("5C", objLoaded.S1AptNo.Trim)
+        Assert.Equal("1", objLoaded.chkAlienAuthorizedToWork.Trim)
+        Assert.Equal("06/01/2030", objLoaded.S1ResidentAlienDate.Trim)
+        Assert.Equal("", New MsFormI9.FormI9().getDatByID(strTyped).S1AptNo.Trim)
 
         ' a number that no employee has is refused and leaves no employee to update
         Using objWatcher As New MessageBoxWatcher
             frmI9.txtEmployeeNo.Text = "E429999"
+            frmI9.txtEmployeeNo.Modified = True
             mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
             Assert.Equal({"Data doesn't exist!"}, objWatcher.Messages)
         End Using
         Assert.Equal("", frmI9.txtEmployeeID.Text)
         ' the number of the employee shown before the refusal loads that employee again
         frmI9.txtEmployeeNo.Text = "E420301"
+        frmI9.txtEmployeeNo.Modified = True
         mtdKeyPress.Invoke(frmI9.txtEmployeeNo, {New KeyPressEventArgs(ChrW(Keys.Enter))})
         Assert.Equal(strTyped, frmI9.txtEmployeeID.Text)
 
