@@ -6,7 +6,7 @@ Public Class AuditTrailHistory
     Public Function GetDataTableSearch(ByVal strUsername As String, ByVal strForm As String, ByVal strAction As String, ByVal strField As String, ByVal strKey As String, ByVal dtmStartDate As Date, ByVal dtmEndDate As Date) As DataTable
         Dim objResult As New DataTable
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
             Dim sqlComm As New SqlCommand()
             ' CONVERT style 112 turns dtmDate into yyyymmdd text, so the time of day is dropped
@@ -26,18 +26,18 @@ Public Class AuditTrailHistory
             sqlComm.Connection = conn
             Dim adapter As New SqlDataAdapter(sqlComm)
             adapter.Fill(objResult)
-            conn.Close()
+            End Using
         Catch ex As Exception
+            Throw
         End Try
-        ' Any exception is caught above, so the caller gets the table as filled so far, often
-        ' empty.
+        ' Any exception is passed on to the caller above, so a returned table is complete.
         Return objResult
     End Function
 
     Public Function GetDataTable() As DataTable
         Dim objResult As New DataTable
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
             Dim sqlComm As New SqlCommand()
             Dim strSql As String = "SELECT * FROM AuditTrailHistory"
@@ -45,8 +45,9 @@ Public Class AuditTrailHistory
             sqlComm.Connection = conn
             Dim adapter As New SqlDataAdapter(sqlComm)
             adapter.Fill(objResult)
-            conn.Close()
+            End Using
         Catch ex As Exception
+            Throw
         End Try
         Return objResult
     End Function
@@ -54,7 +55,7 @@ Public Class AuditTrailHistory
     Public Function GetDataTableByDate(ByVal dtmDate As String) As DataTable
         Dim objResult As New DataTable
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
             Dim sqlComm As New SqlCommand()
             ' Equality on dtmDate matches only rows whose stored value is exactly this one, time
@@ -65,8 +66,9 @@ Public Class AuditTrailHistory
             sqlComm.Connection = conn
             Dim adapter As New SqlDataAdapter(sqlComm)
             adapter.Fill(objResult)
-            conn.Close()
+            End Using
         Catch ex As Exception
+            Throw
         End Try
         Return objResult
     End Function
@@ -87,7 +89,7 @@ Public Class AuditTrailHistory
 
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As AuditTrailHistoryData)
         ' No Try here, so connection and command errors reach the caller.
-        Dim conn As New SqlConnection(Setting.strConnection)
+        Using conn As New SqlConnection(Setting.strConnection)
         conn.Open()
         Dim cmd As SqlCommand
         Dim strQuery As String = String.Empty
@@ -111,7 +113,7 @@ Public Class AuditTrailHistory
             cmd.Parameters.AddWithValue("@strDescription", IIf(objData.strDescription Is Nothing, "", objData.strDescription))
         End If
         cmd.ExecuteNonQuery()
-        conn.Close()
+        End Using
     End Sub
 
 End Class
