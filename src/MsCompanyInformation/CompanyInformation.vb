@@ -14,7 +14,7 @@ Namespace MsCompanyInformation
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
                 Dim strsql As String
                 strsql = "SELECT *  FROM CompanyInformation"
@@ -44,6 +44,7 @@ Namespace MsCompanyInformation
                 objCon.Close()
 
                 Return objData
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -71,16 +72,20 @@ Namespace MsCompanyInformation
 
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As CompanyInformationData, ByVal strJenisSetting As String)
 
-            Dim objCon As New SqlConnection(strConnection)
+            Using objCon As New SqlConnection(strConnection)
             objCon.Open()
             Dim strsql As String = String.Empty
             Dim objSqlCommand As New SqlCommand
             objSqlCommand.Connection = objCon
 
-            ' The two branches overlap on CompanyName, ExportToBadgeOnline and
+            ' The two update branches overlap on CompanyName, ExportToBadgeOnline and
             ' ExportToDatatrackPath. Both callers must supply current values for these fields, or
             ' the stored values are overwritten.
-            If strJenisSetting = "MainSetting" Then
+            If par_function = "Delete" Then
+                strsql = "DELETE FROM CompanyInformation WHERE CompanyName = @strCompanyName"
+                objSqlCommand.CommandText = strsql
+                objSqlCommand.Parameters.AddWithValue("@strCompanyName", objData.CompanyName)
+            ElseIf strJenisSetting = "MainSetting" Then
                 strsql = "Update CompanyInformation SET CompanyName = @strCompanyName, ExportToDatatrackPath = @ExportToDatatrackPath, ExportToPDF = @ExportToPDF, ExportToBadgeOnline = @ExportToBadgeOnline, ExportToDatatech = @ExportToDatatech, ExportToFamousPath = @ExportToFamousPath, ExportToExcel = @ExportToExcel"
                 objSqlCommand.CommandText = strsql
                 objSqlCommand.Parameters.AddWithValue("@strCompanyName", objData.CompanyName)
@@ -114,6 +119,7 @@ Namespace MsCompanyInformation
             objSqlCommand.ExecuteNonQuery()
 
             objCon.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -121,7 +127,7 @@ Namespace MsCompanyInformation
         ''' empty. strReportID must not be Nothing, because Trim is called on it.
         ''' </summary>
         Public Sub UpdateReportID(ByVal strReportID As String)
-            Dim objCon As New SqlConnection(strConnection)
+            Using objCon As New SqlConnection(strConnection)
             objCon.Open()
             Dim strsql As String = String.Empty
             Dim objSqlCommand As New SqlCommand
@@ -133,6 +139,7 @@ Namespace MsCompanyInformation
             objSqlCommand.ExecuteNonQuery()
 
             objCon.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -140,7 +147,7 @@ Namespace MsCompanyInformation
         ''' UpdateReportID.
         ''' </summary>
         Public Sub UpdatePathImportEmployeeData(ByVal strDirectory As String)
-            Dim objCon As New SqlConnection(strConnection)
+            Using objCon As New SqlConnection(strConnection)
             objCon.Open()
             Dim strsql As String = String.Empty
             Dim objSqlCommand As New SqlCommand
@@ -152,6 +159,7 @@ Namespace MsCompanyInformation
             objSqlCommand.ExecuteNonQuery()
 
             objCon.Close()
+            End Using
         End Sub
     End Class
 
