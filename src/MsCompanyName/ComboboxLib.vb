@@ -11,7 +11,7 @@ Namespace MsCompanyName
         Public Function GetDataTable() As DataTable
             Dim dttable As New DataTable()
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim commandDB As New SqlClient.SqlCommand()
@@ -28,6 +28,7 @@ Namespace MsCompanyName
 
                 adapter.Fill(dttable)
                 conDB.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -41,7 +42,7 @@ Namespace MsCompanyName
         Public Function GetDataTableForCombo() As DataTable
             Dim dttable As New DataTable()
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim commandDB As New SqlClient.SqlCommand()
@@ -58,8 +59,9 @@ Namespace MsCompanyName
 
                 adapter.Fill(dttable)
                 conDB.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return dttable
         End Function
@@ -72,7 +74,7 @@ Namespace MsCompanyName
             Dim dttable As New DataTable()
 
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -113,6 +115,7 @@ Namespace MsCompanyName
                 conDB.Close()
 
                 Return clsData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -125,7 +128,7 @@ Namespace MsCompanyName
             Dim dttable As New DataTable()
 
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -161,6 +164,7 @@ Namespace MsCompanyName
                 conDB.Close()
 
                 Return clsData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -172,7 +176,7 @@ Namespace MsCompanyName
         ''' </summary>
         Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -196,6 +200,7 @@ Namespace MsCompanyName
                 End If
 
                 Return True
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -206,7 +211,7 @@ Namespace MsCompanyName
         ''' </summary>
         Public Function isDataExistInEmployee(ByVal strID As String) As Boolean
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -224,6 +229,7 @@ Namespace MsCompanyName
                 End If
 
                 Return True
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -261,7 +267,7 @@ Namespace MsCompanyName
         ''' the caller.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As CompanyNameData, ByVal strCompanyName As String)
-            Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
             conDB.Open()
 
             Dim strSQL As String
@@ -316,13 +322,14 @@ Namespace MsCompanyName
             ' Zero affected rows, such as an edit whose ID matches nothing, raises no error.
             commandDB.ExecuteNonQuery()
             conDB.Close()
+            End Using
         End Sub
         ''' <summary>
         ''' Changes only strReportTemplateID. Every row with this name gets the new value, and no
         ''' error is raised if none matches.
         ''' </summary>
         Public Sub UpdateReportID(ByVal strCompanyName As String, ByVal strReportTemplateID As String)
-            Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
             conDB.Open()
 
             Dim strSQL As String
@@ -339,6 +346,7 @@ Namespace MsCompanyName
 
             commandDB.ExecuteNonQuery()
             conDB.Close()
+            End Using
         End Sub
 
     End Class
@@ -414,7 +422,7 @@ Namespace MsCrew
         Public Function GetDataTable() As DataTable
             Dim dttable As New DataTable()
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim commandDB As New SqlClient.SqlCommand()
@@ -431,6 +439,7 @@ Namespace MsCrew
 
                 adapter.Fill(dttable)
                 conDB.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -446,7 +455,7 @@ Namespace MsCrew
         Public Function GetDataTableForCombo() As DataTable
             Dim dttable As New DataTable()
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim commandDB As New SqlClient.SqlCommand()
@@ -463,8 +472,9 @@ Namespace MsCrew
 
                 adapter.Fill(dttable)
                 conDB.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return dttable
         End Function
@@ -476,7 +486,7 @@ Namespace MsCrew
             Dim dttable As New DataTable()
 
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -512,6 +522,7 @@ Namespace MsCrew
                 conDB.Close()
 
                 Return clsData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -523,7 +534,7 @@ Namespace MsCrew
         ''' </summary>
         Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
             Try
-                Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+                Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
                 conDB.Open()
 
                 Dim strSQL As String
@@ -545,6 +556,7 @@ Namespace MsCrew
                 End If
 
                 Return True
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -574,7 +586,7 @@ Namespace MsCrew
         ''' ExecuteNonQuery throws.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As CrewData, ByVal strCrew As String)
-            Dim conDB As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conDB As New SqlClient.SqlConnection(Setting.strConnection)
             conDB.Open()
 
             Dim strSQL As String
@@ -604,6 +616,7 @@ Namespace MsCrew
 
             commandDB.ExecuteNonQuery()
             conDB.Close()
+            End Using
         End Sub
 
     End Class
