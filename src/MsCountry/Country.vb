@@ -13,7 +13,7 @@ Namespace MsCountry
         ''' </summary>
         Public Function isDatExist(ByVal strID As String, ByVal Tipe As String) As Boolean
             Try
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim StrSQL As String = String.Empty
@@ -34,6 +34,7 @@ Namespace MsCountry
                 Else
                     Return True
                 End If
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -46,7 +47,7 @@ Namespace MsCountry
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -59,6 +60,7 @@ Namespace MsCountry
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
+                End Using
             Catch
             End Try
             Return objDT
@@ -68,7 +70,7 @@ Namespace MsCountry
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -84,6 +86,7 @@ Namespace MsCountry
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
+                End Using
             Catch
             End Try
             Return objDT
@@ -95,7 +98,7 @@ Namespace MsCountry
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -113,7 +116,9 @@ Namespace MsCountry
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return objDT
         End Function
@@ -126,7 +131,7 @@ Namespace MsCountry
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
                 Dim strsql As String = "SELECT * FROM MsCountry  WHERE CountryName = @strID"
                 Dim objSqlCommand As New SqlCommand
@@ -156,6 +161,7 @@ Namespace MsCountry
                 objCon.Close()
 
                 Return objData
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -182,7 +188,7 @@ Namespace MsCountry
 
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As CountryData)
 
-            Dim objCon As New SqlConnection(strConnection)
+            Using objCon As New SqlConnection(strConnection)
             objCon.Open()
 
             Dim strsql As String = String.Empty
@@ -216,6 +222,7 @@ Namespace MsCountry
             End If
 
             objCon.Close()
+            End Using
         End Sub
     End Class
 
