@@ -57,6 +57,7 @@ Namespace MsDirectPrinting
             End If
 
 
+            Dispose()
             m_streams = New List(Of Stream)()
             Dim warnings() As Warning
             ' The "Image" renderer with EMF output gives one metafile per page, which PrintPage
@@ -76,9 +77,10 @@ Namespace MsDirectPrinting
         ''' going until every rendered stream is used.
         ''' </summary>
         Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-            Dim pageImage As New Metafile(m_streams(m_currentPageIndex))
+            Using pageImage As New Metafile(m_streams(m_currentPageIndex))
 
-            ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+                ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+            End Using
 
             m_currentPageIndex += 1
             ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
