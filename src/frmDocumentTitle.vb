@@ -38,7 +38,7 @@ Public Class frmDocumentTitle
             Notification.ShowMessage("Document title already exist")
             Return False
         End If
-        ' MAX of an empty table is NULL, which getLastID can't return.
+        ' getLastID gives 0 on an empty table, so the first title gets number 1.
         Dim intNo As Integer = 1
         Try
             intNo = objDocumentTitle.getLastID() + 1

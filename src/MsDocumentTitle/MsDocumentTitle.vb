@@ -5,7 +5,7 @@ Namespace MsDocumentTitle
     Public Class DocumentTitle
         Public Function isDatExist(ByVal strType As String, ByVal strTitle As String) As Boolean
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
 
                 Dim strSQL As String = String.Empty
@@ -29,6 +29,7 @@ Namespace MsDocumentTitle
                     End If
                 End With
                 Return True
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -37,7 +38,7 @@ Namespace MsDocumentTitle
 
         Public Function isDatExist(ByVal strTitle As String) As Boolean
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
 
                 Dim strSQL As String = String.Empty
@@ -60,6 +61,7 @@ Namespace MsDocumentTitle
                     End If
                 End With
                 Return True
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -67,7 +69,7 @@ Namespace MsDocumentTitle
         End Function
         Public Function getLastID() As Integer
             Dim intReturn As Integer
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strSQL As String = "SELECT MAX(intNo) as ID FROM MsDocumentTitle"
@@ -80,8 +82,8 @@ Namespace MsDocumentTitle
                 Try
                     Do While dr.Read()
                         ' MAX always returns exactly one row. On an empty table its value is NULL,
-                        ' and converting DBNull to the Integer throws instead of giving 0.
-                        intReturn = dr("ID")
+                        ' and the result stays 0.
+                        If Not IsDBNull(dr("ID")) Then intReturn = dr("ID")
 
                     Loop
                 Catch ex As Exception
@@ -91,31 +93,32 @@ Namespace MsDocumentTitle
                 End Try
             End With
             conn.Close()
+            End Using
             Return intReturn
         End Function
 
         Public Function GetDataTable() As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
-                ' Any error, including a failed connection, is swallowed and an empty or partly
-                ' filled table is returned. An empty result can therefore mean either no rows or a
-                ' failure.
+                ' Any error, including a failed connection, is passed on to the caller.
                 cmd.CommandText = "SELECT * FROM MsDocumentTitle"
                 cmd.Connection = conn
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
         Public Function GetDataTableForCombo() As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 cmd.CommandText = "SELECT intNo, strTitle FROM MsDocumentTitle"
@@ -123,7 +126,9 @@ Namespace MsDocumentTitle
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
@@ -131,7 +136,7 @@ Namespace MsDocumentTitle
         Public Function GetDataTableForCombo(ByVal strType As String) As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 ' The blank row gives the pick list an empty choice. UNION, unlike UNION ALL, also
@@ -145,7 +150,9 @@ Namespace MsDocumentTitle
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
@@ -153,7 +160,7 @@ Namespace MsDocumentTitle
         Public Function GetDataTableForComboSection1(ByVal strType As String) As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 ' The excluded title must match the stored strTitle exactly, including the leading
@@ -166,7 +173,9 @@ Namespace MsDocumentTitle
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
@@ -174,7 +183,7 @@ Namespace MsDocumentTitle
         Public Function GetDataTableForComboSection2(ByVal strType As String) As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 ' This list is not read from MsDocumentTitle. It is a blank row plus one fixed
@@ -187,7 +196,9 @@ Namespace MsDocumentTitle
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
@@ -195,7 +206,7 @@ Namespace MsDocumentTitle
         Public Function GetDataTableSearch(ByVal strNo As String, ByVal strType As String, ByVal strTitle As String) As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 cmd.CommandText = "SELECT * FROM MsDocumentTitle " & _
@@ -212,7 +223,9 @@ Namespace MsDocumentTitle
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw ex
             End Try
             Return dt
         End Function
@@ -220,7 +233,7 @@ Namespace MsDocumentTitle
         Public Function getDatByID(ByVal strID As String) As DocumentTitleData
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
 
                 Dim strSQL As String = "SELECT * FROM MsDocumentTitle " & _
@@ -249,6 +262,7 @@ Namespace MsDocumentTitle
 
                 conn.Close()
                 Return objData
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -272,7 +286,7 @@ Namespace MsDocumentTitle
         End Sub
 
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As DocumentTitleData, ByVal strOldDocumentTitle As String)
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
             Dim strSQL As String = String.Empty
             Dim cmd As New SqlCommand()
@@ -317,6 +331,7 @@ Namespace MsDocumentTitle
             End If
 
             conn.Close()
+            End Using
         End Sub
 
     End Class
