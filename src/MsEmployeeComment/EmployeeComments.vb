@@ -12,7 +12,7 @@ Namespace MsEmployeeComment
             ' an empty DataTable. Callers cannot tell a failure from a table with no comments.
             Try
 
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -26,6 +26,7 @@ Namespace MsEmployeeComment
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -39,7 +40,7 @@ Namespace MsEmployeeComment
             Dim objDataTable As New DataTable
             Try
 
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -54,8 +55,9 @@ Namespace MsEmployeeComment
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function
@@ -63,7 +65,7 @@ Namespace MsEmployeeComment
         Public Function GetDataTableForCombo() As DataTable
             Dim objDataTable As New DataTable
             Try
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -85,20 +87,21 @@ Namespace MsEmployeeComment
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
 
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function
         ''' <summary>
-        ''' Returns Nothing when no row has this ID. Unlike the table readers above, errors here are
+        ''' Returns Nothing when no row has this ID. Unlike GetDataTable above, errors here are
         ''' rethrown to the caller.
         ''' </summary>
         Public Function getDatByID(ByVal strID As String) As EmployeeCommentData
             Dim objDataTable As New DataTable
             Try
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
                 Dim strSqlCmd As String
                 strSqlCmd = "SELECT TOP 1 * FROM EmployeeComments " & _
@@ -128,6 +131,7 @@ Namespace MsEmployeeComment
                 End Try
                 objConn.Close()
                 Return objEmployeeCommentData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -164,6 +168,8 @@ Namespace MsEmployeeComment
                 End If
             Catch ex As Exception
                 Throw ex
+            Finally
+                If objConn IsNot Nothing Then objConn.Close()
             End Try
         End Function
         Public Sub Update(ByVal objData As EmployeeCommentData)
@@ -186,7 +192,7 @@ Namespace MsEmployeeComment
         ''' empty, and ExecuteNonQuery throws.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeeCommentData)
-            Dim objConn As New SqlConnection(strConnection)
+            Using objConn As New SqlConnection(strConnection)
             objConn.Open()
             Dim strSqlCmd As String = String.Empty
             Dim objCommand As New SqlCommand
@@ -223,6 +229,7 @@ Namespace MsEmployeeComment
             End If
             objCommand.ExecuteNonQuery()
             objConn.Close()
+            End Using
         End Sub
     End Class
     Public Class EmployeeCommentData
