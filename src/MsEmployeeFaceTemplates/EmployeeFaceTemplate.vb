@@ -7,7 +7,7 @@ Namespace MsEmployeeFaceTemplates
 
         Public Function isDataExist(ByVal strID As String) As Boolean
             Try
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
                 Dim strSqlCmd As String = String.Empty
                
@@ -24,6 +24,7 @@ Namespace MsEmployeeFaceTemplates
                 Else
                     Return True
                 End If
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -33,7 +34,7 @@ Namespace MsEmployeeFaceTemplates
         End Sub
        
         Private Sub p_UpdateData(ByVal objData As EmployeeFaceTemplatesData)
-            Dim objConn As New SqlConnection(strConnection)
+            Using objConn As New SqlConnection(strConnection)
             objConn.Open()
             Dim strSqlCmd As String = String.Empty
             Dim objCommand As New SqlCommand
@@ -58,6 +59,7 @@ Namespace MsEmployeeFaceTemplates
             End If
             objCommand.ExecuteNonQuery()
             objConn.Close()
+            End Using
         End Sub
     End Class
     Public Class EmployeeFaceTemplatesData
