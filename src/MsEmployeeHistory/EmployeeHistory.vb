@@ -12,11 +12,10 @@ Namespace MsEmployeeHistory
         ''' </summary>
         Public Function GetDataTable(ByVal strBadgeNo As String) As DataTable
             Dim objDataTable As New DataTable
-            ' Any error, including a failed open, ends in the empty Catch, and an empty DataTable
-            ' is returned.
+            ' Any error, including a failed open, is passed on to the caller.
             Try
 
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -38,8 +37,9 @@ Namespace MsEmployeeHistory
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function
@@ -51,7 +51,7 @@ Namespace MsEmployeeHistory
             Dim objDataTable As New DataTable
             Try
 
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -67,22 +67,23 @@ Namespace MsEmployeeHistory
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function
 
         ''' <summary>
-        ''' Every text filter is a contains-match, and all the filters must hold together. Rows
-        ''' where a filtered column is NULL never match, even when that filter is blank, because
-        ''' NULL LIKE does not evaluate to true. A % or _ typed into a filter acts as a wildcard.
+        ''' Every text filter is a contains-match, and all the filters must hold together. A NULL
+        ''' in a filtered column is compared as an empty string, so a blank filter still matches
+        ''' it. A % or _ typed into a filter acts as a wildcard.
         ''' </summary>
         Public Function GetDataTableSearch(ByVal strBadgeNo As String, ByVal strEmployeeNo As String, ByVal strFirstName As String, ByVal strMiddleName As String, ByVal strLastName As String, ByVal dtmStartDate As Date, ByVal dtmEndDate As Date) As DataTable
             Dim objDataTable As New DataTable
             Try
 
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
 
                 Dim objCommand As New SqlCommand
@@ -92,33 +93,34 @@ Namespace MsEmployeeHistory
                 strSqlCmd = "SELECT E.*, STR(E.ID) as strID, CONVERT(nvarchar(10), E.ImportDate, 101) AS strImportDate,  " & _
                             " E.Address + ' ' + E.City + ' ' + E.State + ' ' + E.PostalCode AS strAddress " & _
                             " FROM EmployeeHistory E " & _
-                            " WHERE E.BadgeNo LIKE '%' + @strBadgeNo + '%'" & _
-                            " AND E.EmployeeNo LIKE '%' + @strEmployeeNo + '%'" & _
-                            " AND E.FirstName LIKE '%' + @strFirstName + '%'" & _
-                            " AND E.MiddleName LIKE '%' + @strMiddleName + '%'" & _
-                            " AND E.LastName LIKE '%' + @strLastName + '%'" & _
+                            " WHERE ISNULL(E.BadgeNo, '') LIKE '%' + @strBadgeNo + '%'" & _
+                            " AND ISNULL(E.EmployeeNo, '') LIKE '%' + @strEmployeeNo + '%'" & _
+                            " AND ISNULL(E.FirstName, '') LIKE '%' + @strFirstName + '%'" & _
+                            " AND ISNULL(E.MiddleName, '') LIKE '%' + @strMiddleName + '%'" & _
+                            " AND ISNULL(E.LastName, '') LIKE '%' + @strLastName + '%'" & _
                             "  AND dtmCreatedDate >= @dtmStartDate" & _
-                            " AND dtmCreatedDate <= @dtmEndDate" & _
+                            " AND dtmCreatedDate < @dtmEndDate" & _
                             " ORDER BY dtmCreatedDate DESC, EmployeeNo DESC"
                 objCommand.CommandText = strSqlCmd
-                ' Nothing becomes an empty string, so the pattern is '%%'. That matches any
-                ' non-NULL value, so leaving a field blank means no filter on it.
+                ' Nothing becomes an empty string, so the pattern is '%%'. With ISNULL above that
+                ' matches every row, so leaving a field blank means no filter on it.
                 objCommand.Parameters.AddWithValue("@strBadgeNo", If(strBadgeNo, String.Empty))
                 objCommand.Parameters.AddWithValue("@strEmployeeNo", If(strEmployeeNo, String.Empty))
                 objCommand.Parameters.AddWithValue("@strFirstName", If(strFirstName, String.Empty))
                 objCommand.Parameters.AddWithValue("@strMiddleName", If(strMiddleName, String.Empty))
                 objCommand.Parameters.AddWithValue("@strLastName", If(strLastName, String.Empty))
-                ' Both bounds drop their time part and become midnight. An end date of 5 March
-                ' therefore excludes a row created at 09:30 on 5 March, while a start date of 5
-                ' March includes it.
+                ' Both bounds drop their time part. The start is midnight on the start date and the
+                ' end is midnight after the end date, so a row created at 09:30 on 5 March is
+                ' included by an end date of 5 March as well as by a start date of 5 March.
                 objCommand.Parameters.AddWithValue("@dtmStartDate", dtmStartDate.Date)
-                objCommand.Parameters.AddWithValue("@dtmEndDate", dtmEndDate.Date)
+                objCommand.Parameters.AddWithValue("@dtmEndDate", dtmEndDate.Date.AddDays(1))
                 objCommand.Connection = objConn
                 objAdapter = New SqlDataAdapter(objCommand)
                 objAdapter.Fill(objDataTable)
                 objConn.Close()
+                End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function
@@ -129,7 +131,7 @@ Namespace MsEmployeeHistory
         Public Function getDatByID(ByVal strID As String) As EmployeeHistoryData
             Dim objDataTable As New DataTable
             Try
-                Dim objConn As New SqlConnection(strConnection)
+                Using objConn As New SqlConnection(strConnection)
                 objConn.Open()
                 Dim strSqlCmd As String
                 strSqlCmd = "SELECT * FROM EmployeeHistory " & _
@@ -155,6 +157,7 @@ Namespace MsEmployeeHistory
                 End Try
                 objConn.Close()
                 Return objEmployeeHistoryData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -175,7 +178,7 @@ Namespace MsEmployeeHistory
         ''' "New" inserts a full record, and "Delete" removes the row whose ID matches.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeeHistoryData)
-            Dim objConn As New SqlConnection(strConnection)
+            Using objConn As New SqlConnection(strConnection)
             objConn.Open()
             Dim strSqlCmd As String = String.Empty
             Dim objCommand As New SqlCommand
@@ -255,6 +258,7 @@ Namespace MsEmployeeHistory
                 objCommand.ExecuteNonQuery()
             End If
             objConn.Close()
+            End Using
         End Sub
     End Class
 End Namespace
