@@ -10,7 +10,7 @@ Public Class EmployeePrintBadgeHistory
     Public Function GetDataTable() As DataTable
         Dim objDT As New DataTable
         Try
-            Dim objConnection As New SqlClient.SqlConnection(Setting.strConnection)
+            Using objConnection As New SqlClient.SqlConnection(Setting.strConnection)
             objConnection.Open()
             Dim objCommand As New SqlCommand
             Dim strSQL As String = "SELECT * FROM EmployeePrintBadgeHistory"
@@ -22,6 +22,7 @@ Public Class EmployeePrintBadgeHistory
             objDataAdapter.Fill(objDT)
 
             objConnection.Close()
+            End Using
 
         Catch ex As Exception
 
@@ -37,7 +38,7 @@ Public Class EmployeePrintBadgeHistory
     Public Function GetDataTableByID(ByVal strID As String) As DataTable
         Dim objDT As New DataTable
         Try
-            Dim objConnection As New SqlClient.SqlConnection(Setting.strConnection)
+            Using objConnection As New SqlClient.SqlConnection(Setting.strConnection)
             objConnection.Open()
             Dim objCommand As New SqlCommand
             Dim strSQL As String = "SELECT * FROM EmployeePrintBadgeHistory WHERE EmployeeID = @strID"
@@ -50,6 +51,7 @@ Public Class EmployeePrintBadgeHistory
             objDataAdapter.Fill(objDT)
 
             objConnection.Close()
+            End Using
 
         Catch ex As Exception
 
@@ -65,7 +67,7 @@ Public Class EmployeePrintBadgeHistory
     ''' </summary>
     Public Function getCountPrintBadgeHistory(ByVal strID As String) As String
 
-        Dim objConnection As New SqlClient.SqlConnection(Setting.strConnection)
+        Using objConnection As New SqlClient.SqlConnection(Setting.strConnection)
         objConnection.Open()
 
         Dim strSQL As String = "SELECT COUNT(ID) as ID FROM EmployeePrintBadgeHistory WHERE EmployeeID = @EmployeeID"
@@ -96,6 +98,7 @@ Public Class EmployeePrintBadgeHistory
             strID = intPageCharacter.ToString
         End If
         Return strID
+        End Using
     End Function
 
     ''' <summary>
@@ -104,7 +107,7 @@ Public Class EmployeePrintBadgeHistory
     Public Function getDatByID(ByVal strID As String) As EmployeePrintBadgeHistoryData
         Dim objDataTable As New DataTable
         Try
-            Dim objConnection As New SqlClient.SqlConnection(Setting.strConnection)
+            Using objConnection As New SqlClient.SqlConnection(Setting.strConnection)
             objConnection.Open()
 
 
@@ -140,6 +143,7 @@ Public Class EmployeePrintBadgeHistory
 
             objConnection.Close()
             Return objData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -186,11 +190,34 @@ Public Class EmployeePrintBadgeHistory
             objCommand.Parameters.AddWithValue("@EmployeeName", objData.EmployeeName)
             objCommand.Parameters.AddWithValue("@dtmDate", objData.dtmDate)
 
+        ElseIf par_function = "Edit" Then
+
+            strSQL = "UPDATE EmployeePrintBadgeHistory SET Username = @Username, EmployeeID = @EmployeeID, EmployeeNo = @EmployeeNo, " _
+            & "BadgeNo = @BadgeNo, EmployeeName = @EmployeeName, dtmDate = @dtmDate WHERE ID = @ID"
+
+            objCommand.CommandText = strSQL
+            objCommand.Parameters.AddWithValue("@Username", objData.Username)
+            objCommand.Parameters.AddWithValue("@EmployeeID", objData.EmployeeID)
+            objCommand.Parameters.AddWithValue("@EmployeeNo", objData.EmployeeNo)
+            objCommand.Parameters.AddWithValue("@BadgeNo", objData.BadgeNo)
+            objCommand.Parameters.AddWithValue("@EmployeeName", objData.EmployeeName)
+            objCommand.Parameters.AddWithValue("@dtmDate", objData.dtmDate)
+            objCommand.Parameters.AddWithValue("@ID", objData.ID)
+
+        ElseIf par_function = "Delete" Then
+
+            strSQL = "DELETE FROM EmployeePrintBadgeHistory WHERE ID = @ID"
+
+            objCommand.CommandText = strSQL
+            objCommand.Parameters.AddWithValue("@ID", objData.ID)
+
         End If
 
-        objCommand.ExecuteNonQuery()
-
-        objConnection.Close()
+        Try
+            objCommand.ExecuteNonQuery()
+        Finally
+            objConnection.Close()
+        End Try
 
         ' This runs after the insert has executed, so the count written back includes the print
         ' just logged.
@@ -203,7 +230,7 @@ Public Class EmployeePrintBadgeHistory
     ''' </summary>
     Private Sub UpdateSequence(ByVal strID As String)
 
-        Dim objConnection As New SqlClient.SqlConnection(Setting.strConnection)
+        Using objConnection As New SqlClient.SqlConnection(Setting.strConnection)
         objConnection.Open()
         Dim strSequence As String = getCountPrintBadgeHistory(strID)
 
@@ -218,6 +245,7 @@ Public Class EmployeePrintBadgeHistory
         objCommand.ExecuteNonQuery()
 
         objConnection.Close()
+        End Using
     End Sub
 
 
