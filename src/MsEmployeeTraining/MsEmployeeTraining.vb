@@ -5,7 +5,7 @@ Public Class EmployeeTraining
     Public Function GetDataTable() As DataTable
         Dim objTable As New DataTable
         Try
-            Dim sqlConn As New SqlConnection(Setting.strConnection)
+            Using sqlConn As New SqlConnection(Setting.strConnection)
             sqlConn.Open()
             Dim strQuery As String
             Dim sqlComm As New SqlClient.SqlCommand
@@ -16,9 +16,10 @@ Public Class EmployeeTraining
             sqlDat = New SqlDataAdapter(sqlComm)
             sqlDat.Fill(objTable)
             sqlConn.Close()
+            End Using
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return objTable
     End Function
@@ -30,7 +31,7 @@ Public Class EmployeeTraining
     Public Function GetDataTableByID(ByVal strID As String) As DataTable
         Dim objTable As New DataTable
         Try
-            Dim sqlConn As New SqlConnection(Setting.strConnection)
+            Using sqlConn As New SqlConnection(Setting.strConnection)
             sqlConn.Open()
             Dim strQuery As String
             Dim sqlComm As New SqlClient.SqlCommand
@@ -49,9 +50,10 @@ Public Class EmployeeTraining
             sqlDat = New SqlDataAdapter(sqlComm)
             sqlDat.Fill(objTable)
             sqlConn.Close()
+            End Using
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return objTable
     End Function
@@ -65,7 +67,7 @@ Public Class EmployeeTraining
         Dim objDataTable As New DataTable()
         Try
 
-            Dim sqlConn As New SqlConnection(Setting.strConnection)
+            Using sqlConn As New SqlConnection(Setting.strConnection)
             sqlConn.Open()
             Dim strQuery As String = "SELECT TOP 1 * FROM EmployeeTraining  WHERE ID = @strID"
             Dim sqlComm As New SqlCommand()
@@ -94,6 +96,7 @@ Public Class EmployeeTraining
 
             sqlConn.Close()
             Return oData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -104,7 +107,7 @@ Public Class EmployeeTraining
 
         Try
 
-            Dim sqlConn As New SqlConnection(Setting.strConnection)
+            Using sqlConn As New SqlConnection(Setting.strConnection)
             sqlConn.Open()
 
             Dim strQuery As String = String.Empty
@@ -123,6 +126,7 @@ Public Class EmployeeTraining
             End If
 
             Return True
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -152,7 +156,7 @@ Public Class EmployeeTraining
     End Sub
 
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeeTrainingData)
-        Dim sqlConn As New SqlConnection(Setting.strConnection)
+        Using sqlConn As New SqlConnection(Setting.strConnection)
 
         sqlConn.Open()
         Dim strQuery As String = String.Empty
@@ -187,6 +191,7 @@ Public Class EmployeeTraining
         End If
         sqlComm.ExecuteNonQuery()
         sqlConn.Close()
+        End Using
     End Sub
 
 End Class
