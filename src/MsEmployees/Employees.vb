@@ -23,7 +23,7 @@ Namespace MsEmployees
         ''' Updates the file name of the row with this ID. strID is passed without trimming.
         ''' </summary>
         Public Sub UpdatePDFFileName(ByVal strID As String, ByVal strFileName As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -35,6 +35,7 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -46,7 +47,7 @@ Namespace MsEmployees
             ' Query different table here. Not only Rpt Table
             Dim strPDFFileName As String = String.Empty
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim strSql As String
                 strSql = "SELECT strPDFFileName FROM Employee " & _
@@ -71,6 +72,7 @@ Namespace MsEmployees
 
                 objConnection.Close()
                 Return strPDFFileName
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -82,7 +84,7 @@ Namespace MsEmployees
         ''' </summary>
         Public Function isDatExist(ByVal strID As String, ByVal Tipe As String) As Boolean
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim strSql As String = String.Empty
 
@@ -107,10 +109,13 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strID", strID)
                 ' ExecuteScalar returns Nothing only when no row matches, so True means at least
                 ' one row has the value. Duplicates still give True.
-                If objCommand.ExecuteScalar Is Nothing Then
+                Dim objResult As Object = objCommand.ExecuteScalar
+                objConnection.Close()
+                If objResult Is Nothing Then
                     Return False
                 End If
                 Return True
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -211,8 +216,11 @@ Namespace MsEmployees
                 Next
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             ' The list is sorted by the date part of LastUpdateTime, newest first, then by
@@ -278,8 +286,11 @@ Namespace MsEmployees
                 Next
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -311,8 +322,11 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strID", strID)
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -334,8 +348,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -352,8 +369,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -392,8 +412,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -436,8 +459,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -462,8 +488,11 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strCompanyName", "%" & frmMainMenu.GetCompanyName & "%")
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -487,17 +516,20 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strCompanyName", "%" & frmMainMenu.GetCompanyName & "%")
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
         End Function
 
         ''' <summary>
-        ''' Each text filter is matched as a substring with LIKE '%value%'. An empty filter still
-        ''' leaves out rows whose column is NULL, because NULL LIKE '%%' is not true. For example,
-        ''' an employee with a NULL MiddleName never appears in a search.
+        ''' Each text filter is matched as a substring with LIKE '%value%'. A NULL name or number
+        ''' counts as empty, so an empty filter leaves out no row; an employee with a NULL
+        ''' MiddleName still appears in a search.
         ''' </summary>
         Public Function GetDataTableSearch(ByVal strBadgeNo As String, ByVal strEmployeeNo As String,
                                            ByVal strFirstName As String, ByVal strMiddleName As String, ByVal strLastName As String,
@@ -505,7 +537,7 @@ Namespace MsEmployees
                                            Optional ByVal strSupervisor As String = "") As DataTable
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
 
@@ -554,9 +586,9 @@ Namespace MsEmployees
                 ", CONVERT(datetime, (SUBSTRING(LTRIM(RTRIM(LastUpdateTime)),1,8)), 101) as dtmLastUpdateTime " & _
                 " , CASE WHEN E.Training = '1' THEN 'Yes' ELSE 'No' END as strTraining " & _
                 " , CASE WHEN (SELECT COUNT(ID) FROM EmployeeComments WHERE EmployeeID = E.ID) > 0 THEN 'Yes' ELSE 'No' END as strComment " & _
-                " FROM Employee E WHERE UploadStatus = 0 AND strCompanyName LIKE @strCompanyName " & cmdWhereBadgeRange & " AND BadgeNo LIKE @strBadgeNo " &
-                            "AND EmployeeNo LIKE @strEmployeeNo AND FirstName LIKE @strFirstName " &
-                            "AND MiddleName LIKE @strMiddleName AND LastName LIKE @strLastName " &
+                " FROM Employee E WHERE UploadStatus = 0 AND strCompanyName LIKE @strCompanyName " & cmdWhereBadgeRange & " AND ISNULL(BadgeNo, '') LIKE @strBadgeNo " &
+                            "AND ISNULL(EmployeeNo, '') LIKE @strEmployeeNo AND ISNULL(FirstName, '') LIKE @strFirstName " &
+                            "AND ISNULL(MiddleName, '') LIKE @strMiddleName AND ISNULL(LastName, '') LIKE @strLastName " &
                             "AND NewHire LIKE @strNewHire AND dtmCreatedDate >= '" & Format(dtmStartDate, "MM/dd/yyyy") & "' " &
                             "AND dtmCreatedDate <= " &
                             " '" & Format(dtmEndDate, "MM/dd/yyyy") & "' ORDER BY CONVERT(datetime, (SUBSTRING(LTRIM(RTRIM(LastUpdateTime)),1,8)), 101) DESC, dtmCreatedDate DESC, EmployeeNo DESC"
@@ -571,8 +603,12 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strNewHire", "%" & strNewHire & "%")
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
+                End Using
             Catch
             End Try
             Return dtList
@@ -585,7 +621,7 @@ Namespace MsEmployees
         Public Function getDatByID(ByVal strID As String) As EmployeesData
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim strSql As String
                 strSql = "SELECT * FROM Employee " & _
@@ -608,6 +644,7 @@ Namespace MsEmployees
                 End Try
                 objConnection.Close()
                 Return objData
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -618,7 +655,7 @@ Namespace MsEmployees
         ''' BY is given, so when several rows share the number, which ID comes last is not fixed.
         ''' </summary>
         Public Function getLastID(ByVal strID As String) As Integer
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim strSql As String
             strSql = "SELECT COALESCE(ID,0) as ID FROM Employee WHERE EmployeeNo = @strID"
@@ -641,6 +678,7 @@ Namespace MsEmployees
             End Try
             objConnection.Close()
             Return intID
+            End Using
         End Function
 
         ''' <summary>
@@ -648,7 +686,7 @@ Namespace MsEmployees
         ''' set order.
         ''' </summary>
         Public Function getEmployeeIDByBadgeNo(ByVal strBadgeNo As String) As Integer
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim strSql As String
             strSql = "SELECT COALESCE(ID,0) as ID FROM Employee WHERE BadgeNo = @strBadgeNo"
@@ -671,6 +709,7 @@ Namespace MsEmployees
             End Try
             objConnection.Close()
             Return intID
+            End Using
         End Function
 
         ''' <summary>
@@ -678,7 +717,7 @@ Namespace MsEmployees
         ''' of several rows sharing the number the highest ID wins. Returns 0 when none match.
         ''' </summary>
         Public Function getEmployeeIDByEmployeeNo(ByVal strEmployeeNo As String) As Integer
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim strSql As String
             strSql = "SELECT TOP 1 COALESCE(ID,0) as ID FROM Employee WHERE EmployeeNo = @strEmployeeNo ORDER BY ID DESC"
@@ -701,6 +740,7 @@ Namespace MsEmployees
             End Try
             objConnection.Close()
             Return intID
+            End Using
         End Function
 
         ''' <summary>
@@ -708,7 +748,7 @@ Namespace MsEmployees
         ''' SocialSecurityNo, or 0 when none match.
         ''' </summary>
         Public Function getEmployeeIDBySocialSecurityNo(ByVal strSS As String) As Integer
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim strSql As String
             strSql = "SELECT TOP 1 COALESCE(ID,0) as ID FROM Employee WHERE SocialSecurityNo = @SocialSecurityNo ORDER BY ID DESC"
@@ -731,6 +771,7 @@ Namespace MsEmployees
             End Try
             objConnection.Close()
             Return intID
+            End Using
         End Function
 
         ''' <summary>
@@ -753,6 +794,8 @@ Namespace MsEmployees
                 Return True
             Catch ex As Exception
                 Throw ex
+            Finally
+                objConnection.Close()
             End Try
         End Function
 
@@ -788,7 +831,7 @@ Namespace MsEmployees
         ''' UploadStatus = 0. strID is trimmed, so it may not be Nothing.
         ''' </summary>
         Public Sub UpdateStatusUpload(ByVal strID As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -800,6 +843,7 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -807,7 +851,7 @@ Namespace MsEmployees
         ''' Both values are trimmed, so neither may be Nothing.
         ''' </summary>
         Public Sub UpdateAptNo(ByVal strID As String, ByVal strAptNo As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -820,6 +864,7 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -828,7 +873,7 @@ Namespace MsEmployees
         ''' their place in the lists.
         ''' </summary>
         Public Sub UpdateDataFromExcel(ByVal objData As EmployeesData)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -849,6 +894,7 @@ Namespace MsEmployees
             OBjCommand.Parameters.AddWithValue("@strCustomFieldValue1", objData.strCustomFieldValue1)
             OBjCommand.ExecuteNonQuery()
             objConnection.Close()
+            End Using
         End Sub
 
 #End Region
@@ -863,7 +909,7 @@ Namespace MsEmployees
         ''' fail.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeesData)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1070,13 +1116,14 @@ Namespace MsEmployees
                 OBjCommand.ExecuteNonQuery()
             End If
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
         ''' par_function is not read; this routine always inserts.
         ''' </summary>
         Private Sub p_UpdateDataFromExcelCustom(ByVal par_function As String, ByVal objData As EmployeesData, ByVal strMaritalStatus As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1174,6 +1221,7 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -1195,8 +1243,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1225,8 +1276,11 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@strEndID", strEndID)
                 objCommand.Connection = objConnection
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1238,7 +1292,7 @@ Namespace MsEmployees
         ''' includes the previous selection. The same ID queued twice is stored twice.
         ''' </summary>
         Public Sub InsertDataToReportFormI9(ByVal strID As Integer, ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1252,13 +1306,14 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
         ''' Clears only the given user's queue, so other users' pending I-9 selections stay.
         ''' </summary>
         Public Sub DeleteDataFromReportFormI9(ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1270,13 +1325,14 @@ Namespace MsEmployees
             OBjCommand.Parameters.AddWithValue("@Username", strUsername)
             OBjCommand.ExecuteNonQuery()
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
         ''' Same queueing rule as the I-9 queue, applied to RptFormW4.
         ''' </summary>
         Public Sub InsertDataToReportFormW4(ByVal strID As Integer, ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1290,10 +1346,11 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         Public Sub DeleteDataFromReportFormW4(ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1305,6 +1362,7 @@ Namespace MsEmployees
             OBjCommand.Parameters.AddWithValue("@Username", strUsername)
             OBjCommand.ExecuteNonQuery()
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -1312,7 +1370,7 @@ Namespace MsEmployees
         ''' rows back for the current user.
         ''' </summary>
         Public Sub InsertDataToReportBadge(ByVal strID As Integer, ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1326,10 +1384,11 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
         Public Sub DeleteDataFromReportBadge(ByVal strUsername As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1341,6 +1400,7 @@ Namespace MsEmployees
             OBjCommand.Parameters.AddWithValue("@Username", strUsername)
             OBjCommand.ExecuteNonQuery()
             objConnection.Close()
+            End Using
         End Sub
 
         ''' <summary>
@@ -1365,8 +1425,11 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@appPath", appPath)
                 objCommand.Parameters.AddWithValue("@strID", strID)
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1393,8 +1456,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Parameters.AddWithValue("@appPath", appPath)
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1466,8 +1532,11 @@ Namespace MsEmployees
                 objCommand.Parameters.AddWithValue("@appPath", appPath)
                 objCommand.Parameters.AddWithValue("@strID", strID)
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1527,8 +1596,11 @@ Namespace MsEmployees
                 ' and the query would fail.
                 objCommand.Parameters.AddWithValue("@Username", If(frmMainMenu.m_strUserID, String.Empty))
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1552,8 +1624,11 @@ Namespace MsEmployees
                 objCommand.Connection = objConnection
                 objCommand.CommandText = strSQL
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1589,8 +1664,8 @@ Namespace MsEmployees
                                             " WHERE ( " & _
                                                    "(dtmCreatedDate >= '" & Format(dtmStartDate, "MM/dd/yyyy") & "' AND dtmCreatedDate <=  " & _
                 "'" & Format(dtmEndDate, "MM/dd/yyyy") & "') " & _
-                                                    "OR (dtmUpdatedDate >= '" & Format(dtmStartDate, "MM/dd/yyyy") & "' AND dtmUpdatedDate <=  " & _
-                "'" & Format(dtmEndDate, "MM/dd/yyyy") & "')" & _
+                                                    "OR (dtmUpdatedDate >= '" & Format(dtmStartDate, "MM/dd/yyyy") & "' AND dtmUpdatedDate <  " & _
+                "'" & Format(dtmEndDate.AddDays(1), "MM/dd/yyyy") & "')" & _
                                             " ) " & _
                                             " AND strCompanyName LIKE @strCompanyName "
                 If strNewHire = "0" Then
@@ -1607,8 +1682,11 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 objCommand.Parameters.AddWithValue("@strCompanyName", "%" & frmMainMenu.GetCompanyName & "%")
                 Dim objAdapter As New SqlDataAdapter(objCommand)
-                objAdapter.Fill(dtList)
-                objConnection.Close()
+                Try
+                    objAdapter.Fill(dtList)
+                Finally
+                    objConnection.Close()
+                End Try
             Catch
             End Try
             Return dtList
@@ -1622,7 +1700,7 @@ Namespace MsEmployees
 
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 Dim strSQL As String = "SELECT ID " &
@@ -1632,7 +1710,9 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 Dim objAdapter As New SqlDataAdapter(objCommand)
                 objAdapter.Fill(dtList)
+                objConnection.Close()
                 Return dtList
+                End Using
             Catch ex As Exception
                 MsgBox(ex.ToString())
             End Try
@@ -1645,7 +1725,7 @@ Namespace MsEmployees
 
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 Dim strSQL As String = "SELECT ID " &
@@ -1655,7 +1735,9 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 Dim objAdapter As New SqlDataAdapter(objCommand)
                 objAdapter.Fill(dtList)
+                objConnection.Close()
                 Return dtList
+                End Using
             Catch ex As Exception
                 MsgBox(ex.ToString())
             End Try
@@ -1669,7 +1751,7 @@ Namespace MsEmployees
 
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 Dim strSQL As String = "SELECT BadgeNo " &
@@ -1679,7 +1761,9 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 Dim objAdapter As New SqlDataAdapter(objCommand)
                 objAdapter.Fill(dtList)
+                objConnection.Close()
                 Return dtList
+                End Using
             Catch ex As Exception
                 MsgBox(ex.ToString())
             End Try
@@ -1693,7 +1777,7 @@ Namespace MsEmployees
 
             Dim dtList As DataTable = New DataTable
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 Dim strSQL As String = "SELECT BadgeNo " &
@@ -1703,7 +1787,9 @@ Namespace MsEmployees
                 objCommand.CommandText = strSQL
                 Dim objAdapter As New SqlDataAdapter(objCommand)
                 objAdapter.Fill(dtList)
+                objConnection.Close()
                 Return dtList
+                End Using
             Catch ex As Exception
                 MsgBox(ex.ToString())
             End Try
@@ -1715,8 +1801,9 @@ Namespace MsEmployees
         ''' own parameter name.
         ''' </summary>
         Public Sub Fix2014ErrorData(ByVal strID As String)
+            Dim objConnection As System.Data.SqlClient.SqlConnection = Nothing
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                objConnection = New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 objCommand.Connection = objConnection
@@ -1750,15 +1837,17 @@ Namespace MsEmployees
                 objCommand.CommandText = strSql
                 objCommand.Parameters.AddWithValue("@ID3", strID)
                 objCommand.ExecuteNonQuery()
-                objConnection.Close()
             Catch ex As Exception
                 MsgBox(ex.ToString())
+            Finally
+                If objConnection IsNot Nothing Then objConnection.Close()
             End Try
         End Sub
 
         Public Sub Fix2014ErrorDataQdanA(ByVal strID As String)
+            Dim objConnection As System.Data.SqlClient.SqlConnection = Nothing
             Try
-                Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+                objConnection = New System.Data.SqlClient.SqlConnection(strConnection)
                 objConnection.Open()
                 Dim objCommand As New SqlCommand
                 objCommand.Connection = objConnection
@@ -1792,9 +1881,10 @@ Namespace MsEmployees
                 objCommand.CommandText = strSql
                 objCommand.Parameters.AddWithValue("@ID4", strID)
                 objCommand.ExecuteNonQuery()
-                objConnection.Close()
             Catch ex As Exception
                 MsgBox(ex.ToString())
+            Finally
+                If objConnection IsNot Nothing Then objConnection.Close()
             End Try
         End Sub
 
@@ -1803,7 +1893,7 @@ Namespace MsEmployees
         ''' last one read wins.
         ''' </summary>
         Public Function getAptNoByEmployeeID(ByVal strID As String) As String
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim strSql As String
             strSql = "SELECT COALESCE(S1AptNo,'') as S1AptNo FROM FormI9 WHERE EmployeeID = @strID"
@@ -1826,6 +1916,7 @@ Namespace MsEmployees
             End Try
             objConnection.Close()
             Return strAptNo
+            End Using
         End Function
 
         ''' <summary>
@@ -1833,7 +1924,7 @@ Namespace MsEmployees
         ''' both.
         ''' </summary>
         Public Sub UpdatePDFFileName(ByVal strBadgeNo As String, ByVal strEmployeeNo As String, ByVal strFileName As String)
-            Dim objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
+            Using objConnection As New System.Data.SqlClient.SqlConnection(strConnection)
             objConnection.Open()
             Dim OBjCommand As System.Data.SqlClient.SqlCommand
             Dim strSql As String = String.Empty
@@ -1846,6 +1937,7 @@ Namespace MsEmployees
             OBjCommand.ExecuteNonQuery()
 
             objConnection.Close()
+            End Using
         End Sub
 
 #End Region

@@ -137,12 +137,22 @@ Public Class ReportImportTests
         Dim frmMain As frmMainMenu = LogIn()
         AddEmployee("G6NH1", "1")
         AddEmployee("G6NH0", "0")
+        ' created ten days ago and edited today: listed by its update
+        Using objConnection As New SqlConnection(BadgeEntry.strConnection)
+            objConnection.Open()
+            Dim objCommand As New SqlCommand("UPDATE Employee SET dtmCreatedDate = @p0, dtmUpdatedDate = @p1 WHERE ID = @p2", objConnection)
+            objCommand.Parameters.AddWithValue("@p0", Today.AddDays(-10))
+            objCommand.Parameters.AddWithValue("@p1", Now)
+            objCommand.Parameters.AddWithValue("@p2", AddEmployee("G6NH2", "1"))
+            objCommand.ExecuteNonQuery()
+        End Using
         frmMain.mnuRptNewHire.PerformClick()
         Dim frmReport As frmReportNewHire = Global.BadgeEntry.My.MyProject.Forms.frmReportNewHire
 
         frmReport.chkNewHire.Checked = True
         Dim dtbShown As DataTable = PreviewRows(frmReport.btnPrint)
         Assert.Contains("G6NH1", EmployeeNos(dtbShown))
+        Assert.Contains("G6NH2", EmployeeNos(dtbShown))
         Assert.DoesNotContain("G6NH0", EmployeeNos(dtbShown))
         Dim drRow As DataRow = dtbShown.Rows.Cast(Of DataRow).Single(Function(r) r("EmployeeNo").ToString = "G6NH1")
         Assert.Equal("Lopez, Ana", drRow("strEmployeeName"))
