@@ -16,7 +16,7 @@ Public Class EmployeesTablet
 #Region "Data Access Method"
     Function isDatExist(ByVal strID As String, ByVal Tipe As String) As Boolean
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim strSql As String = String.Empty
@@ -56,6 +56,7 @@ Public Class EmployeesTablet
             Else
                 Return True
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -77,10 +78,9 @@ Public Class EmployeesTablet
             End If
         End If
 
-        ' Any error from here on, including a failed open, is swallowed. An empty or partly filled
-        ' table is returned, so callers cannot tell a failure from no rows.
+        ' Any error from here on, including a failed open, is passed to the caller.
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim objCommand As New SqlCommand
@@ -97,8 +97,9 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
-        Catch
-
+            End Using
+        Catch ex As Exception
+            Throw ex
         End Try
 
         Return dtb
@@ -120,7 +121,7 @@ Public Class EmployeesTablet
         End If
 
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim objCommand As New SqlCommand
@@ -135,6 +136,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -160,7 +162,7 @@ Public Class EmployeesTablet
         End If
 
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim objCommand As New SqlCommand
@@ -175,6 +177,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -190,7 +193,7 @@ Public Class EmployeesTablet
     Function GetDataTableWithImages() As DataTable
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
 
@@ -203,6 +206,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -213,7 +217,7 @@ Public Class EmployeesTablet
     Function GetDataTableWithOutImages() As DataTable
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
 
@@ -226,6 +230,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -240,7 +245,7 @@ Public Class EmployeesTablet
     Function GetEmployeeTableForCombo() As DataTable
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
 
@@ -252,6 +257,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -262,7 +268,7 @@ Public Class EmployeesTablet
     Function GetEmployeeBadgeNoTableForCombo() As DataTable
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
 
@@ -274,6 +280,7 @@ Public Class EmployeesTablet
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -284,7 +291,7 @@ Public Class EmployeesTablet
     Function GetDataTableSearch(ByVal strBadgeNo As String, ByVal strEmployeeNo As String, ByVal strFirstName As String, ByVal strMiddleName As String, ByVal strLastName As String, ByVal dtmStartDate As DateTime, ByVal dtmEndDate As DateTime) As DataTable
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
 
@@ -295,26 +302,26 @@ Public Class EmployeesTablet
             ' trimmed LastUpdateTime are converted. A value SQL Server cannot convert fails the
             ' whole query, and the Catch then yields an empty table.
             strSQL = "SELECT E.*, STR(ID) as strID, Address + ', ' + City + ', ' + State + ', ' + PostalCode AS strAddress, CONVERT(nvarchar(10), dtmCreatedDate, 101) AS strCreatedDate, CONVERT(nvarchar(10), CONVERT(datetime, (SUBSTRING(LTRIM(RTRIM(LastUpdateTime)),1,8)), 101), 101) as LastUpdateTime , CONVERT(datetime, (SUBSTRING(LTRIM(RTRIM(LastUpdateTime)),1,8)), 101) as dtmLastUpdateTime  " & _
-                   " FROM Employee E WHERE UploadStatus = 0 AND BadgeNo LIKE '%' + @strBadgeNo + '%' AND EmployeeNo LIKE '%' + @strEmployeeNo + '%' AND FirstName LIKE '%' + @strFirstName + '%' AND MiddleName LIKE '%' + @strMiddleName + '%' AND LastName LIKE '%' + @strLastName + '%' " & _
-                   " AND dtmCreatedDate >= @dtmStartDate AND dtmCreatedDate <= @dtmEndDate" & _
+                   " FROM Employee E WHERE UploadStatus = 0 AND ISNULL(BadgeNo, '') LIKE '%' + @strBadgeNo + '%' AND ISNULL(EmployeeNo, '') LIKE '%' + @strEmployeeNo + '%' AND ISNULL(FirstName, '') LIKE '%' + @strFirstName + '%' AND ISNULL(MiddleName, '') LIKE '%' + @strMiddleName + '%' AND ISNULL(LastName, '') LIKE '%' + @strLastName + '%' " & _
+                   " AND dtmCreatedDate >= @dtmStartDate AND dtmCreatedDate < @dtmEndDate" & _
                    " ORDER BY CONVERT(datetime, (SUBSTRING(LTRIM(RTRIM(LastUpdateTime)),1,8)), 101) DESC, dtmCreatedDate DESC, EmployeeNo DESC"
             objCommand.CommandText = strSQL
-            ' A Nothing filter is sent as an empty string, making the pattern '%%'. That pattern
-            ' matches any non-NULL value, so a row whose column is NULL is still excluded even
-            ' when that filter is left blank. For example, a NULL MiddleName never matches.
+            ' A Nothing filter is sent as an empty string, making the pattern '%%'. With ISNULL
+            ' above that pattern matches every row, so a filter left blank excludes none.
             objCommand.Parameters.AddWithValue("@strBadgeNo", If(strBadgeNo, String.Empty))
             objCommand.Parameters.AddWithValue("@strEmployeeNo", If(strEmployeeNo, String.Empty))
             objCommand.Parameters.AddWithValue("@strFirstName", If(strFirstName, String.Empty))
             objCommand.Parameters.AddWithValue("@strMiddleName", If(strMiddleName, String.Empty))
             objCommand.Parameters.AddWithValue("@strLastName", If(strLastName, String.Empty))
-            ' Both bounds are cut to midnight. A row created at 10:00 on the end day is later than
-            ' the end bound and is not returned.
+            ' Both bounds are cut to midnight, and the end bound is the midnight after the end day,
+            ' so a row created at 10:00 on the end day is returned.
             objCommand.Parameters.AddWithValue("@dtmStartDate", dtmStartDate.Date)
-            objCommand.Parameters.AddWithValue("@dtmEndDate", dtmEndDate.Date)
+            objCommand.Parameters.AddWithValue("@dtmEndDate", dtmEndDate.Date.AddDays(1))
             objCommand.Connection = l_objConn
             Dim dta As New SqlDataAdapter(objCommand)
             dta.Fill(dtb)
             l_objConn.Close()
+            End Using
         Catch
 
         End Try
@@ -325,7 +332,7 @@ Public Class EmployeesTablet
     Function getDatByID(ByVal strID As String) As EmployeesTabletData
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim objCommand As SqlCommand
@@ -360,6 +367,7 @@ Public Class EmployeesTablet
             l_objConn.Close()
 
             Return objData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -369,7 +377,7 @@ Public Class EmployeesTablet
     Function getBadgeID(ByVal strID As String) As String
         Dim strBadgeID As String = String.Empty
         Try
-            Dim cnn As New SqlConnection(Setting.strConnection)
+            Using cnn As New SqlConnection(Setting.strConnection)
             cnn.Open()
             Dim strSql As String
             strSql = "SELECT BadgeID FROM EmployeesTablet " & _
@@ -401,6 +409,7 @@ Public Class EmployeesTablet
             cnn.Close()
 
             Return strBadgeID
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -410,7 +419,7 @@ Public Class EmployeesTablet
     Function getBadgeIDArchive(ByVal strID As String) As String
         Dim strBadgeID As String = String.Empty
         Try
-            Dim cnn As New SqlConnection(Setting.strConnection)
+            Using cnn As New SqlConnection(Setting.strConnection)
             cnn.Open()
             Dim strSql As String
             strSql = "SELECT BadgeID FROM EmployeeArchiveTablet " & _
@@ -441,6 +450,7 @@ Public Class EmployeesTablet
             cnn.Close()
 
             Return strBadgeID
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -450,7 +460,7 @@ Public Class EmployeesTablet
     Function getIDByBadgeID(ByVal strBadgeID As String) As String
         Dim strID As String = String.Empty
         Try
-            Dim cnn As New SqlConnection(Setting.strConnection)
+            Using cnn As New SqlConnection(Setting.strConnection)
             cnn.Open()
             Dim strSql As String
             strSql = "SELECT RowID FROM EmployeesTablet " & _
@@ -481,6 +491,7 @@ Public Class EmployeesTablet
             cnn.Close()
 
             Return strID
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -490,7 +501,7 @@ Public Class EmployeesTablet
     Function getDatByBadgeID(ByVal strID As String) As EmployeesTabletData
         Dim dtb As New DataTable
         Try
-            Dim l_objConn As New SqlConnection(Setting.strConnection)
+            Using l_objConn As New SqlConnection(Setting.strConnection)
             l_objConn.Open()
 
             Dim objCommand As SqlCommand
@@ -525,6 +536,7 @@ Public Class EmployeesTablet
             l_objConn.Close()
 
             Return objData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -533,7 +545,7 @@ Public Class EmployeesTablet
 
     Function getLastID(ByVal strID As String) As Integer
         Dim ID As Integer
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
         Dim strSQL As String = "SELECT COALESCE(RowID,0) as ID FROM EmployeesTablet WHERE EmployeeNo = @strID"
@@ -561,11 +573,12 @@ Public Class EmployeesTablet
         l_objConn.Close()
 
         Return ID
+        End Using
     End Function
 
     Function getEmployeeIDByBadgeNo(ByVal strBadgeNo As String) As Integer
 
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
         ' Returns 0 when no row matches. When several rows share the badge, the last one read is
@@ -592,11 +605,12 @@ Public Class EmployeesTablet
         l_objConn.Close()
 
         Return ID
+        End Using
     End Function
 
     Function getEmployeeIDByEmployeeNo(ByVal strEmployeeNo As String) As Integer
 
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
         ' The filter is on the EmployeeID column. Returns 0 when nothing matches, and the last row
@@ -623,6 +637,7 @@ Public Class EmployeesTablet
         l_objConn.Close()
 
         Return ID
+        End Using
     End Function
 
     ''' <summary>
@@ -652,6 +667,8 @@ Public Class EmployeesTablet
             End If
         Catch ex As Exception
             Throw ex
+        Finally
+            cnn.Close()
         End Try
     End Function
 
@@ -672,7 +689,7 @@ Public Class EmployeesTablet
     End Sub
 
     Sub UpdateStatusUpload(ByVal strID As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -691,10 +708,11 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub UpdateStatusUploadByBadgeOnline(ByVal strID As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -710,10 +728,11 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub UpdateSignaturePath(ByVal strID As String, ByVal strSignaturePath As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -731,6 +750,7 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -739,7 +759,7 @@ Public Class EmployeesTablet
     ''' </summary>
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeesTabletData)
 
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
         Dim strSql As String = String.Empty
         Dim objCommand As New SqlCommand
@@ -941,10 +961,11 @@ Public Class EmployeesTablet
         End If
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub DeleteByBadgeID(ByVal strBadgeID As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -962,10 +983,11 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub DeleteBySSNo(ByVal strSSNo As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -983,11 +1005,11 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub ArchieveEmployee(ByVal strID As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
-        l_objConn.Open()
+        Using l_objConn As New SqlConnection(Setting.strConnection)
 
 
         Dim strSql As String = String.Empty
@@ -997,6 +1019,7 @@ Public Class EmployeesTablet
         ' stops the archive here, before anything is copied or deleted. The returned badge number
         ' is not used further.
         Dim strBadgeNo As String = getBadgeID(strID.Trim)
+        l_objConn.Open()
 
         ' RowID is not in the column list, so the archived copy gets whatever RowID the archive
         ' table assigns. The tablet RowID cannot be used to find the record afterwards. The copy
@@ -1017,11 +1040,11 @@ Public Class EmployeesTablet
 
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub UndoArchieveEmployee(ByVal strID As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
-        l_objConn.Open()
+        Using l_objConn As New SqlConnection(Setting.strConnection)
 
 
         Dim strSql As String = String.Empty
@@ -1030,6 +1053,7 @@ Public Class EmployeesTablet
         ' getBadgeIDArchive throws when no archive row has this RowID, so an unknown id stops the
         ' restore here before either table changes.
         Dim strBadgeNo As String = getBadgeIDArchive(strID.Trim)
+        l_objConn.Open()
 
         ' The restored row gets a new RowID from EmployeesTablet. A record that is archived and
         ' restored does not keep its original RowID.
@@ -1048,10 +1072,11 @@ Public Class EmployeesTablet
 
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub SetExportedStatus(ByVal strBadgeID As String, ByVal bolStatus As Boolean)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -1069,10 +1094,11 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Sub UpdatePDFFileName(ByVal strID As String, ByVal strFileName As String)
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -1087,12 +1113,13 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
     Function getPDFFileName(ByVal strRowID As String) As String
         Dim strPDFFileName As String = String.Empty
         Try
-            Dim cnn As New SqlConnection(Setting.strConnection)
+            Using cnn As New SqlConnection(Setting.strConnection)
             cnn.Open()
             Dim strSql As String
             strSql = "SELECT strPDFFileName FROM EmployeesTablet " & _
@@ -1122,6 +1149,7 @@ Public Class EmployeesTablet
             cnn.Close()
 
             Return strPDFFileName
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -1131,7 +1159,7 @@ Public Class EmployeesTablet
 #Region "Delete All Data"
 
     Sub DeleteAllData()
-        Dim l_objConn As New SqlConnection(Setting.strConnection)
+        Using l_objConn As New SqlConnection(Setting.strConnection)
         l_objConn.Open()
 
 
@@ -1156,6 +1184,7 @@ Public Class EmployeesTablet
         objCommand.ExecuteNonQuery()
 
         l_objConn.Close()
+        End Using
     End Sub
 
 
