@@ -48,8 +48,8 @@ Public Class frmEmployer
     End Function
 
     ''' <summary>
-    ''' Insert leaves strDescription out, so the new row's ID is looked up by its print name and
-    ''' the whole row written once more.
+    ''' The database gives the ID, so the new row's ID is looked up by its print name and the
+    ''' whole row written once more.
     ''' </summary>
     Protected Overrides Function InsertData(ByVal objData As Object) As Boolean
         objEmployer.Insert(objData)

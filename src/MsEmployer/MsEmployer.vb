@@ -7,7 +7,7 @@ Namespace MsEmployer
         Public Function GetDataTable() As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 ' Any error is swallowed and an empty or partly filled table is returned.
@@ -16,6 +16,7 @@ Namespace MsEmployer
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
+                End Using
             Catch
             End Try
             Return dt
@@ -24,7 +25,7 @@ Namespace MsEmployer
         Public Function GetDataTableForCombo() As DataTable 'query does not knowing data
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
                 Dim cmd As New SqlCommand
                 ' ID 0 with an empty name is the blank choice, and it matches the default ID of a
@@ -37,7 +38,9 @@ Namespace MsEmployer
                 Dim da As New SqlDataAdapter(cmd)
                 da.Fill(dt)
                 conn.Close()
-            Catch
+                End Using
+            Catch ex As Exception
+                Throw
             End Try
             Return dt
         End Function
@@ -45,7 +48,7 @@ Namespace MsEmployer
         Public Function getDatByID(ByVal strID As String) As EmployerData
             Dim dt As New DataTable
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
 
                 Dim strSQL As String = "SELECT TOP 1 * FROM MsEmployer " & _
@@ -76,6 +79,7 @@ Namespace MsEmployer
 
                 conn.Close()
                 Return objData
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -84,7 +88,7 @@ Namespace MsEmployer
 
         Public Function isDataExist(ByVal strID As String) As Boolean
             Try
-                Dim conn As New SqlConnection(Setting.strConnection)
+                Using conn As New SqlConnection(Setting.strConnection)
                 conn.Open()
 
                 Dim strSQL As String = String.Empty
@@ -105,6 +109,7 @@ Namespace MsEmployer
                     End If
                 End With
                 Return True
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -126,7 +131,7 @@ Namespace MsEmployer
         End Sub
 
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployerData)
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
             Dim strSQL As String = String.Empty
             Dim cmd As New SqlCommand()
@@ -134,10 +139,10 @@ Namespace MsEmployer
 
             If par_function = "New" Then
                 ' ID is not in the column list, so the database supplies it. getLastID can find it
-                ' afterwards by EmployerPrintName. strDescription is written only by Edit, so
-                ' until an edit a new employer shows in the combo with whatever that column holds.
-                strSQL = "INSERT INTO MsEmployer (EmployerPrintName,EmployerPrintTitle,EmployerSignature,EmployerSignatureReport,EmployerBusinessOrganizationName,EmployerStreetNameAndNo,EmployerCity,EmployerState,EmployerZipCode,EmployerOfficeCode,EmployerIdentificationNumber,EmployerPrintNameFirst,strBadgeRange,bolUseFarmInI9Page1, strNewHireEnglishFilename, strNewHireSpanishFilename) " & _
-                       "VALUES (@EmployerPrintName,@EmployerPrintTitle,@EmployerSignature,@EmployerSignatureReport,@EmployerBusinessOrganizationName,@EmployerStreetNameAndNo,@EmployerCity,@EmployerState,@EmployerZipCode,@EmployerOfficeCode,@EmployerIdentificationNumber,@EmployerPrintNameFirst,@strBadgeRange,@bolUseFarmInI9Page1, @strNewHireEnglishFilename, @strNewHireSpanishFilename)"
+                ' afterwards by EmployerPrintName. strDescription is written here as well as by
+                ' Edit, so a new employer shows in the combo with its description.
+                strSQL = "INSERT INTO MsEmployer (EmployerPrintName,EmployerPrintTitle,EmployerSignature,EmployerSignatureReport,EmployerBusinessOrganizationName,EmployerStreetNameAndNo,EmployerCity,EmployerState,EmployerZipCode,EmployerOfficeCode,EmployerIdentificationNumber,EmployerPrintNameFirst,strBadgeRange,bolUseFarmInI9Page1, strNewHireEnglishFilename, strNewHireSpanishFilename, strDescription) " & _
+                       "VALUES (@EmployerPrintName,@EmployerPrintTitle,@EmployerSignature,@EmployerSignatureReport,@EmployerBusinessOrganizationName,@EmployerStreetNameAndNo,@EmployerCity,@EmployerState,@EmployerZipCode,@EmployerOfficeCode,@EmployerIdentificationNumber,@EmployerPrintNameFirst,@strBadgeRange,@bolUseFarmInI9Page1, @strNewHireEnglishFilename, @strNewHireSpanishFilename, @strDescription)"
                 cmd.CommandText = strSQL
 
                 cmd.Parameters.AddWithValue("@EmployerPrintName", objData.EmployerPrintName)
@@ -156,6 +161,7 @@ Namespace MsEmployer
                 cmd.Parameters.AddWithValue("@bolUseFarmInI9Page1", objData.bolUseFarmInI9Page1)
                 cmd.Parameters.AddWithValue("@strNewHireEnglishFilename", objData.strNewHireEnglishFilename)
                 cmd.Parameters.AddWithValue("@strNewHireSpanishFilename", objData.strNewHireSpanishFilename)
+                cmd.Parameters.AddWithValue("@strDescription", objData.strDescription)
 
             ElseIf par_function = "Edit" Then
                 ' Every column is overwritten, including strDescription. A field left empty in
@@ -203,11 +209,12 @@ Namespace MsEmployer
             ' InvalidOperationException.
             cmd.ExecuteNonQuery()
             conn.Close()
+            End Using
         End Sub
 
         Public Function getLastID(strID As String) As Integer
             Dim intReturn As Integer
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             ' The argument is a print name, not an ID. Among rows with that EmployerPrintName the
@@ -235,6 +242,7 @@ Namespace MsEmployer
 
             conn.Close()
             Return intReturn
+            End Using
         End Function
     End Class
 
