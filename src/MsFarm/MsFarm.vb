@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Namespace MsFarm
 ''' <summary>
 ''' Data access for the MsFarm table. Each method opens its own connection from strConnection and
-''' closes it on the normal path.
+''' closes it, also when a call throws.
 ''' </summary>
 Public Class Farm
 
@@ -15,8 +15,9 @@ Public Class Farm
     Public Function GetDataTable() As DataTable
         Dim dtReturn As New DataTable
 
+        Dim cn As SqlConnection = Nothing
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            cn = New SqlConnection(strConnection)
             cn.Open()
 
             ' Create the DataAdapter.
@@ -30,10 +31,10 @@ Public Class Farm
             sda = New SqlDataAdapter(cmd)
 
             sda.Fill(dtReturn)
-
-            cn.Close()
         Catch ex As Exception
 
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
 
         Return dtReturn
@@ -47,8 +48,8 @@ Public Class Farm
      Public Function GetDataTableForCombo(ByVal strLike As String) As DataTable
         Dim dtReturn As New DataTable
 
+        Dim cn As SqlConnection = New SqlConnection(strConnection)
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             ' Create the DataAdapter.
@@ -71,7 +72,9 @@ Public Class Farm
 
             cn.Close()
         Catch ex As Exception
-
+            Throw ex
+        Finally
+            cn.Close()
         End Try
 
         Return dtReturn
@@ -83,8 +86,8 @@ Public Class Farm
     Public Function getDatByID(ByVal strID As String) As FarmData
         Dim dtReturn As New DataTable
 
+        Dim cn As SqlConnection = New SqlConnection(strConnection)
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = "SELECT TOP 1 * FROM MsFarm  WHERE ID = @strID"
@@ -121,6 +124,8 @@ Public Class Farm
             Return objData
         Catch ex As Exception
             Throw ex
+        Finally
+            cn.Close()
         End Try
     End Function
     
@@ -131,8 +136,8 @@ Public Class Farm
      Public Function getDatByName(ByVal strID As String) As FarmData
         Dim dtReturn As New DataTable
 
+        Dim cn As SqlConnection = New SqlConnection(strConnection)
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = "SELECT TOP 1 * FROM MsFarm  WHERE strFarm = @strID"
@@ -165,6 +170,8 @@ Public Class Farm
             Return objData
         Catch ex As Exception
             Throw ex
+        Finally
+            cn.Close()
         End Try
     End Function
     
@@ -175,6 +182,7 @@ Public Class Farm
     Public Function getPhoneNoByFarm(ByVal strID As String) As String
             Dim cn1 As SqlConnection = New SqlConnection(strConnection)
             cn1.Open()
+            Try
 
             Dim strSQL As String = "SELECT COALESCE(strPhoneNo,'') as strValue FROM MsFarm WHERE strFarm = @strID"
 
@@ -199,9 +207,11 @@ Public Class Farm
                     dtrSQL.Close()
                 End If
             End Try
-            cn1.Close()
 
             Return result
+            Finally
+                cn1.Close()
+            End Try
     End Function
 
     ''' <summary>
@@ -209,8 +219,8 @@ Public Class Farm
     ''' at least one row matches.
     ''' </summary>
     Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
+        Dim cn As SqlConnection = New SqlConnection(strConnection)
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = String.Empty
@@ -237,6 +247,8 @@ Public Class Farm
             End If
         Catch ex As Exception
             Throw ex
+        Finally
+            cn.Close()
         End Try
 
     End Function
@@ -322,8 +334,11 @@ Public Class Farm
             cmd.Parameters.AddWithValue("@strID", objData.ID)
         End If
 
-        cmd.ExecuteNonQuery()
-        cn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
     End Sub
     
     ''' <summary>
@@ -333,6 +348,7 @@ Public Class Farm
     Public Function getLastID(ByVal strID As String) As Integer
             Dim cn1 As SqlConnection = New SqlConnection(strConnection)
             cn1.Open()
+            Try
 
             Dim strSQL As String = "SELECT COALESCE(ID,0) as ID FROM MsFarm WHERE strFarm = @strID"
 
@@ -357,9 +373,11 @@ Public Class Farm
                     dtrSQL.Close()
                 End If
             End Try
-            cn1.Close()
 
             Return result
+            Finally
+                cn1.Close()
+            End Try
     End Function
 
 End Class
