@@ -30,7 +30,7 @@ Public Class FormI9
             ' This is the base folder that the select prepends to every stored signature file
             ' name. It is taken from the same assembly location as the logo paths.
             Dim strpath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-            Dim objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
+            Using objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
             objDBconnection.Open()
             Dim objcommand As New SqlClient.SqlCommand
 
@@ -217,11 +217,12 @@ Public Class FormI9
             objcommand.Parameters.AddWithValue("@strStoplogo", strStoplogo)
             Dim objDataAdapter As New SqlDataAdapter(objcommand)
             ' The connection is already open, so Fill runs the query on it and leaves it open. The
-            ' explicit Close that follows is what releases it.
+            ' explicit Close that follows releases it on success.
             objDataAdapter.Fill(objData)
             objDBconnection.Close()
+            End Using
         Catch ex As Exception
-
+            Throw
         End Try
         Return objData
     End Function
@@ -433,7 +434,7 @@ Public Class FormI9
         Dim objData As New DataTable
         Try
             Dim strpath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
-            Dim objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
+            Using objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
             objDBconnection.Open()
             Dim objcommand As New SqlClient.SqlCommand
 
@@ -600,8 +601,9 @@ Public Class FormI9
             Dim objDataAdapter As New SqlDataAdapter(objcommand)
             objDataAdapter.Fill(objData)
             objDBconnection.Close()
+            End Using
         Catch ex As Exception
-
+            Throw
         End Try
         Return objData
     End Function
@@ -612,8 +614,7 @@ Public Class FormI9
     Public Function getDatByID(ByVal strID As String) As FormI9Data
         Dim dtData As New DataTable
         Try
-            Dim objDBconnection As SqlConnection
-            objDBconnection = New SqlConnection(Setting.strConnection)
+            Using objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
             objDBconnection.Open()
 
             ' The select holds personal columns from Employee, looked-up title text and all FormI9
@@ -622,10 +623,10 @@ Public Class FormI9
                                 " E.Address, E.City, E.State, E.PostalCode, E.SocialSecurityNo, E.ImigrationStatus, E.EmployeeSignature, " & _
                                 " E.Email, E.PhoneNo, " & _
                                 " COALESCE(DTA.strTitle,'') as R_S2ListADocTitle, COALESCE(DTB.strTitle,'') as R_S2ListBDocTitle, COALESCE(DTC.strTitle,'') as R_S2ListCDocTitle, " & _
-                                " COALESCE(DTD.strTitle,'') as R_S2ListADocTitle2, COALESCE(DTE.strTitle,'') as R_S2ListBDocTitle3, " & _
+                                " COALESCE(DTD.strTitle,'') as R_S2ListADocTitle2, COALESCE(DTE.strTitle,'') as R_S2ListADocTitle3, " & _
                                 " F.* FROM Employee E" & _
                                 " LEFT JOIN FormI9 F ON E.ID = F.EmployeeID" & _
-                                " LEFT JOIN MsDocumentTitle DTA ON F.S2ListADocTitleID = DTA.intNo LEFT JOIN MsDocumentTitle DTB ON F.S2ListBDocTitleID = DTB.intNo LEFT JOIN MsDocumentTitle DTC ON F.S2ListCDocTitleID = DTC.intNo LEFT JOIN MsDocumentTitle DTD ON F.S2ListADocTitle2 = DTD.intNo LEFT JOIN MsDocumentTitle DTE ON F.S2ListADocTitle3 = DTE.intNo WHERE E.ID = @strID"
+                                " LEFT JOIN MsDocumentTitle DTA ON F.S2ListADocTitleID = DTA.intNo LEFT JOIN MsDocumentTitle DTB ON F.S2ListBDocTitleID = DTB.intNo LEFT JOIN MsDocumentTitle DTC ON F.S2ListCDocTitleID = DTC.intNo LEFT JOIN MsDocumentTitle DTD ON F.S2ListADocTitleID2 = DTD.intNo LEFT JOIN MsDocumentTitle DTE ON F.S2ListADocTitleID3 = DTE.intNo WHERE E.ID = @strID"
             Dim objCommand As New SqlClient.SqlCommand
             objCommand.Connection = objDBconnection
             objCommand.CommandText = strsql
@@ -651,6 +652,7 @@ Public Class FormI9
             End Try
             objDBconnection.Close()
             Return objData
+            End Using
         Catch ex As Exception
             Throw (ex)
         End Try
@@ -680,8 +682,7 @@ Public Class FormI9
     ''' before the branch is chosen and closed once the branch ends.
     ''' </summary>
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As FormI9Data)
-        Dim objDBconnection As SqlConnection
-        objDBconnection = New SqlConnection(Setting.strConnection)
+        Using objDBconnection As SqlConnection = New SqlConnection(Setting.strConnection)
         objDBconnection.Open()
         Dim strsql As String = ""
         Dim objCommand As New SqlClient.SqlCommand
@@ -859,7 +860,7 @@ Public Class FormI9
             objCommand.ExecuteNonQuery()
 
         ElseIf par_function = "Delete" Then
-            strsql = "DELETE FROM Employee WHERE EmployeeID = @strID"
+            strsql = "DELETE FROM FormI9 WHERE EmployeeID = @strID"
 
             objCommand.CommandText = strsql
             objCommand.Parameters.AddWithValue("@strID", objData.EmployeeID)
@@ -867,6 +868,7 @@ Public Class FormI9
         End If
         ' Reached only when the chosen statement ran without an error.
         objDBconnection.Close()
+        End Using
     End Sub
 End Class
 End Namespace
