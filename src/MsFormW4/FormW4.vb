@@ -44,15 +44,15 @@ Public Class FormW4
             Dim cms As New SqlCommand
 
             ' A non-empty MiddleName joins with a comma, so "Ann" and "Marie" become "Ann, Marie".
-            ' With no FormI9 row, I9.S1AptNo is NULL, and + concatenation then makes Address NULL
-            ' too. The ON 1 = 1 joins repeat each employee once for every settings and company
+            ' With no FormI9 row, I9.S1AptNo is NULL, and ISNULL then leaves Address as E.Address
+            ' alone. The ON 1 = 1 joins repeat each employee once for every settings and company
             ' row, so two settings rows give two result rows.
             sql = "SELECT CASE WHEN E.MiddleName <> '' " &
                         "THEN E.FirstName + ', ' + E.MiddleName " &
                         "ELSE E.FirstName " &
                   "END as FirstName, " &
                   "E.LastName, " &
-                  " E.Address + ' ' + I9.S1AptNo as Address, " &
+                  " E.Address + ISNULL(' ' + I9.S1AptNo, '') as Address, " &
                   "E.City + ', ' + E.State + ', ' + E.PostalCode as City, " &
                   "E.SocialSecurityNo, E.EmployeeSignature, E.EmployeeSignatureReport, " &
                   "  F.*, " &
@@ -78,9 +78,11 @@ Public Class FormW4
             cms.Parameters.AddWithValue("@strPath", strPath)
 
             Dim das As New SqlDataAdapter(cms)
-            das.Fill(dt)
-
-            cnn.Close()
+            Try
+                das.Fill(dt)
+            Finally
+                cnn.Close()
+            End Try
 
 
         Catch
@@ -115,7 +117,7 @@ Public Class FormW4
                         "ELSE E.FirstName " &
                   "END as FirstName, " &
                   "E.LastName, " &
-                  " E.Address + ' ' + I9.S1AptNo as Address, " &
+                  " E.Address + ISNULL(' ' + I9.S1AptNo, '') as Address, " &
                   "E.City + ', ' + E.State + ', ' + E.PostalCode as City, " &
                   "E.SocialSecurityNo, E.EmployeeSignature, E.EmployeeSignatureReport, " &
                   "CASE WHEN E.DateHire = '' THEN E.dtmCreatedDate ELSE E.DateHire END as dtmCreatedDate, " &
@@ -138,9 +140,11 @@ Public Class FormW4
             cms.Parameters.AddWithValue("@strPath", strPath)
 
             Dim das As New SqlDataAdapter(cms)
-            das.Fill(dt)
-
-            cnn.Close()
+            Try
+                das.Fill(dt)
+            Finally
+                cnn.Close()
+            End Try
 
 
         Catch
@@ -162,7 +166,7 @@ Public Class FormW4
 
         Try
 
-            Dim cnn As New SqlConnection(Setting.strConnection)
+            Using cnn As New SqlConnection(Setting.strConnection)
             cnn.Open()
 
             Dim sql As String = "SELECT E.FirstName, E.MiddleName, E.LastName, " &
@@ -196,11 +200,11 @@ Public Class FormW4
                 If Not data.IsClosed Then
                     data.Close()
                 End If
+                cnn.Close()
             End Try
 
-            cnn.Close()
-
             Return objData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -274,8 +278,11 @@ Public Class FormW4
 
         End If
 
-        cms.ExecuteNonQuery()
-        cnn.Close()
+        Try
+            cms.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
     End Sub
 
 End Class
