@@ -8,8 +8,9 @@ Public Class GroupAccess
     Public Function GetDataTable(ByVal strModuleID As String) As DataTable
         Dim result As New DataTable
 
+        Dim conn As SqlConnection = Nothing
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            conn = New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -28,6 +29,10 @@ Public Class GroupAccess
             adapter.Fill(result)
             conn.Close()
         Catch
+        Finally
+            If conn IsNot Nothing Then
+                conn.Close()
+            End If
         End Try
 
         Return result
@@ -36,8 +41,9 @@ Public Class GroupAccess
     Public Function getDatByID(ByVal strID As String, ByVal strFormID As String, ByVal strModuleID As String) As GroupAccessData
         Dim result As New DataTable
 
+        Dim Conn As SqlConnection = Nothing
         Try
-            Dim Conn As New SqlConnection(Setting.strConnection)
+            Conn = New SqlConnection(Setting.strConnection)
             Conn.Open()
 
             Dim sqlCommand As String
@@ -78,6 +84,10 @@ Public Class GroupAccess
             Return objData
         Catch ex As Exception
             Throw ex
+        Finally
+            If Conn IsNot Nothing Then
+                Conn.Close()
+            End If
         End Try
 
     End Function
@@ -103,6 +113,7 @@ Public Class GroupAccess
 
         Dim Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
+        Try
 
         Dim sqlCommand As String = String.Empty
         Dim cmd As New SqlCommand
@@ -112,6 +123,19 @@ Public Class GroupAccess
         If par_function = "New" Then
             sqlCommand = "INSERT INTO GroupAccess (FormID, GroupAccess, strView, strInsert, strUpdate, strDelete, strPrint, strModuleID) " &
                          "VALUES (@FormID, @GroupAccess, @View, @Insert, @Update, @Delete, @Print, @strModuleID)"
+            cmd.CommandText = sqlCommand
+            cmd.Parameters.AddWithValue("@FormID", objData.FormID)
+            cmd.Parameters.AddWithValue("@GroupAccess", objData.GroupAccess)
+            cmd.Parameters.AddWithValue("@View", objData.strView)
+            cmd.Parameters.AddWithValue("@Insert", objData.strInsert)
+            cmd.Parameters.AddWithValue("@Update", objData.strUpdate)
+            cmd.Parameters.AddWithValue("@Delete", objData.strDelete)
+            cmd.Parameters.AddWithValue("@Print", objData.strPrint)
+            cmd.Parameters.AddWithValue("@strModuleID", objData.strModuleID)
+            cmd.ExecuteNonQuery()
+        ElseIf par_function = "Edit" Then
+            sqlCommand = "UPDATE GroupAccess SET strView = @View, strInsert = @Insert, strUpdate = @Update, strDelete = @Delete, strPrint = @Print " &
+                         "WHERE GroupAccess = @GroupAccess AND FormID = @FormID AND strModuleID = @strModuleID"
             cmd.CommandText = sqlCommand
             cmd.Parameters.AddWithValue("@FormID", objData.FormID)
             cmd.Parameters.AddWithValue("@GroupAccess", objData.GroupAccess)
@@ -132,7 +156,9 @@ Public Class GroupAccess
 
         End If
 
+        Finally
         Conn.Close()
+        End Try
     End Sub
 
 End Class
