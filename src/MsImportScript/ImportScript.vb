@@ -9,7 +9,7 @@ Public Class ImportScript
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(SqlConnStr)
+            Using conn As New SqlConnection(SqlConnStr)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -24,6 +24,7 @@ Public Class ImportScript
             adapter = New SqlDataAdapter(cmd)
             adapter.Fill(result)
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -34,7 +35,7 @@ Public Class ImportScript
         Dim result As New DataTable
         Dim strResult As Boolean = False
         Try
-            Dim conn As New SqlConnection(SqlConnStr)
+            Using conn As New SqlConnection(SqlConnStr)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -48,6 +49,7 @@ Public Class ImportScript
                 strResult = True
             End If
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -56,7 +58,7 @@ Public Class ImportScript
 
     Public Function isDatExist(ByVal strID As String) As Boolean
         Try
-            Dim Conn As New SqlConnection(Setting.strConnection)
+            Using Conn As New SqlConnection(Setting.strConnection)
             Conn.Open()
 
             Dim sqlCommand As String = String.Empty
@@ -71,10 +73,13 @@ Public Class ImportScript
             cmd.Parameters.AddWithValue("@strID", strID)
 
             If cmd.ExecuteScalar() Is Nothing Then
+                Conn.Close()
                 Return False
             End If
 
+            Conn.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -84,8 +89,8 @@ Public Class ImportScript
     Public Function GetDataTable(ByVal strImportID As Integer) As DataTable
         Dim result As New DataTable
 
+        Dim conn As New SqlConnection(Setting.strConnection)
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -101,6 +106,8 @@ Public Class ImportScript
             adapter.Fill(result)
             conn.Close()
         Catch
+            conn.Close()
+            Throw
         End Try
 
         Return result
@@ -110,8 +117,8 @@ Public Class ImportScript
 
         Dim result As New DataTable
 
+        Dim conn As New SqlConnection(Setting.strConnection)
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -140,6 +147,8 @@ Public Class ImportScript
             adapter.Fill(result)
             conn.Close()
         Catch
+            conn.Close()
+            Throw
         End Try
 
         Return result
@@ -149,7 +158,7 @@ Public Class ImportScript
         Dim result As New DataTable
 
         Try
-            Dim Conn As New SqlConnection(Setting.strConnection)
+            Using Conn As New SqlConnection(Setting.strConnection)
             Conn.Open()
 
             Dim sqlCommand As String
@@ -183,6 +192,7 @@ Public Class ImportScript
             Conn.Close()
 
             Return objData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -207,15 +217,18 @@ Public Class ImportScript
         Dim Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
-        Dim cmd As New SqlCommand
-        cmd.Connection = Conn
-        cmd.CommandText = strQuery
-        cmd.ExecuteNonQuery()
-        Conn.Close()
+        Try
+            Dim cmd As New SqlCommand
+            cmd.Connection = Conn
+            cmd.CommandText = strQuery
+            cmd.ExecuteNonQuery()
+        Finally
+            Conn.Close()
+        End Try
     End Sub
 
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As ImportScriptData)
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
         Dim sqlCommand As String = String.Empty
@@ -242,10 +255,11 @@ Public Class ImportScript
         End If
 
         Conn.Close()
+        End Using
     End Sub
 
     Public Function GetLastImportLogCount() As Integer
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
         Dim sqlCommand As String
@@ -274,6 +288,7 @@ Public Class ImportScript
         Conn.Close()
 
         Return intLogCount
+        End Using
     End Function
 
 End Class
