@@ -11,7 +11,7 @@ Public Class IssuingAuthority
     ''' </summary>
     Public Function isDatExist(ByVal strID As String) As Boolean
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            Using cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = String.Empty
@@ -24,12 +24,14 @@ Public Class IssuingAuthority
 
             Dim NoOfRec As Object
             NoOfRec = cmd.ExecuteScalar
+            cn.Close()
 
             If NoOfRec Is Nothing Then
                 Return False
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -42,7 +44,7 @@ Public Class IssuingAuthority
         Dim dtReturn As New DataTable
 
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            Using cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             ' Create the DataAdapter.
@@ -58,6 +60,7 @@ Public Class IssuingAuthority
             sda.Fill(dtReturn)
 
             cn.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -71,7 +74,7 @@ Public Class IssuingAuthority
         Dim dtReturn As New DataTable
 
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            Using cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             ' Create the DataAdapter.
@@ -90,6 +93,7 @@ Public Class IssuingAuthority
             sda.Fill(dtReturn)
 
             cn.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -104,7 +108,7 @@ Public Class IssuingAuthority
         Dim dtReturn As New DataTable
 
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            Using cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = "SELECT * FROM MsIssuingAuthority  WHERE strIssuingAuthority = @strID"
@@ -133,6 +137,7 @@ Public Class IssuingAuthority
 
             cn.Close()
             Return objData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -157,6 +162,7 @@ Public Class IssuingAuthority
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As IssuingAuthorityData)
         Dim cn As SqlConnection = New SqlConnection(strConnection)
         cn.Open()
+        Try
 
         Dim strSQL As String = String.Empty
         Dim cmd As New SqlCommand
@@ -185,7 +191,9 @@ Public Class IssuingAuthority
         End If
 
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 End Class
