@@ -6,7 +6,7 @@ Public Class LogImportEmployee
 
     Public Function isDatExist(ByVal strID As String) As Boolean
         Try
-            Dim Conn As New SqlConnection(Setting.strConnection)
+            Using Conn As New SqlConnection(Setting.strConnection)
             Conn.Open()
 
             Dim sqlCommand As String = String.Empty
@@ -25,6 +25,7 @@ Public Class LogImportEmployee
             End If
 
             Return True
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -35,7 +36,7 @@ Public Class LogImportEmployee
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -50,7 +51,9 @@ Public Class LogImportEmployee
             adapter = New SqlDataAdapter(cmd)
             adapter.Fill(result)
             conn.Close()
-        Catch
+            End Using
+        Catch ex As Exception
+            Throw
         End Try
 
         Return result
@@ -61,7 +64,7 @@ Public Class LogImportEmployee
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -71,11 +74,11 @@ Public Class LogImportEmployee
 
             If strImportID = String.Empty Then
                 sql = "SELECT *  FROM LogImport WHERE BadgeNo LIKE '%' + @strBadgeNo + '%'  " & _
-                                    "AND dtmDate >= @dtmStartDate AND dtmDate <=  @dtmEndDate " & _
+                                    "AND dtmDate >= @dtmStartDate AND dtmDate <  @dtmEndDate " & _
                                     "ORDER BY dtmDate DESC"
             Else
                 sql = "SELECT *  FROM LogImport WHERE ImportID = @strImportID AND BadgeNo LIKE '%' + @strBadgeNo + '%'  " & _
-                                    "AND dtmDate >= @dtmStartDate AND dtmDate <=  @dtmEndDate " & _
+                                    "AND dtmDate >= @dtmStartDate AND dtmDate <  @dtmEndDate " & _
                                     "ORDER BY dtmDate DESC"
                 cmd.Parameters.AddWithValue("@strImportID", strImportID)
             End If
@@ -83,14 +86,16 @@ Public Class LogImportEmployee
 
             cmd.CommandText = sql
             cmd.Parameters.AddWithValue("@strBadgeNo", If(strBadgeNo, String.Empty))
-            cmd.Parameters.AddWithValue("@dtmStartDate", Format(dtmStartDate, "MM/dd/yyyy"))
-            cmd.Parameters.AddWithValue("@dtmEndDate", Format(dtmEndDate, "MM/dd/yyyy"))
+            cmd.Parameters.AddWithValue("@dtmStartDate", dtmStartDate.Date)
+            cmd.Parameters.AddWithValue("@dtmEndDate", dtmEndDate.Date.AddDays(1))
             cmd.Connection = conn
 
             adapter = New SqlDataAdapter(cmd)
             adapter.Fill(result)
             conn.Close()
-        Catch
+            End Using
+        Catch ex As Exception
+            Throw
         End Try
 
         Return result
@@ -100,7 +105,7 @@ Public Class LogImportEmployee
         Dim result As New DataTable
 
         Try
-            Dim Conn As New SqlConnection(Setting.strConnection)
+            Using Conn As New SqlConnection(Setting.strConnection)
             Conn.Open()
 
             Dim sqlCommand As String
@@ -134,6 +139,7 @@ Public Class LogImportEmployee
             Conn.Close()
 
             Return objData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -158,7 +164,7 @@ Public Class LogImportEmployee
 
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As LogImportEmployeeData)
 
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
         Dim sqlCommand As String = String.Empty
@@ -186,11 +192,12 @@ Public Class LogImportEmployee
         End If
 
         Conn.Close()
+        End Using
     End Sub
 
     Public Sub UpdateDataImportLogCount(ByVal intCount As Integer)
 
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
         Dim sqlCommand As String = String.Empty
@@ -205,10 +212,11 @@ Public Class LogImportEmployee
 
         cmd.ExecuteNonQuery()
         Conn.Close()
+        End Using
     End Sub
 
     Public Function GetLastImportLogCount() As Integer
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Conn.Open()
 
         Dim sqlCommand As String
@@ -238,6 +246,7 @@ Public Class LogImportEmployee
         Conn.Close()
 
         Return intLogCount
+        End Using
     End Function
 End Class
 
