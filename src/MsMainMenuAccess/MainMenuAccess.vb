@@ -17,7 +17,7 @@ Namespace MsMainMenuAccess
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -35,6 +35,7 @@ Namespace MsMainMenuAccess
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
+                End Using
             Catch
             End Try
             Return objDT
@@ -48,7 +49,7 @@ Namespace MsMainMenuAccess
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
                 Dim strsql As String = "SELECT * FROM MainMenuAccess  WHERE strModuleID = @strModuleID"
                 Dim objSqlCommand As New SqlCommand
@@ -81,6 +82,7 @@ Namespace MsMainMenuAccess
                 objCon.Close()
 
                 Return objData
+                End Using
 
             Catch ex As Exception
                 Throw ex
@@ -118,12 +120,16 @@ Namespace MsMainMenuAccess
             Dim objSqlCommand As New SqlCommand
             objSqlCommand.Connection = objCon
 
-            If par_function = "New" Then
+            If par_function = "New" OrElse par_function = "Edit" Then
                 ' The column list and the VALUES list must stay in the same order and count. The
                 ' parameters below bind by name, so the order of the AddWithValue calls does not
                 ' matter.
                 strsql = "INSERT INTO MainMenuAccess (strModuleID,bolBadgeEntry,bolFormI9 ,bolFormW4,bolSetting,bolDelimitedExport ,bolSettingBadge,bolExportToDT,bolExportToFamousSoftware ,bolExportToPDF,bolExportToBadgeOnline,bolReportTemplate,bolNewHire, bolCrew, bolTaskGroup, bolTrainer, bolPosition, bolAuditTrail, bolCompanyName) " & _
                     " VALUES (@strModuleID,@bolBadgeEntry,@bolFormI9,@bolFormW4,@bolSetting,@bolDelimitedExport ,@bolSettingBadge,@bolExportToDT,@bolExportToFamousSoftware ,@bolExportToPDF,@bolExportToBadgeOnline,@bolReportTemplate, @bolNewHire, @bolCrew, @bolTaskGroup, @bolTrainer, @bolPosition, @bolAuditTrail, @bolCompanyName) "
+                If par_function = "Edit" Then
+                    strsql = "UPDATE MainMenuAccess SET bolBadgeEntry = @bolBadgeEntry, bolFormI9 = @bolFormI9, bolFormW4 = @bolFormW4, bolSetting = @bolSetting, bolDelimitedExport = @bolDelimitedExport, bolSettingBadge = @bolSettingBadge, bolExportToDT = @bolExportToDT, bolExportToFamousSoftware = @bolExportToFamousSoftware, bolExportToPDF = @bolExportToPDF, bolExportToBadgeOnline = @bolExportToBadgeOnline, bolReportTemplate = @bolReportTemplate, bolNewHire = @bolNewHire, bolCrew = @bolCrew, bolTaskGroup = @bolTaskGroup, bolTrainer = @bolTrainer, bolPosition = @bolPosition, bolAuditTrail = @bolAuditTrail, bolCompanyName = @bolCompanyName " & _
+                        " WHERE strModuleID = @strModuleID"
+                End If
 
                 objSqlCommand.CommandText = strsql
                 objSqlCommand.Parameters.AddWithValue("@strModuleID", objData.strModuleID)
@@ -153,9 +159,11 @@ Namespace MsMainMenuAccess
                 objSqlCommand.Parameters.AddWithValue("@strModuleID", objData.strModuleID)
             End If
 
-            objSqlCommand.ExecuteNonQuery()
-
-            objCon.Close()
+            Try
+                objSqlCommand.ExecuteNonQuery()
+            Finally
+                objCon.Close()
+            End Try
         End Sub
 
     End Class
