@@ -8,14 +8,13 @@ Namespace MsMessageUpload
     Public Class MessageUpload
 
         ''' <summary>
-        ''' Returns every logged success. Failures are swallowed and give an empty or partial table
-        ''' instead of an exception.
+        ''' Returns every logged success. Failures are passed on to the caller as an exception.
         ''' </summary>
         Public Function GetDataTableSuccess() As DataTable
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -28,7 +27,9 @@ Namespace MsMessageUpload
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
+                End Using
             Catch
+                Throw
             End Try
             Return objDT
         End Function
@@ -37,7 +38,7 @@ Namespace MsMessageUpload
             Dim objDT As New DataTable
 
             Try
-                Dim objCon As New SqlConnection(strConnection)
+                Using objCon As New SqlConnection(strConnection)
                 objCon.Open()
 
                 Dim objSqlCommand As New SqlCommand
@@ -50,7 +51,9 @@ Namespace MsMessageUpload
                 objsqlDataAdapt.Fill(objDT)
 
                 objCon.Close()
+                End Using
             Catch
+                Throw
             End Try
             Return objDT
         End Function
@@ -92,6 +95,7 @@ Namespace MsMessageUpload
 
             Dim objCon As New SqlConnection(strConnection)
             objCon.Open()
+            Try
 
             Dim strsql As String = String.Empty
             Dim objSqlCommand As New SqlCommand
@@ -141,7 +145,9 @@ Namespace MsMessageUpload
 
             objSqlCommand.ExecuteNonQuery()
 
-            objCon.Close()
+            Finally
+                objCon.Close()
+            End Try
         End Sub
     End Class
 
