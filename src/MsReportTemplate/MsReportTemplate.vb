@@ -12,7 +12,7 @@ Public Class ReportTemplate
     Public Function getData() As DataTable
         Dim dtReturn As New DataTable
         Try
-            Dim cn As SqlConnection = New SqlConnection(strConnection)
+            Using cn As SqlConnection = New SqlConnection(strConnection)
             cn.Open()
 
             Dim strSql As String = "SELECT * FROM MsTemplateReport "
@@ -27,6 +27,7 @@ Public Class ReportTemplate
             sda.Fill(dtReturn)
 
             cn.Close()
+            End Using
         Catch ex As Exception
 
         End Try
