@@ -108,7 +108,7 @@ Public Class frmSettingExport
         ' table ends up empty.
         objSettingExport.DeleteAll()
 
-        Dim objConn As New SqlConnection(Setting.strConnection)
+        Using objConn As New SqlConnection(Setting.strConnection)
         Dim strSQL As String
         Dim objDataAdapter As SqlDataAdapter
         Dim objCmdBuilder As SqlCommandBuilder
@@ -142,6 +142,7 @@ Public Class frmSettingExport
             objDataSet.Tables("SettingExport").Rows.Add(objNewDataRow)
         Next
         objDataAdapter.Update(objDataSet, "SettingExport")
+        End Using
 
         Notification.ShowMessage("Data has been saved successfully")
         Call InsertToAuditTrail("Update", "Setting Export to Excel", "", "", "", "")

@@ -15,7 +15,7 @@ Namespace MsSettingExport
 
             Dim _dtb As New DataTable
             Try
-                Dim _cnn As New SqlConnection(strConnection)
+                Using _cnn As New SqlConnection(strConnection)
                 _cnn.Open()
                 Dim _dad As SqlDataAdapter
                 Dim _cmd As New SqlCommand
@@ -25,6 +25,7 @@ Namespace MsSettingExport
                 _dad = New SqlDataAdapter(_cmd)
                 _dad.Fill(_dtb)
                 _cnn.Close()
+                End Using
             Catch ex As Exception
             End Try
 
@@ -39,7 +40,7 @@ Namespace MsSettingExport
 
             Dim _dtb As New DataTable
             Try
-                Dim _cnn As New SqlConnection(strConnection)
+                Using _cnn As New SqlConnection(strConnection)
                 _cnn.Open()
                 Dim _dad As SqlDataAdapter
                 Dim _cmd As New SqlCommand
@@ -49,6 +50,7 @@ Namespace MsSettingExport
                 _dad = New SqlDataAdapter(_cmd)
                 _dad.Fill(_dtb)
                 _cnn.Close()
+                End Using
             Catch ex As Exception
             End Try
 
@@ -81,7 +83,7 @@ Namespace MsSettingExport
 
         Private Sub p_UpdateData(ByVal par_function As String, _
                                  ByVal objData As SettingExportData)
-            Dim _cnn As New SqlConnection(strConnection)
+            Using _cnn As New SqlConnection(strConnection)
             _cnn.Open()
             Dim _str As String = String.Empty
             Dim _cmd As New SqlCommand
@@ -111,8 +113,18 @@ Namespace MsSettingExport
                 _str = "DELETE FROM SettingExport"
                 _cmd.CommandText = _str
                 _cmd.ExecuteNonQuery()
+            ElseIf par_function = "Edit" Then
+                _str = "UPDATE SettingExport SET strDesc = @strDesc, intOrder = @intOrder, visible = @visible WHERE intID = @intID"
+                _cmd.CommandText = _str
+
+                _cmd.Parameters.AddWithValue("@intID", objData.intID)
+                _cmd.Parameters.AddWithValue("@strDesc", objData.strDesc)
+                _cmd.Parameters.AddWithValue("@intOrder", objData.intOrder)
+                _cmd.Parameters.AddWithValue("@visible", objData.visible)
+                _cmd.ExecuteNonQuery()
             End If
             _cnn.Close()
+            End Using
 
         End Sub
 
