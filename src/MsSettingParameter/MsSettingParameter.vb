@@ -16,8 +16,8 @@ Namespace MsSettingParameter
             Dim strSQL As String
             Dim dt As New DataTable
             Dim obj As SettingParameterData = Nothing
+            Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
                 strSQL = "SELECT * FROM SettingParameter"
 
@@ -47,6 +47,8 @@ Namespace MsSettingParameter
                 Return obj
             Catch ex As Exception
                 Throw ex
+            Finally
+                sqlConnection1.Close()
             End Try
         End Function
 
@@ -168,8 +170,11 @@ Namespace MsSettingParameter
                 objCmd.Parameters.AddWithValue("@strFTPLogin", objData.strFTPLogin)
                 objCmd.Parameters.AddWithValue("@strFTPPassword", objData.strFTPPassword)
             End If
-            objCmd.ExecuteNonQuery()
-            sqlConnection1.Close()
+            Try
+                objCmd.ExecuteNonQuery()
+            Finally
+                sqlConnection1.Close()
+            End Try
         End Sub
 
         ''' <summary>
@@ -190,11 +195,14 @@ Namespace MsSettingParameter
             "SET strParam4 = @strParam4 "
 
             objCmd.CommandText = strSQL
-            objCmd.Parameters.AddWithValue("@strParam4", strDirectory.Trim)
+            Try
+                objCmd.Parameters.AddWithValue("@strParam4", strDirectory.Trim)
 
 
-            objCmd.ExecuteNonQuery()
-            sqlConnection1.Close()
+                objCmd.ExecuteNonQuery()
+            Finally
+                sqlConnection1.Close()
+            End Try
         End Sub
 
         ''' <summary>
@@ -215,7 +223,12 @@ Namespace MsSettingParameter
             objCmd.CommandText = strPathImportDataEmployee
             objCmd.Connection = sqlConnection1
 
-            DtReader = objCmd.ExecuteReader()
+            Try
+                DtReader = objCmd.ExecuteReader()
+            Catch
+                sqlConnection1.Close()
+                Throw
+            End Try
             Dim strResult As String = ""
 
             Try
@@ -228,8 +241,8 @@ Namespace MsSettingParameter
                 Throw ex
             Finally
                 If Not DtReader.IsClosed Then DtReader.Close()
+                sqlConnection1.Close()
             End Try
-            sqlConnection1.Close()
 
             Return strResult
         End Function
@@ -252,11 +265,14 @@ Namespace MsSettingParameter
             "SET strDefaultWebcamResolution = @strDefaultWebcamResolution"
 
             objCmd.CommandText = strSQL
-            objCmd.Parameters.AddWithValue("@strDefaultWebcamResolution", prmResolution)
+            Try
+                objCmd.Parameters.AddWithValue("@strDefaultWebcamResolution", prmResolution)
 
 
-            objCmd.ExecuteNonQuery()
-            sqlConnection1.Close()
+                objCmd.ExecuteNonQuery()
+            Finally
+                sqlConnection1.Close()
+            End Try
         End Sub
 
     End Class
