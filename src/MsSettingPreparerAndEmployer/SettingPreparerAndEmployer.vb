@@ -15,8 +15,8 @@ Public Class SettingPreparerAndEmployer
     ''' </summary>
     Function getData() As SettingPreparerAndEmployerData
         Dim objDatTable As New DataTable
+        Dim conn As New SqlClient.SqlConnection(strConnection)
         Try
-            Dim conn As New SqlClient.SqlConnection(strConnection)
             conn.Open()
 
             Dim strSQLCommand As String
@@ -62,6 +62,8 @@ Public Class SettingPreparerAndEmployer
             Return objSPAE
         Catch ex As Exception
             Throw ex
+        Finally
+            conn.Close()
         End Try
     End Function
 
@@ -492,8 +494,11 @@ Public Class SettingPreparerAndEmployer
         ' The affected-row count is discarded. If the table is empty, the UPDATE matches zero
         ' rows, nothing is saved and no error is raised. If the table has several rows, all of
         ' them are overwritten.
-        oCmd.ExecuteNonQuery()
-        conn.Close()
+        Try
+            oCmd.ExecuteNonQuery()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 
