@@ -14,7 +14,7 @@ Public Class Setup
     Public Function GetOverrideList() As DataTable
         Dim dtRes As New DataTable
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             Dim sqlCmd As New SqlCommand
             Dim sqladapter As SqlDataAdapter
             Dim strSQL As String = "SELECT * FROM OverrideList"
@@ -25,6 +25,7 @@ Public Class Setup
             sqladapter = New SqlDataAdapter(sqlCmd)
             sqladapter.Fill(dtRes)
             conn.Close()
+            End Using
         Catch
         End Try
         Return dtRes
@@ -39,7 +40,7 @@ Public Class Setup
         Dim objData As SetupData
 
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             Dim strSQL As String = "SELECT * FROM Setup"
             Dim sqlCmd As New SqlCommand
             Dim drRes As SqlDataReader
@@ -65,6 +66,7 @@ Public Class Setup
                 End If
             End Try
             conn.Close()
+            End Using
             Return objData
         Catch ex As Exception
             Throw ex
@@ -77,7 +79,7 @@ Public Class Setup
     ''' </summary>
     Public Sub DeleteOverrideList()
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim sqlCmd As New SqlCommand
@@ -87,6 +89,7 @@ Public Class Setup
             sqlCmd.CommandText = strSQL
             sqlCmd.ExecuteNonQuery()
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -98,7 +101,7 @@ Public Class Setup
     ''' </summary>
     Public Sub InsertOverrideList(ByVal strID As String, ByVal strValue As String)
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim sqlCmd As New SqlCommand
@@ -112,6 +115,9 @@ Public Class Setup
 
             sqlCmd.ExecuteNonQuery()
             conn.Close()
+            End Using
+        Catch ex As SqlException
+            Throw
         Catch
 
         End Try
@@ -125,7 +131,7 @@ Public Class Setup
     End Sub
 
 	Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As SetupData)
-		Dim conn As New SqlConnection(Setting.strConnection)
+		Using conn As New SqlConnection(Setting.strConnection)
 		Dim strSQL As String = String.Empty
 		Dim sqlCmd As New SqlCommand
 
@@ -160,6 +166,7 @@ Public Class Setup
 		End If
 
 		conn.Close()
+		End Using
 	End Sub
 
 End Class
