@@ -75,7 +75,7 @@ Public Class frmSetupField
 
         Dim strSQL As String
         Dim cBuilder As SqlCommandBuilder
-        Dim Conn As New SqlConnection(Setting.strConnection)
+        Using Conn As New SqlConnection(Setting.strConnection)
         Dim SDA As SqlDataAdapter
         Dim ds As DataSet
         Dim dtb As DataTable
@@ -107,6 +107,7 @@ Public Class frmSetupField
         Next
 
         SDA.Update(ds, "SetupField")
+        End Using
 
         GARVOVAN.ComponentLib.Notification.ShowMessage("Data has been saved successfully")
         InsertToAuditTrail("Update", "Setup Field", "", "", "", "")

@@ -6,7 +6,7 @@ Public Class SetupField
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -18,6 +18,7 @@ Public Class SetupField
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -26,13 +27,12 @@ Public Class SetupField
 
     Public Function getDatByID(ByVal strID As String) As SetupFieldData
         Dim result As New DataTable
-        Dim conn As SqlConnection
         Dim resultData As SetupFieldData
         Dim cmd As SqlCommand
         Dim rdr As SqlDataReader
 
         Try
-            conn = New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strSQL As String = "SELECT * FROM SetupField " & _
@@ -57,6 +57,7 @@ Public Class SetupField
                 If Not rdr.IsClosed Then rdr.Close()
             End Try
             conn.Close()
+            End Using
 
             Return resultData
         Catch ex As Exception
@@ -66,7 +67,7 @@ Public Class SetupField
 
     Public Function isDataExist(ByVal strID As String) As Boolean
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -79,11 +80,10 @@ Public Class SetupField
 
             cmd.Parameters.AddWithValue("@strID", strID)
 
-            If Not cmd.ExecuteScalar Is Nothing Then
-                Return True
-            Else
-                Return False
-            End If
+            Dim exists As Boolean = Not cmd.ExecuteScalar Is Nothing
+            conn.Close()
+            Return exists
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -112,6 +112,7 @@ Public Class SetupField
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As SetupFieldData)
         Dim conn As New SqlConnection(strConnection)
         conn.Open()
+        Try
 
         Dim strExec As String = String.Empty
         Dim cmd As New SqlCommand
@@ -121,6 +122,16 @@ Public Class SetupField
             strExec = "INSERT INTO SetupField (strID, strDescription, strValue)" & _
                     " VALUES" & _
                     " (@strID, @strDescription, @strValue)"
+
+            cmd.CommandText = strExec
+            cmd.Parameters.AddWithValue("@strID", objData.strID)
+            cmd.Parameters.AddWithValue("@strDescription", objData.strDescription)
+            cmd.Parameters.AddWithValue("@strValue", objData.strValue)
+            cmd.ExecuteNonQuery()
+
+        ElseIf par_function = "Edit" Then
+            strExec = "UPDATE SetupField SET strDescription = @strDescription, strValue = @strValue" & _
+                    " WHERE strID = @strID"
 
             cmd.CommandText = strExec
             cmd.Parameters.AddWithValue("@strID", objData.strID)
@@ -140,7 +151,9 @@ Public Class SetupField
             cmd.ExecuteNonQuery()
         End If
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
 End Class
