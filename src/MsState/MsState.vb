@@ -11,7 +11,7 @@ Namespace MsState
         ''' </summary>
         Function isDatExist(ByVal strID As String, ByVal Tipe As String) As Boolean
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
 
                 Dim strSQL As String = String.Empty
@@ -31,11 +31,14 @@ Namespace MsState
 
                 ' ExecuteScalar gives Nothing only when no row matches. A match cannot be NULL,
                 ' because = never matches NULL.
-                If objCmd.ExecuteScalar Is Nothing Then
+                Dim objResult As Object = objCmd.ExecuteScalar
+                sqlConnection1.Close()
+                If objResult Is Nothing Then
                     Return False
                 Else
                     Return True
                 End If
+                End Using
 
 
             Catch ex As Exception
@@ -51,7 +54,7 @@ Namespace MsState
         Function GetDataTable() As DataTable
             Dim dt As New DataTable
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
 
                 Dim objCmd As New SqlClient.SqlCommand
@@ -63,6 +66,7 @@ Namespace MsState
 
                 Adapter.Fill(dt)
                 sqlConnection1.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -73,7 +77,7 @@ Namespace MsState
         Function GetDataTableForCombo() As DataTable
             Dim dt As New DataTable
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
 
                 Dim objCmd As New SqlClient.SqlCommand
@@ -85,6 +89,7 @@ Namespace MsState
 
                 Adapter.Fill(dt)
                 sqlConnection1.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -95,7 +100,7 @@ Namespace MsState
         Function GetDataTableForCombo(ByVal strCountry As String) As DataTable
             Dim dt As New DataTable
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
 
                 Dim objCmd As New SqlClient.SqlCommand
@@ -110,6 +115,7 @@ Namespace MsState
 
                 Adapter.Fill(dt)
                 sqlConnection1.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -120,7 +126,7 @@ Namespace MsState
         Function GetDataTableSearch(ByVal strState As String, ByVal strAbbreviation As String) As DataTable
             Dim dt As New DataTable
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
 
                 Dim objCmd As New SqlClient.SqlCommand
@@ -137,6 +143,7 @@ Namespace MsState
 
                 Adapter.Fill(dt)
                 sqlConnection1.Close()
+                End Using
             Catch ex As Exception
 
             End Try
@@ -154,7 +161,7 @@ Namespace MsState
             Dim dt As New DataTable
 
             Try
-                Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
+                Using sqlConnection1 As New SqlClient.SqlConnection(strConnection)
                 sqlConnection1.Open()
                 strSQL = "SELECT * FROM MsState  WHERE strAbbreviation = @strID"
 
@@ -169,9 +176,10 @@ Namespace MsState
 
                 Dim win_func As New WinFunction
                 Try
-                    DtReader.Read()
-                    obj = New StateData
-                    win_func.p_SetDataFromSqlReader(obj, DtReader)
+                    If DtReader.Read() Then
+                        obj = New StateData
+                        win_func.p_SetDataFromSqlReader(obj, DtReader)
+                    End If
                 Catch ex As Exception
                     Throw ex
                 Finally
@@ -180,6 +188,7 @@ Namespace MsState
                 sqlConnection1.Close()
 
                 Return obj
+                End Using
             Catch ex As Exception
                 Throw ex
             End Try
@@ -211,6 +220,7 @@ Namespace MsState
             Dim sqlConnection1 As New SqlClient.SqlConnection(strConnection)
             sqlConnection1.Open()
 
+            Try
             Dim strSQL As String = String.Empty
             Dim objCmd = New SqlClient.SqlCommand
             objCmd.Connection = sqlConnection1
@@ -252,8 +262,9 @@ Namespace MsState
 
             End If
 
-
-            sqlConnection1.Close()
+            Finally
+                sqlConnection1.Close()
+            End Try
         End Sub
 
 
