@@ -5,8 +5,8 @@ Public Class TrainingTaskGroup
     Public Function GetDataTable() As DataTable
         Dim result As New DataTable
 
+        Dim conn As New SqlConnection(strConnection)
         Try
-            Dim conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -18,7 +18,8 @@ Public Class TrainingTaskGroup
             da.Fill(result)
 
             conn.Close()
-        Catch
+        Finally
+            conn.Close()
         End Try
 
         Return result
@@ -27,7 +28,7 @@ Public Class TrainingTaskGroup
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -39,20 +40,21 @@ Public Class TrainingTaskGroup
             da.Fill(result)
 
             conn.Close()
-        Catch
+            End Using
+        Catch ex As Exception
+            Throw
         End Try
 
         Return result
     End Function
     Public Function getDatByID(ByVal strID As String) As TrainingTaskGroupData
         Dim result As New DataTable
-        Dim conn As SqlConnection
         Dim resultData As TrainingTaskGroupData
         Dim cmd As SqlCommand
         Dim rdr As SqlDataReader
 
         Try
-            conn = New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strSQL As String = "SELECT TOP 1 * FROM MsTrainingTaskGroup " & _
@@ -77,6 +79,7 @@ Public Class TrainingTaskGroup
                 If Not rdr.IsClosed Then rdr.Close()
             End Try
             conn.Close()
+            End Using
 
             Return resultData
         Catch ex As Exception
@@ -84,8 +87,8 @@ Public Class TrainingTaskGroup
         End Try
     End Function
     Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
+        Dim conn As New SqlConnection(strConnection)
         Try
-            Dim conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -112,6 +115,8 @@ Public Class TrainingTaskGroup
 
         Catch ex As Exception
             Throw ex
+        Finally
+            conn.Close()
         End Try
     End Function
     Public Sub Update(ByVal objData As TrainingTaskGroupData)
@@ -128,6 +133,7 @@ Public Class TrainingTaskGroup
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As TrainingTaskGroupData)
         Dim conn As New SqlConnection(strConnection)
         conn.Open()
+        Try
 
         Dim strExec As String = String.Empty
         Dim cmd As New SqlCommand
@@ -154,12 +160,14 @@ Public Class TrainingTaskGroup
         End If
         cmd.ExecuteNonQuery()
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
     Public Function getLastID(ByVal strID As String) As Integer
         Dim result As Integer
 
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim strSQL As String = "SELECT COALESCE(ID,0) as ID FROM MsTrainingTaskGroup WHERE strTaskGroup = @strID"
@@ -180,6 +188,7 @@ Public Class TrainingTaskGroup
         End Try
 
         conn.Close()
+        End Using
 
         Return result
     End Function
