@@ -6,7 +6,7 @@ Public Class TrainingTrainer
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -18,7 +18,9 @@ Public Class TrainingTrainer
             da.Fill(result)
 
             conn.Close()
-        Catch
+            End Using
+        Catch ex As Exception
+            Throw
         End Try
 
         Return result
@@ -27,7 +29,7 @@ Public Class TrainingTrainer
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -39,20 +41,21 @@ Public Class TrainingTrainer
             da.Fill(result)
 
             conn.Close()
-        Catch
+            End Using
+        Catch ex As Exception
+            Throw
         End Try
 
         Return result
     End Function
     Public Function getDatByID(ByVal strID As String) As TrainingTrainerData
         Dim result As New DataTable
-        Dim conn As SqlConnection
         Dim resultData As TrainingTrainerData
         Dim cmd As SqlCommand
         Dim rdr As SqlDataReader
 
         Try
-            conn = New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strSQL As String = "SELECT TOP 1 * FROM MsTrainingTrainer " & _
@@ -77,6 +80,7 @@ Public Class TrainingTrainer
                 If Not rdr.IsClosed Then rdr.Close()
             End Try
             conn.Close()
+            End Using
 
             Return resultData
         Catch ex As Exception
@@ -85,7 +89,7 @@ Public Class TrainingTrainer
     End Function
     Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -109,6 +113,7 @@ Public Class TrainingTrainer
             Else
                 Return False
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -126,7 +131,7 @@ Public Class TrainingTrainer
         p_UpdateData("Delete", objData)
     End Sub
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As TrainingTrainerData)
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim strExec As String = String.Empty
@@ -155,11 +160,12 @@ Public Class TrainingTrainer
         cmd.ExecuteNonQuery()
 
         conn.Close()
+        End Using
     End Sub
     Public Function getLastID(ByVal strID As String) As Integer
         Dim result As Integer
 
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim strSQL As String = "SELECT COALESCE(ID,0) as ID FROM MsTrainingTrainer WHERE strTrainer = @strID"
@@ -180,6 +186,7 @@ Public Class TrainingTrainer
         End Try
 
         conn.Close()
+        End Using
 
         Return result
     End Function
