@@ -6,7 +6,7 @@ Public Class User
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strSQL As String, cmd As SqlCommand, rdr As SqlDataReader, resultData As UserData
@@ -34,6 +34,7 @@ Public Class User
             conn.Close()
 
             Return resultData
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -41,7 +42,7 @@ Public Class User
 
     Public Function isUsernameExist(ByVal strUsername As String) As Boolean
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -59,6 +60,7 @@ Public Class User
             Else
                 Return False
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -68,7 +70,7 @@ Public Class User
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -81,6 +83,7 @@ Public Class User
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -89,7 +92,7 @@ Public Class User
 
     Public Function isPasswordCorrect(ByVal strUsername As String, ByVal strPassword As String) As Boolean
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -109,6 +112,7 @@ Public Class User
             Else
                 Return False
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -117,7 +121,7 @@ Public Class User
 
     Public Function changePassword(ByVal strUsername As String, ByVal strPassword As String)
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim strChk As String = String.Empty
@@ -131,11 +135,12 @@ Public Class User
             cmd.Parameters.AddWithValue("@strUsername", strUsername)
             cmd.Parameters.AddWithValue("@strPassword", strPassword)
 
-            If Not cmd.ExecuteScalar Is Nothing Then
+            If cmd.ExecuteNonQuery() > 0 Then
                 Return True
             Else
                 Return False
             End If
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -153,7 +158,7 @@ Public Class User
         p_UpdateData("Delete", objData)
     End Sub
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As UserData)
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim strExec As String = String.Empty
@@ -204,6 +209,7 @@ Public Class User
         cmd.ExecuteNonQuery()
 
         conn.Close()
+        End Using
     End Sub
 End Class
 End Namespace
