@@ -14,7 +14,7 @@ Public Class UserAccess
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = "SELECT * FROM MsUserAccess WHERE Username = @strID"
@@ -43,6 +43,7 @@ Public Class UserAccess
             conn.Close()
 
             Return objData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -55,7 +56,7 @@ Public Class UserAccess
     ''' </summary>
     Public Function isDatExist(ByVal strUsername As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -73,6 +74,7 @@ Public Class UserAccess
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -83,7 +85,7 @@ Public Class UserAccess
     ''' </summary>
     Public Function isUsernameExist(ByVal strUsername As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -101,6 +103,7 @@ Public Class UserAccess
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -114,7 +117,7 @@ Public Class UserAccess
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -124,6 +127,7 @@ Public Class UserAccess
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -161,7 +165,7 @@ Public Class UserAccess
     ''' sent as bit and Username as a string.
     ''' </summary>
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As UserAccessData)
-        Dim conn As New SqlConnection(Setting.strConnection)
+        Using conn As New SqlConnection(Setting.strConnection)
         conn.Open()
 
         Dim strQuery As String = String.Empty
@@ -234,10 +238,11 @@ Public Class UserAccess
         End If
 
         ' No exception is caught in this method, so server errors reach the caller and the
-        ' connection is closed only on success.
+        ' connection is closed when the Using block ends.
         command.ExecuteNonQuery()
 
         conn.Close()
+        End Using
     End Sub
 End Class
 
