@@ -14,7 +14,7 @@ Public Class UserGroup
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -24,6 +24,7 @@ Public Class UserGroup
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -38,7 +39,7 @@ Public Class UserGroup
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -48,6 +49,7 @@ Public Class UserGroup
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -63,7 +65,7 @@ Public Class UserGroup
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = "SELECT * FROM MsUserGroup " & _
@@ -96,6 +98,7 @@ Public Class UserGroup
             conn.Close()
 
             Return objData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -108,7 +111,7 @@ Public Class UserGroup
     ''' </summary>
     Public Function isDataExist(ByVal strID As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -126,6 +129,7 @@ Public Class UserGroup
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -135,7 +139,7 @@ Public Class UserGroup
     ''' </summary>
     Public Function isDataExistInUser(ByVal strID As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -153,6 +157,7 @@ Public Class UserGroup
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -163,7 +168,7 @@ Public Class UserGroup
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -175,8 +180,9 @@ Public Class UserGroup
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
-        Catch
-
+            End Using
+        Catch ex As Exception
+            Throw ex
         End Try
 
         Return dt
@@ -204,7 +210,7 @@ Public Class UserGroup
     ''' one after another.
     ''' </summary>
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As UserGroupData)
-        Dim conn As New SqlConnection(Setting.strConnection)
+        Using conn As New SqlConnection(Setting.strConnection)
         conn.Open()
 
         Dim strQuery As String = String.Empty
@@ -244,6 +250,7 @@ Public Class UserGroup
 
 
         conn.Close()
+        End Using
     End Sub
 End Class
 
