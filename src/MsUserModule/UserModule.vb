@@ -14,7 +14,7 @@ Public Class UserModule
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -24,6 +24,7 @@ Public Class UserModule
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -38,7 +39,7 @@ Public Class UserModule
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -48,6 +49,7 @@ Public Class UserModule
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
+            End Using
         Catch
 
         End Try
@@ -62,7 +64,7 @@ Public Class UserModule
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = "SELECT * FROM MsUserModule " & _
@@ -95,6 +97,7 @@ Public Class UserModule
             conn.Close()
 
             Return objData
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -107,7 +110,7 @@ Public Class UserModule
     ''' </summary>
     Public Function isDataExist(ByVal strID As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -125,6 +128,7 @@ Public Class UserModule
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -136,7 +140,7 @@ Public Class UserModule
     ''' </summary>
     Public Function isDataExistInUser(ByVal strID As String) As Boolean
         Try
-            Dim conn As New SqlConnection(Setting.strConnection)
+            Using conn As New SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim strQuery As String = String.Empty
@@ -154,6 +158,7 @@ Public Class UserModule
             Else
                 Return True
             End If
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -166,7 +171,7 @@ Public Class UserModule
         Dim dt As New DataTable
 
         Try
-            Dim conn As New SqlClient.SqlConnection(Setting.strConnection)
+            Using conn As New SqlClient.SqlConnection(Setting.strConnection)
             conn.Open()
 
             Dim cmd As New SqlClient.SqlCommand
@@ -176,8 +181,9 @@ Public Class UserModule
             Dim da As New SqlClient.SqlDataAdapter(cmd)
             da.Fill(dt)
             conn.Close()
-        Catch
-
+            End Using
+        Catch ex As Exception
+            Throw ex
         End Try
 
         Return dt
@@ -201,11 +207,11 @@ Public Class UserModule
     End Sub
 
     ''' <summary>
-    ''' Insert passes "New" and Delete passes "Delete". The statements run on one command object,
-    ''' one after another.
+    ''' Insert passes "New", Update passes "Edit" and Delete passes "Delete". The statements run on
+    ''' one command object, one after another.
     ''' </summary>
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As UserModuleData)
-        Dim conn As New SqlConnection(Setting.strConnection)
+        Using conn As New SqlConnection(Setting.strConnection)
         conn.Open()
 
         Dim strQuery As String = String.Empty
@@ -218,6 +224,15 @@ Public Class UserModule
             ' Both ID and name are stored. Lookups and deletes go by strModuleID only.
             strQuery = "INSERT INTO MsUserModule (strModuleID, strModuleName) " & _
                        "VALUES (@strID, @strName)"
+
+            command.CommandText = strQuery
+            command.Parameters.AddWithValue("@strID", objData.strModuleID)
+            command.Parameters.AddWithValue("@strName", objData.strModuleName)
+            command.ExecuteNonQuery()
+
+        ElseIf par_function = "Edit" Then
+            strQuery = "UPDATE MsUserModule SET strModuleName = @strName " & _
+                       " WHERE strModuleID = @strID"
 
             command.CommandText = strQuery
             command.Parameters.AddWithValue("@strID", objData.strModuleID)
@@ -246,6 +261,7 @@ Public Class UserModule
         End If
 
         conn.Close()
+        End Using
     End Sub
 End Class
 
