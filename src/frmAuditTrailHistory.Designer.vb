@@ -85,7 +85,7 @@ Partial Class frmAuditTrailHistory
         'dtmDate
         '
         Me.dtmDate.Caption = "Date"
-        Me.dtmDate.DisplayFormat.FormatString = "MM/dd/yyyy hh:mm:ss"
+        Me.dtmDate.DisplayFormat.FormatString = "MM/dd/yyyy HH:mm:ss"
         Me.dtmDate.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.dtmDate.FieldName = "dtmDate"
         Me.dtmDate.Name = "dtmDate"
