@@ -301,6 +301,8 @@ Partial Public Class frmBadgeEntry
         'When you use BinaryReader, you need to supply number of bytes to read from file.
         'In this case we want to read entire file. So supplying total number of bytes.
         data = br.ReadBytes(CInt(numBytes))
+        br.Close()
+        fStream.Close()
 
         Return data
     End Function
@@ -310,7 +312,10 @@ Partial Public Class frmBadgeEntry
         If m_byte IsNot Nothing AndAlso m_byte.Length > 0 Then
             Using ms As New IO.MemoryStream(m_byte, 0, m_byte.Length)
                 ms.Write(m_byte, 0, m_byte.Length)
-                imgEmployee.Image = Image.FromStream(ms, True)
+                ms.Position = 0
+                Using img As Image = Image.FromStream(ms, True)
+                    imgEmployee.Image = New Bitmap(img)
+                End Using
             End Using
         Else
             imgEmployee.Image = Nothing
