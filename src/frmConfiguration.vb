@@ -187,10 +187,12 @@ Public Class frmConfiguration
         'Simulate a click of the Apply button.
         Try
             ' PerformClick runs btnApply_Click before the next line. If btnApply is disabled, the
-            ' click does nothing. In either case the dialog then closes with OK, even when the
-            ' test failed.
+            ' click does nothing. The dialog closes with OK only when Apply ends up disabled,
+            ' that is, after a successful save or when there was nothing left to apply.
             Me.btnApply.PerformClick()
-            Me.DialogResult = DialogResult.OK
+            If Me.btnApply.Enabled = False Then
+                Me.DialogResult = DialogResult.OK
+            End If
         Catch ex As Exception
             p_ShowEx(ex)
         End Try
