@@ -127,6 +127,7 @@ Public Class frmCustomDoc
         MadeChanges = 1
         If sender.GetType = GetType(System.Windows.Forms.Button) Then
             Dim btnClick As System.Windows.Forms.Button = CType(sender, System.Windows.Forms.Button)
+            Dim oldImage As System.Drawing.Image = btnClick.Image
             ' Tag holds a boxed Integer 0 or 1. Equals(0) is False for the string "0", so the tag
             ' must stay an Integer.
             If btnClick.Tag.Equals(0) Then
@@ -138,6 +139,7 @@ Public Class frmCustomDoc
                 btnClick.Tag = 0
                 btnClick.Image = System.Drawing.Bitmap.FromFile("unchecked_checkbox.png")
             End If
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
@@ -169,7 +171,7 @@ Public Class frmCustomDoc
 
         Try
             While panel2.Controls.Count > 0
-                panel2.Controls.RemoveAt(0)
+                DisposeFirstPanelControl()
             End While
 
             cnn = New SqlCeConnection(Setting.strConnection)
@@ -224,6 +226,7 @@ Public Class frmCustomDoc
                         DocValue(ibase) = uDataReader("Answer").ToString().Trim
                     End If
                 End While
+                uDataReader.Close()
             Else
                 'Preset values
                 uCommand.CommandText = "SELECT * FROM DocDetails ORDER BY ItemOrder;"
@@ -246,7 +249,7 @@ Public Class frmCustomDoc
                             ' For checkbox types, DocLink holds the default state itself. A value
                             ' of "1" shows the item checked.
                             If uDataReader("ItemType").ToString.Trim() = 1 Or uDataReader("ItemType").ToString.Trim() = 2 Then
-                                DocValue(ibase) = uDataReader("DocLink")
+                                DocValue(ibase) = uDataReader("DocLink").ToString()
                             End If
                         End If
                     End While
@@ -254,6 +257,7 @@ Public Class frmCustomDoc
                 End If
             End If
 
+            cnn.Close()
             ''Sort by DocOrder
             If DocValue.Count > 0 Then
                 ' Bubble sort on ItemOrder compared as integers, so "10" lands after "9" whatever
@@ -322,10 +326,10 @@ Public Class frmCustomDoc
         Dim Temp As Integer
 
         For Temp = 0 To OverrideLinkList.Count - 1
-            ' The first entry that starts with the trimmed name wins, and the match is
+            ' The first entry that starts with the trimmed name followed by ";" wins, and the match is
             ' case-sensitive. The value is the entry with every ";" and every copy of the name
             ' removed, e.g. "CITY;Salinas" for CITY gives "Salinas".
-            If OverrideLinkList(Temp).IndexOf(LinkName.Trim()) = 0 Then
+            If OverrideLinkList(Temp).IndexOf(LinkName.Trim() & ";") = 0 Then
                 'We found it
                 Return OverrideLinkList(Temp).Replace(";", "").Replace(LinkName.Trim, "").Trim
             End If
@@ -427,7 +431,7 @@ Public Class frmCustomDoc
         If DocTextEn.Count <= 0 OrElse DocTextEn.Count < TopItem Then Return
 
         While panel2.Controls.Count > 0
-            panel2.Controls.RemoveAt(0)
+            DisposeFirstPanelControl()
         End While
         panel2.Invalidate()
 
@@ -516,7 +520,10 @@ Public Class frmCustomDoc
 
             ' Estimates the number of wrapped lines. The measured width plus 20 is divided into
             ' chunks of the box width.
-            Dim objSize As System.Drawing.SizeF = Me.CreateGraphics().MeasureString(tbView.Text, tbView.Font)
+            Dim objSize As System.Drawing.SizeF
+            Using g As System.Drawing.Graphics = Me.CreateGraphics()
+                objSize = g.MeasureString(tbView.Text, tbView.Font)
+            End Using
             Dim iMulti As Integer = 1
             Dim iWidth As Integer = CInt(objSize.Width + 20)
             Dim iHeight As Integer = tbView.Height
@@ -814,6 +821,17 @@ Public Class frmCustomDoc
 
     Private Sub Answer_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
         MadeChanges = 1
+    End Sub
+
+    Private Sub DisposeFirstPanelControl()
+        Dim ctl As Control = panel2.Controls(0)
+        Dim ctlFont As Font = ctl.Font
+        Dim ctlImage As System.Drawing.Image = Nothing
+        If TypeOf ctl Is ButtonBase Then ctlImage = CType(ctl, ButtonBase).Image
+        panel2.Controls.RemoveAt(0)
+        ctl.Dispose()
+        If ctlFont IsNot panel2.Font Then ctlFont.Dispose()
+        If ctlImage IsNot Nothing Then ctlImage.Dispose()
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
