@@ -92,13 +92,14 @@ Public Class frmDownloadEmployeePictures
         fn = "EmployeePictures.zip"
         ' Three steps of one: start, after adding the folder, after saving.
         ProgressBar1.Maximum = 3
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         'cetak notifikasi
         ProgressBar1.Increment(1)
 
         Try
 
-            Dim zip As Ionic.Zip.ZipFile = New ZipFile
+            Using zip As Ionic.Zip.ZipFile = New ZipFile
             ' If no folder was chosen, Path.Combine returns just "EmployeePictures.zip", so the
             ' archive lands in the current working directory.
             Dim strPath = Path.Combine(txtPathDirectory.Text.Trim, fn)
@@ -143,6 +144,7 @@ Public Class frmDownloadEmployeePictures
             GARVOVAN.ComponentLib.Notification.ShowMessage("Finish!")
             ' This runs only after a successful save, so failed exports are not recorded.
             InsertToAuditTrail("Export", "Export Employee Pictures", "", "", "", "")
+            End Using
         Catch ex As Exception
             p_ShowEx(ex)
         End Try
