@@ -174,12 +174,14 @@ Partial Public Class frmEmployee
         ' Integer.MaxValue bytes (about 2 GB).
         Dim numBytes As Long = fInfo.Length
         'Open FileStream to read file
-        Dim fStream As New System.IO.FileStream(sPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        'Use BinaryReader to read file stream into byte array.
-        Dim br As New System.IO.BinaryReader(fStream)
-        'When you use BinaryReader, you need to supply number of bytes to read from file.
-        'In this case we want to read entire file. So supplying total number of bytes.
-        data = br.ReadBytes(CType(numBytes, Integer))
+        Using fStream As New System.IO.FileStream(sPath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            'Use BinaryReader to read file stream into byte array.
+            Using br As New System.IO.BinaryReader(fStream)
+                'When you use BinaryReader, you need to supply number of bytes to read from file.
+                'In this case we want to read entire file. So supplying total number of bytes.
+                data = br.ReadBytes(CType(numBytes, Integer))
+            End Using
+        End Using
         Return data
     End Function
 
