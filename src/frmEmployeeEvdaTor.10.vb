@@ -138,6 +138,7 @@ Partial Public Class frmEmployeeEvdaTor
 
     Private Sub btnCommentDelete_Click(sender As Object, e As EventArgs) Handles btnCommentDelete.Click
         Dim drvComment As DataRowView = CType(gridViewEmployeeComment.GetFocusedRow(), DataRowView)
+        If drvComment Is Nothing Then Exit Sub
 
         Dim answer As String
         answer = MessageBox.Show("Do you want to delete this comment ?", "ADS", MessageBoxButtons.YesNo)
@@ -159,6 +160,7 @@ Partial Public Class frmEmployeeEvdaTor
 
     Private Sub btnTrainingDelete_Click(sender As Object, e As EventArgs) Handles btnTrainingDelete.Click
         Dim drvCestrainingomment As DataRowView = CType(gridViewEmployeeTraining.GetFocusedRow(), DataRowView)
+        If drvCestrainingomment Is Nothing Then Exit Sub
 
         Dim answer As String
         answer = MessageBox.Show("Do you want to delete this training ?", "ADS", MessageBoxButtons.YesNo)

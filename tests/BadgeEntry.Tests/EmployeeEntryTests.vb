@@ -118,6 +118,8 @@ Public Class EmployeeEntryTests
         Assert.Equal({"330001", "Perez", "133000100", "CA"}, {objData.BadgeNo, objData.LastName, objData.SocialSecurityNo, objData.State})
         Assert.Equal("1,2", New MsFormI9.FormI9().getDatByID(strID).chkCitizen)
         Assert.Equal("1", New MsFormW4.FormW4().getDatByID(strID).MaritalStatus)
+        ' no comment yet: Delete comment has nothing to ask about
+        Assert.Empty(Click(Sub() ClickButton(frm.btnCommentDelete)))
 
         ' edit: the badge number typed on the information tab, the city and the W-4 status
         Assert.Empty(Click(Sub()
