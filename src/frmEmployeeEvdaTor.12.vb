@@ -39,7 +39,9 @@ Partial Public Class frmEmployeeEvdaTor
         Dim reader As PdfReader = New PdfReader(sourceW4)
         ' Append mode keeps the template's original bytes and adds the filled values as an
         ' incremental update.
-        Dim stamper As PdfStamper = New PdfStamper(reader, New FileStream(strFilename, FileMode.Create), "\"c, True)
+        Dim fs As FileStream = New FileStream(strFilename, FileMode.Create)
+        Try
+        Dim stamper As PdfStamper = New PdfStamper(reader, fs, "\"c, True)
         Dim form As AcroFields = stamper.AcroFields
 
         Dim SourceRT1 As String = String.Empty
@@ -255,6 +257,11 @@ Partial Public Class frmEmployeeEvdaTor
         End If
         ' Logged only after the file has been written.
         InsertToAuditTrail("Export", "PDF W4", "Export to PDF", "", "", "", datEmployee.EmployeeNo, strName)
+        Catch
+            fs.Close()
+            reader.Close()
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
@@ -295,7 +302,9 @@ Partial Public Class frmEmployeeEvdaTor
         If strExecutingPath.Contains(":") = False And Not strExecutingPath.StartsWith("/") Then strExecutingPath = "\\" & strExecutingPath
         Dim sourceW4 As String = strExecutingPath & "\" & strFileSourceName & ".pdf"
         Dim reader As PdfReader = New PdfReader(sourceW4)
-        Dim stamper As PdfStamper = New PdfStamper(reader, New FileStream(strFilename, FileMode.Create), "\"c, True)
+        Dim fs As FileStream = New FileStream(strFilename, FileMode.Create)
+        Try
+        Dim stamper As PdfStamper = New PdfStamper(reader, fs, "\"c, True)
         Dim form As AcroFields = stamper.AcroFields
 
 
@@ -504,6 +513,11 @@ Partial Public Class frmEmployeeEvdaTor
             If myProcess IsNot Nothing Then myProcess.Close()
         End If
         InsertToAuditTrail("Export", "PDF W4 State", "Export to PDF", "", "", "", datEmployee.EmployeeNo, strName)
+        Catch
+            fs.Close()
+            reader.Close()
+            Throw
+        End Try
     End Sub
 
 #End Region
@@ -530,9 +544,9 @@ Partial Public Class frmEmployeeEvdaTor
         Dim strEncriptName As String = String.Empty
         strFilename = String.Empty
         strFilename = "Badge Entry.mrg"
-        ' The timestamp prefix gives each export its own file, e.g. "yyyyMMdd_hhmmss_Badge
+        ' The timestamp prefix gives each export its own file, e.g. "yyyyMMdd_HHmmss_Badge
         ' Entry.mrg".
-        Dim strNewFileName = Now.ToString("yyyyMMdd_hhmmss_") + strFilename.ToString
+        Dim strNewFileName = Now.ToString("yyyyMMdd_HHmmss_") + strFilename.ToString
         Dim xPath As String
         Dim strCompanyNamePath As String = String.Empty
         objCompanyNameData = objCompanyName.getDatByID(sdat.strCompanyName)
@@ -616,6 +630,9 @@ Partial Public Class frmEmployeeEvdaTor
             objstreamwriter.WriteLine(strLine)
         Catch ex As Exception
             p_ShowEx(ex)
+            objstreamwriter.Close()
+            System.IO.File.Delete(strFilePath)
+            Exit Sub
         End Try
         ' Close before copying so every copy gets the full contents.
         objstreamwriter.Close()
