@@ -454,11 +454,11 @@ Partial Public Class frmEmployeeEvdaTor
         Dim dlgresult As DialogResult
         ' A new signature gets a name from the current time to the second. An existing one reuses
         ' its file, so signing again overwrites it.
-        If imgSignature.ImageLocation.Trim = "" Then
+        If imgSignature.ImageLocation Is Nothing OrElse imgSignature.ImageLocation.Trim = "" Then
             Dim datenow As Date
             Dim myfilename As String
             datenow = Now
-            myfilename = datenow.ToString("yyyyMMddhhmmss")
+            myfilename = datenow.ToString("yyyyMMddHHmmss")
             frm.UseFileName = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", myfilename))
         Else
             frm.UseFileName = imgSignature.ImageLocation.Trim
