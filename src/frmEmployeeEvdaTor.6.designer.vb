@@ -360,7 +360,7 @@ Partial Class frmEmployeeEvdaTor
         'PrintBadgeHistoryDate
         '
         Me.PrintBadgeHistoryDate.Caption = "Date"
-        Me.PrintBadgeHistoryDate.DisplayFormat.FormatString = "MM/dd/yyyy hh:mm:ss"
+        Me.PrintBadgeHistoryDate.DisplayFormat.FormatString = "MM/dd/yyyy HH:mm:ss"
         Me.PrintBadgeHistoryDate.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.PrintBadgeHistoryDate.FieldName = "dtmDate"
         Me.PrintBadgeHistoryDate.Name = "PrintBadgeHistoryDate"
