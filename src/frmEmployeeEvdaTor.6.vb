@@ -260,12 +260,13 @@ Partial Public Class frmEmployeeEvdaTor
             objFormI9Data.S2CertificationAddressState = cmbS2SignatureAddressState.Text
         End If
         objFormI9Data.S2CertificationAddressZipCode = txtS2SignatureAddressZipCode.Text.Trim
-        ' Each non-empty part after the street is prefixed with ", ". The name is followed by ", "
-        ' and the street has no separator of its own. For example, name "Plant 2", street "1 Main
+        ' Each non-empty part is prefixed with ", ", and the leading ", " is then removed, so the
+        ' non-empty parts are joined with ", ". For example, name "Plant 2", street "1 Main
         ' St", city "Austin", state "TX", zip "78701" gives "Plant 2, 1 Main St, Austin, TX,
         ' 78701". With no city, it gives "Plant 2, 1 Main St, TX, 78701".
-        objFormI9Data.S2CertificationAddress = IIf(objFormI9Data.S2CertificationAddressName = String.Empty, "", objFormI9Data.S2CertificationAddressName + ", ") + IIf(objFormI9Data.S2CertificationAddressStreetNameNo = String.Empty, "", objFormI9Data.S2CertificationAddressStreetNameNo) + IIf(objFormI9Data.S2CertificationAddressCity = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressCity) + _
+        objFormI9Data.S2CertificationAddress = IIf(objFormI9Data.S2CertificationAddressName = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressName) + IIf(objFormI9Data.S2CertificationAddressStreetNameNo = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressStreetNameNo) + IIf(objFormI9Data.S2CertificationAddressCity = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressCity) + _
                                           IIf(objFormI9Data.S2CertificationAddressState = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressState) + IIf(objFormI9Data.S2CertificationAddressZipCode = String.Empty, "", ", " + objFormI9Data.S2CertificationAddressZipCode)
+        objFormI9Data.S2CertificationAddress = objFormI9Data.S2CertificationAddress.Substring(Math.Min(2, objFormI9Data.S2CertificationAddress.Length))
         ' List A, B and C fields are all copied whatever chkListA says. A DateTimePicker always
         ' has a value, so an expiration date is stored even for an unused document row.
         objFormI9Data.S2ListADocExpirationDate1 = dtps2AExpirationDate1.Value.Date
