@@ -199,8 +199,8 @@ Partial Public Class frmEmployeeInput
     Private Sub btnSignature_Click(sender As Object, e As EventArgs) Handles btnSignature.Click
         Dim frm As frmShowSignature = New frmShowSignature
         ' A new signature gets a name from the current time; an existing one is drawn over.
-        If imgSignature.ImageLocation.Trim = "" Then
-            frm.UseFileName = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", Now.ToString("yyyyMMddhhmmss")))
+        If imgSignature.ImageLocation Is Nothing OrElse imgSignature.ImageLocation.Trim = "" Then
+            frm.UseFileName = IO.Path.Combine("Employee Image", String.Format("EmpSig_{0}.JPG", Now.ToString("yyyyMMddHHmmss")))
         Else
             frm.UseFileName = imgSignature.ImageLocation.Trim
         End If

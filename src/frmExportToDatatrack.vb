@@ -266,9 +266,9 @@ Public Class frmExportToDatatrack
             sInput = sDefault
         End If
 
-        ' "hh" is the 12-hour clock with no AM/PM marker. At 2:05:09 PM the name is the date
-        ' followed by "_020509_Badge Entry.mrg".
-        strFileName = DateTime.Now.ToString("yyyyMMdd_hhmmss_") & sInput.ToString
+        ' "HH" is the 24-hour clock. At 2:05:09 PM the name is the date followed by
+        ' "_140509_Badge Entry.mrg".
+        strFileName = DateTime.Now.ToString("yyyyMMdd_HHmmss_") & sInput.ToString
 
         ' The company is looked up by the combo's text. When no record comes back, the general
         ' company information path is used and split as it stands.

@@ -131,9 +131,9 @@ Public Class frmExportToDatatrack2
             NewfileName = CStr(mystring)
         End If
         Dim tempDate As Date = Now()
-        ' The timestamp prefix keeps repeated exports from overwriting each other. hh is the
-        ' 12-hour field.
-        strFilename = tempDate.ToString("yyyyMMdd_hhmmss_") + NewfileName.ToString()
+        ' The timestamp prefix keeps repeated exports from overwriting each other. HH is the
+        ' 24-hour field.
+        strFilename = tempDate.ToString("yyyyMMdd_HHmmss_") + NewfileName.ToString()
         ' The company chooses only the export folders. The rows depend on the date range alone. An
         ' unknown name falls back to the company-information path.
         objCompanyNameData = objCompanyName.getDatByID(cmbCompanyName.Text)
