@@ -271,14 +271,15 @@ Partial Public Class frmFormI9New
             objFormI9Data.S2CertificationAddressState = Me.cmbS2SignatureAddressState.SelectedValue
         End If
         objFormI9Data.S2CertificationAddressZipCode = Me.txtS2SignatureAddressZipCode.Text.Trim
-        ' Each address part that is present gets a comma separator: after the name, and before
-        ' city, state and zip. For example, "Acme", "1 Main St", "Springfield", "IL" and "62701"
-        ' give "Acme, 1 Main St, Springfield, IL, 62701".
-        objFormI9Data.S2CertificationAddress = IIf(objFormI9Data.S2CertificationAddressName = String.Empty, "", objFormI9Data.S2CertificationAddressName & ", ") + _
-                                                IIf(objFormI9Data.S2CertificationAddressStreetNameNo = String.Empty, "", objFormI9Data.S2CertificationAddressStreetNameNo) + _
+        ' Each address part that is present is prefixed with ", ", and the leading ", " is then
+        ' removed. For example, "Acme", "1 Main St", "Springfield", "IL" and "62701" give
+        ' "Acme, 1 Main St, Springfield, IL, 62701".
+        objFormI9Data.S2CertificationAddress = IIf(objFormI9Data.S2CertificationAddressName = String.Empty, "", ", " & objFormI9Data.S2CertificationAddressName) + _
+                                                IIf(objFormI9Data.S2CertificationAddressStreetNameNo = String.Empty, "", ", " & objFormI9Data.S2CertificationAddressStreetNameNo) + _
                                                 IIf(objFormI9Data.S2CertificationAddressCity = String.Empty, "", ", " & objFormI9Data.S2CertificationAddressCity) + _
                                                 IIf(objFormI9Data.S2CertificationAddressState = String.Empty, "", ", " & objFormI9Data.S2CertificationAddressState) + _
                                                     IIf(objFormI9Data.S2CertificationAddressZipCode = String.Empty, "", ", " & objFormI9Data.S2CertificationAddressZipCode)
+        objFormI9Data.S2CertificationAddress = objFormI9Data.S2CertificationAddress.Substring(Math.Min(2, objFormI9Data.S2CertificationAddress.Length))
 
         ' A DateTimePicker always holds a value, so expiry dates are stored even for document
         ' slots that were left blank.
