@@ -193,10 +193,11 @@ Public Class frmExportToBadgeOnline
         strFileNameExcel = "BadgeOnline.xlsx"
 
         ProgressBar1.Maximum = 2
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         ProgressBar1.Increment(1)
 
-        Dim zip As New ZipFile
+        Using zip As New ZipFile
         Dim xlAp As New Excel.Application
         ' Missing.Value stands in for omitted optional COM arguments.
         Dim missing As Object = System.Reflection.Missing.Value
@@ -303,6 +304,7 @@ Public Class frmExportToBadgeOnline
         Catch ex As Exception
             p_ShowEx(ex)
         End Try
+        End Using
     End Sub
 
     ''' <summary>

@@ -106,13 +106,14 @@ Public Class frmExportToBadgeOnline2
         strFileName = "BadgeOnline.xlsx"
 
         Me.ProgressBar1.Maximum = 2
+        Me.ProgressBar1.Value = 0
         Me.ProgressBar1.Visible = True
         Me.ProgressBar1.Increment(1)
 
         Dim objDirectory As String = strPathBadgeOnline
         Dim strZipName As String = "BadgeEntryOnline.zip"
 
-        Dim archive As New Ionic.Zip.ZipFile
+        Using archive As New Ionic.Zip.ZipFile
 
         Dim missing As Object = System.Reflection.Missing.Value
 
@@ -255,7 +256,7 @@ Public Class frmExportToBadgeOnline2
             Me.ProgressBar1.Visible = False
         End If
 
-
+        End Using
 
     End Sub
 
