@@ -194,8 +194,10 @@ Partial Public Class frmEmployee
 
             Using mstream As New System.IO.MemoryStream(m_byte, 0, m_byte.Length)
                 mstream.Write(m_byte, 0, m_byte.Length)
-
-                streamImage = Image.FromStream(mstream, True)
+                mstream.Position = 0
+                Using img As Image = Image.FromStream(mstream, True)
+                    streamImage = New Bitmap(img)
+                End Using
             End Using
             imgEmployee.Image = streamImage
             imgEmployee2.Image = streamImage
