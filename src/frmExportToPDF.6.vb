@@ -45,7 +45,9 @@ Partial Public Class frmExportToPDF
         Dim objPDFReader As New PdfReader(strOriginalFile)
         ' Append mode (True) writes the filled values as an incremental update after the
         ' template's original bytes instead of rewriting the document.
-        Dim objPDFStamper As New PdfStamper(objPDFReader, New FileStream(strPathFileName, FileMode.Create), "\"c, True)
+        Dim fs As New FileStream(strPathFileName, FileMode.Create)
+        Try
+        Dim objPDFStamper As New PdfStamper(objPDFReader, fs, "\"c, True)
         Dim objAcroFields As AcroFields = objPDFStamper.AcroFields
 
         Dim strPathSignatureImage As String = String.Empty
@@ -242,6 +244,11 @@ Partial Public Class frmExportToPDF
 
         InsertToAuditTrail("PDF W4", "Export to PDF", "", "", "", objEmployeeData.EmployeeNo, strName)
 
+        Catch
+            fs.Close()
+            objPDFReader.Close()
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
@@ -283,7 +290,9 @@ Partial Public Class frmExportToPDF
         Dim strOriginalFile As String = strWorkingPath & "\" & strTemplateFileName & ".pdf"
 
         Dim objPDFReader As New PdfReader(strOriginalFile)
-        Dim objPDFStamper As New PdfStamper(objPDFReader, New FileStream(strPathFileName, FileMode.Create), "\"c, True)
+        Dim fs As New FileStream(strPathFileName, FileMode.Create)
+        Try
+        Dim objPDFStamper As New PdfStamper(objPDFReader, fs, "\"c, True)
         Dim objAcroFields As AcroFields = objPDFStamper.AcroFields
 
         Dim strPathSignatureImage As String = String.Empty
@@ -469,6 +478,11 @@ Partial Public Class frmExportToPDF
         End If
 
         InsertToAuditTrail("PDF W4 State", "Export to PDF", "", "", "", objEmployeeData.EmployeeNo, strName)
+        Catch
+            fs.Close()
+            objPDFReader.Close()
+            Throw
+        End Try
     End Sub
 
     ''' <summary>

@@ -53,7 +53,9 @@ Partial Public Class frmSendEmployeeDocuments
         ' True opens the stamper in append mode, so the filled values are written as an
         ' incremental update after the template's own bytes. FileMode.Create overwrites any
         ' partial file left under this name.
-        Dim stamper As New PdfStamper(reader, New FileStream(newfile, FileMode.Create), "\"c, True) 'Declare write file
+        Dim fs As New FileStream(newfile, FileMode.Create)
+        Try
+        Dim stamper As New PdfStamper(reader, fs, "\"c, True) 'Declare write file
         Dim form As AcroFields = stamper.AcroFields
         Dim strAddress As String
         Dim strCityStateZipCode As String
@@ -279,6 +281,11 @@ Partial Public Class frmSendEmployeeDocuments
 
         ' The audit entry is written only after the file is saved.
         InsertToAuditTrail("PDF W4", "Export to PDF", "", "", "", objEmployeeData.EmployeeNo, strName)
+        Catch
+            fs.Close()
+            reader.Close()
+            Throw
+        End Try
     End Sub
 
     'Name Address Office Code Company Information PDF W4 
@@ -317,7 +324,9 @@ Partial Public Class frmSendEmployeeDocuments
         Dim originalpdf As String = strFolderTemplate + "\" + FileToOpen + ".pdf"
         Dim newfile As String = strPathPDFFile ''path pdf formatedted
         Dim reader As New PdfReader(originalpdf)  'Declare read original file
-        Dim stamper As New PdfStamper(reader, New FileStream(newfile, FileMode.Create), "\"c, True) 'Declare write file
+        Dim fs As New FileStream(newfile, FileMode.Create)
+        Try
+        Dim stamper As New PdfStamper(reader, fs, "\"c, True) 'Declare write file
         Dim form As AcroFields = stamper.AcroFields
         Dim strAddress As String
         Dim strCityStateZipCode As String
@@ -525,6 +534,11 @@ Partial Public Class frmSendEmployeeDocuments
         End If
 
         InsertToAuditTrail("PDF W4 State", "Export to PDF", "", "", "", objEmployeeData.EmployeeNo, strName)
+        Catch
+            fs.Close()
+            reader.Close()
+            Throw
+        End Try
     End Sub
 
 End Class
