@@ -18,7 +18,7 @@ Public Class Options
         p_SetValue("dtmLastUpdateExe", strDate)
     End Sub
     Private Function p_GetValue(ByVal strColumn As String) As String
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -41,9 +41,10 @@ Public Class Options
         If objData Is Nothing Then Return String.Empty
         If strColumn = "dtmLastUpdateExe" Then Return objData.dtmLastUpdateExe
         Return objData.dtmLastUpdate
+        End Using
     End Function
     Private Sub p_SetValue(ByVal strColumn As String, ByVal strDate As String)
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -55,6 +56,7 @@ Public Class Options
             cmd.ExecuteNonQuery()
         End If
         conn.Close()
+        End Using
     End Sub
 End Class
 End Namespace

@@ -6,7 +6,7 @@ Public Class Position
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -17,6 +17,7 @@ Public Class Position
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -26,7 +27,7 @@ Public Class Position
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -37,6 +38,7 @@ Public Class Position
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -49,7 +51,7 @@ Public Class Position
         Return p_GetData("Positions", If(strName, String.Empty).ToString)
     End Function
     Private Function p_GetData(ByVal strColumn As String, ByVal strValue As String) As PositionData
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -71,9 +73,10 @@ Public Class Position
         conn.Close()
 
         Return resultData
+        End Using
     End Function
     Public Function isDataExist(ByVal strID As String, ByVal tipe As String) As Boolean
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -88,6 +91,7 @@ Public Class Position
         Dim bolResult As Boolean = cmd.ExecuteScalar IsNot Nothing
         conn.Close()
         Return bolResult
+        End Using
     End Function
     Public Sub Update(ByVal objData As PositionData)
         p_UpdateData("Edit", objData)
@@ -101,7 +105,7 @@ Public Class Position
         p_UpdateData("Delete", objData)
     End Sub
     Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As PositionData)
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -121,6 +125,7 @@ Public Class Position
 
         cmd.ExecuteNonQuery()
         conn.Close()
+        End Using
     End Sub
 End Class
 End Namespace

@@ -10,7 +10,7 @@ Public Class Questionaire
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -30,6 +30,7 @@ Public Class Questionaire
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
@@ -42,7 +43,7 @@ Public Class Questionaire
         Dim result As New DataTable
 
         Try
-            Dim conn As New SqlConnection(strConnection)
+            Using conn As New SqlConnection(strConnection)
             conn.Open()
 
             Dim cmd As New SqlCommand
@@ -57,13 +58,14 @@ Public Class Questionaire
             da.Fill(result)
 
             conn.Close()
+            End Using
         Catch
         End Try
 
         Return result
     End Function
     Public Sub UpdateQuestionaireAnswer(ByVal objData As QuestionaireAnswerData)
-        Dim conn As New SqlConnection(strConnection)
+        Using conn As New SqlConnection(strConnection)
         conn.Open()
 
         Dim cmd As New SqlCommand
@@ -75,6 +77,7 @@ Public Class Questionaire
         cmd.ExecuteNonQuery()
 
         conn.Close()
+        End Using
     End Sub
 End Class
 
