@@ -503,10 +503,9 @@ Partial Public Class frmEmployeeEvdaTor
                 Return False
             End If
 
-            ' DateDiff with DateInterval.Year counts calendar-year boundaries, not completed
-            ' years. Someone born on the last day of a year already counts as 18 on the first day
-            ' of the year they turn 18, before the real birthday.
-            If DateDiff(DateInterval.Year, dtmBOD.Value.Date, Today.Date) < 18 Then
+            ' Age is counted in completed years, so the employee counts as under 18 until the
+            ' 18th birthday itself.
+            If dtmBOD.Value.Date.AddYears(18) > Today.Date Then
                 ' DefaultButton2 makes No the default, so pressing Enter stops the hire instead of
                 ' accepting a minor.
                 If MsgBox("The employee you're hiring is under the age of 18. Would you like to continue?", _
