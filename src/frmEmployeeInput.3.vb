@@ -409,10 +409,10 @@ Partial Public Class frmEmployeeInput
         objEmployeeData.Address = txtAddress.Text.Trim
         objEmployeeData.City = txtCity.Text.Trim
         objEmployeeData.Zip = txtZipCode.Text.Trim
-        objEmployeeData.State = cmbState.EditValue.Trim
+        objEmployeeData.State = Convert.ToString(cmbState.EditValue).Trim
         objEmployeeData.SS = txtSSNo.Text.Trim
         objEmployeeData.Maiden = txtMaidenName.Text.Trim
-        If cmbGender.Text.Trim() = "M/F" Or IsDBNull(cmbGender.EditValue) Or cmbGender.EditValue = "" Or cmbGender.EditValue Is Nothing Then
+        If cmbGender.Text.Trim() = "M/F" OrElse cmbGender.EditValue Is Nothing OrElse IsDBNull(cmbGender.EditValue) OrElse cmbGender.EditValue = "" Then
             objEmployeeData.Gender = ""
         Else
             objEmployeeData.Gender = cmbGender.EditValue.Trim
@@ -425,15 +425,15 @@ Partial Public Class frmEmployeeInput
         ' Status, Document1, Document2 and MStatus are only overwritten when their combo holds a
         ' value, so clearing one of these combos keeps the previous stored value. Gender and crew
         ' are instead reset to "".
-        If Not IsDBNull(cmbResidentStatus.EditValue) And cmbResidentStatus.EditValue <> "" And Not cmbResidentStatus.EditValue Is Nothing Then
+        If Not cmbResidentStatus.EditValue Is Nothing AndAlso Not IsDBNull(cmbResidentStatus.EditValue) AndAlso cmbResidentStatus.EditValue <> "" Then
             objEmployeeData.Status = cmbResidentStatus.EditValue.Trim
         End If
         objEmployeeData.AlienID = txtAlienID.Text.Trim
         objEmployeeData.AlienExpire = dtmAlienExpirationDate.Text.Trim
-        If Not IsDBNull(cmbDocType1.EditValue) And cmbDocType1.EditValue <> "" And Not cmbDocType1.EditValue Is Nothing Then
+        If Not cmbDocType1.EditValue Is Nothing AndAlso Not IsDBNull(cmbDocType1.EditValue) AndAlso cmbDocType1.EditValue <> "" Then
             objEmployeeData.Document1 = cmbDocType1.EditValue.Trim()
         End If
-        If Not IsDBNull(cmbDocType2.EditValue) And cmbDocType2.EditValue <> "" And Not cmbDocType2.EditValue Is Nothing Then
+        If Not cmbDocType2.EditValue Is Nothing AndAlso Not IsDBNull(cmbDocType2.EditValue) AndAlso cmbDocType2.EditValue <> "" Then
             objEmployeeData.Document2 = cmbDocType2.EditValue.Trim()
         End If
         objEmployeeData.Authority1 = txtDocAuthority1.Text.Trim
