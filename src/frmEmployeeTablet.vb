@@ -205,10 +205,13 @@ Public Class frmEmployeeTablet
             ProgressBar1.Visible = True
 
             Dim objImport As New MsImportScript.ImportScript
+            Dim bolScriptFailed As Boolean = False
             For Each dr As DataRow In dtUpdate.Rows
                 On Error Resume Next
                 Dim strScript As String = dr("strScript").ToString
+                Err.Clear()
                 objImport.executeQuery(strScript)
+                If Err.Number <> 0 Then bolScriptFailed = True
                 ProgressBar1.Increment(1)
                 ProgressBar1.Refresh()
             Next
@@ -216,7 +219,11 @@ Public Class frmEmployeeTablet
             objOptions.Update(strUpdate)
 
             ProgressBar1.Visible = False
-            SetAlertControl(Me, alert, Me.Text, "Script has been imported successfully")
+            If bolScriptFailed Then
+                SetAlertControl(Me, alert, Me.Text, "Some scripts could not be imported.")
+            Else
+                SetAlertControl(Me, alert, Me.Text, "Script has been imported successfully")
+            End If
         End If
 
         'Update EXE
@@ -233,10 +240,15 @@ Public Class frmEmployeeTablet
                 strPath = "\\" & strPath
             End If
             strPath = strPath & "\ApplicationUpdaterTablet.Exe"
-            Diagnostics.Process.Start(strPath)
-            Dim strUpdate As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
-            objOptions.UpdateExe(strUpdate)
-            Me.Close()
+            Dim objUpdater As Process = Nothing
+            If IO.File.Exists(strPath) Then objUpdater = Diagnostics.Process.Start(strPath)
+            If objUpdater IsNot Nothing Then
+                Dim strUpdate As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+                objOptions.UpdateExe(strUpdate)
+                Me.Close()
+            Else
+                SetAlertControl(Me, alert, Me.Text, "Application updater could not be started!")
+            End If
         End If
 
         If intCount = 0 Then
@@ -247,8 +259,6 @@ Public Class frmEmployeeTablet
     End Sub
 
     Public Sub ShellandWait(ByVal ProcessPath As String)
-        Process.Start(ProcessPath)
-
         Try
             Dim myProcess As New Process
             myProcess.StartInfo.FileName = ProcessPath
