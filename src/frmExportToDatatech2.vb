@@ -289,10 +289,9 @@ Public Class frmExportToDatatech2
 
                 For Each drEmployee As DataRow In dtDataTable.Rows
                     If drEmployee.Item("bolSelect") = True Then
-                        ' The array has 47 slots but only indices 0 to 44 are filled. Slots 45 and
-                        ' 46 stay Nothing and are joined as two empty trailing fields on every
-                        ' data row, one past the 45 header captions.
-                        Dim arrString(46) As String
+                        ' The array has 45 slots, indices 0 to 44, one for each of the 45 header
+                        ' captions.
+                        Dim arrString(44) As String
 
                         ProgressBar1.Increment(1)
 
@@ -419,10 +418,12 @@ Public Class frmExportToDatatech2
                         arrString(11) = strGender
 
                         ' Left-pads the crew with zeros to 2 characters, so "5" becomes "05". The
-                        ' blank tests below are applied to the padded value.
-                        Dim strHomeCrew As String = objEmployeeData.strCrew.PadLeft(2, "0")
-                        If strHomeCrew = "" Or strHomeCrew.Trim = "0" Then
+                        ' blank tests below are applied before padding.
+                        Dim strHomeCrew As String = objEmployeeData.strCrew
+                        If strHomeCrew.Trim = "" Or strHomeCrew.Trim = "0" Then
                             strHomeCrew = String.Empty
+                        Else
+                            strHomeCrew = strHomeCrew.PadLeft(2, "0")
                         End If
                         arrString(12) = strHomeCrew
 
@@ -494,9 +495,9 @@ Public Class frmExportToDatatech2
                         End If
                         If strAlienExpirationDate.Trim <> String.Empty Then
                             Dim strDOH1() As String = strAlienExpirationDate.Split("/")
-                            ' Rebuilds the date with a slash only between month and day, so the
-                            ' field reads as MM/dd followed directly by the four-digit year.
-                            strAlienExpirationDate = strDOH1(0).PadLeft(2, "0") & "/" & strDOH1(1).PadLeft(2, "0") & strDOH1(2).PadLeft(4, "0")
+                            ' Rebuilds the date with slashes between month, day and year, so the
+                            ' field reads as MM/dd/yyyy.
+                            strAlienExpirationDate = strDOH1(0).PadLeft(2, "0") & "/" & strDOH1(1).PadLeft(2, "0") & "/" & strDOH1(2).PadLeft(4, "0")
                         End If
                         arrString(17) = strAlienExpirationDate
 
@@ -547,24 +548,29 @@ Public Class frmExportToDatatech2
 
                         Dim IDocNo As String = String.Empty
                         IDocNo = objFormI9Data.S2ListADocNo1.Trim
-                        ' Later document numbers are appended only when ADocNo1 is non-empty. With
-                        ' ADocNo1 blank the field stays empty, even if other documents have
-                        ' numbers. The ", " separator puts a comma inside the field.
+                        ' Each non-empty document number is added in turn, separated by ", ". A
+                        ' field holding a comma is written in quotes.
                         If objFormI9Data.S2ListADocNo2.Trim <> String.Empty Then
                             If IDocNo <> String.Empty Then
                                 IDocNo = IDocNo & ", " & objFormI9Data.S2ListADocNo2
+                            Else
+                                IDocNo = objFormI9Data.S2ListADocNo2
                             End If
                         End If
 
                         If objFormI9Data.S2ListADocNo3.Trim <> String.Empty Then
                             If IDocNo <> String.Empty Then
                                 IDocNo = IDocNo & ", " & objFormI9Data.S2ListADocNo3
+                            Else
+                                IDocNo = objFormI9Data.S2ListADocNo3
                             End If
                         End If
 
                         If objFormI9Data.S2ListBDocNo.Trim <> String.Empty Then
                             If IDocNo <> String.Empty Then
                                 IDocNo = IDocNo & ", " & objFormI9Data.S2ListBDocNo
+                            Else
+                                IDocNo = objFormI9Data.S2ListBDocNo
                             End If
                         End If
 
@@ -572,7 +578,13 @@ Public Class frmExportToDatatech2
                         If objFormI9Data.S2ListCDocNo.Trim <> String.Empty Then
                             If IDocNo <> String.Empty Then
                                 IDocNo = IDocNo & ", " & objFormI9Data.S2ListCDocNo
+                            Else
+                                IDocNo = objFormI9Data.S2ListCDocNo
                             End If
+                        End If
+
+                        If IDocNo.Contains(",") Then
+                            IDocNo = """" & IDocNo.Replace("""", """""") & """"
                         End If
 
                         Dim strPayRate As String = ""
@@ -582,10 +594,10 @@ Public Class frmExportToDatatech2
                         strEMPDOH = CDate(objEmployeeData.DateHire).ToString("MM/dd/yyyy")
                         Dim strDOH() As String = strEMPDOH.Split("/")
                         ' Same rebuild as the expiration date, so the hire date is written as
-                        ' MM/dd followed directly by the year. CDate throws if DateHire does not
+                        ' MM/dd/yyyy. CDate throws if DateHire does not
                         ' convert. That exception ends the loop at this row, and rows written so
                         ' far stay in the file.
-                        strEMPDOH = strDOH(0).PadLeft(2, "0") & "/" & strDOH(1).PadLeft(2, "0") & strDOH(2).PadLeft(4, "0")
+                        strEMPDOH = strDOH(0).PadLeft(2, "0") & "/" & strDOH(1).PadLeft(2, "0") & "/" & strDOH(2).PadLeft(4, "0")
                         arrString(28) = strEMPDOH
 
                         Dim strPayType As String = ""
@@ -607,8 +619,8 @@ Public Class frmExportToDatatech2
                         Dim strDOB As String = String.Empty
                         strDOB = Format(objEmployeeData.dtmBOD, "MM/dd/yyyy")
                         Dim strDOBM() As String = strDOB.Split("/")
-                        ' Date of birth uses the same month/day-then-year layout as the hire date.
-                        strDOB = strDOBM(0).PadLeft(2, "0") & "/" & strDOBM(1).PadLeft(2, "0") & strDOBM(2).PadLeft(4, "0")
+                        ' Date of birth uses the same MM/dd/yyyy layout as the hire date.
+                        strDOB = strDOBM(0).PadLeft(2, "0") & "/" & strDOBM(1).PadLeft(2, "0") & "/" & strDOBM(2).PadLeft(4, "0")
                         arrString(32) = strDOB
 
                         ' Columns 33 to 44 are written empty only to keep the later header
