@@ -295,7 +295,10 @@ Public Class frmExportToDatatrack2
 
 
         Catch ex As Exception
-            p_ShowEx(ex)
+            str.Close()
+            System.IO.File.Delete(strPathComplete)
+            ProgressBar1.Visible = False
+            Throw
         End Try
 
         str.Close()
