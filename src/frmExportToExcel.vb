@@ -198,7 +198,7 @@ Public Class frmExportToExcel
             result = strDefaut
         End If
         strFileName = result.ToString
-        strFullPath = strPath & "/" & strFileName
+        strFullPath = Path.Combine(strPath, strFileName)
         ' An existing file with the same name is replaced without asking.
         If (File.Exists(strFullPath)) Then
             Kill(strFullPath)
@@ -425,7 +425,7 @@ Public Class frmExportToExcel
                         strValueArr(24) = strBirthCountry
 
                         Dim strBirthState As String = String.Empty.PadRight(16)
-                        strValueArr(25) = strFillingStatus
+                        strValueArr(25) = strBirthState
 
                         ' Same value as the voluntary allowance in slot 23.
                         Dim strStandAllowance As String = strAllVoluntary
@@ -456,13 +456,13 @@ Public Class frmExportToExcel
                         Dim count As Integer = 0
                         ' Column order comes from the export settings. Each setting's intID
                         ' indexes strValueArr, so it must be 0 to 30. Indexes 0 and 30 are never
-                        ' filled and come out as empty fields. Values are joined as-is without
-                        ' quoting.
+                        ' filled and come out as empty fields. Values holding a comma or quote
+                        ' are enclosed in quotes.
                         For Each rowExport As DataRow In tblSettingExport.Rows
                             If count = 0 Then
-                                DataInsert &= CType(strValueArr(CType(rowExport("intID"), Integer)), String)
+                                DataInsert &= QuoteCsv(CType(strValueArr(CType(rowExport("intID"), Integer)), String))
                             Else
-                                DataInsert &= "," & CType(strValueArr(CType(rowExport("intID"), Integer)), String)
+                                DataInsert &= "," & QuoteCsv(CType(strValueArr(CType(rowExport("intID"), Integer)), String))
                             End If
                             count = count + 1
                         Next
@@ -479,6 +479,16 @@ Public Class frmExportToExcel
         ' Runs after the Try, so the file is closed even when a row fails part-way.
         output.Close()
     End Sub
+
+    Private Function QuoteCsv(ByVal strValue As String) As String
+        If strValue Is Nothing Then
+            Return String.Empty
+        End If
+        If strValue.IndexOf(","c) >= 0 Or strValue.IndexOf(""""c) >= 0 Then
+            Return """" & strValue.Replace("""", """""") & """"
+        End If
+        Return strValue
+    End Function
 
     Private Function Equation(ByVal Badge As String, ByVal Button As String, ByVal strType As String, ByVal Seed As Long) As String
         Dim i As Integer
