@@ -341,7 +341,7 @@ Public Class frmExportToFamousSoftware
                         ' Street and apartment are combined into one field 240 characters wide.
                         strAptNo = objEmployeeData.Address.Trim + strApt
 
-                        If objEmployeeData.Address.Trim.Length > 240 Then
+                        If strAptNo.Trim.Length > 240 Then
                             strAptNo = strAptNo.Trim.Substring(0, 240)
                         Else
                             strAptNo = strAptNo.Trim.PadRight(240)
@@ -493,9 +493,9 @@ Public Class frmExportToFamousSoftware
                         Dim strAdditionalW4 As String = String.Empty.PadRight(1)
 
 
-                        Dim strFilling_Status As String = String.Empty
-                        ' Any marital status other than "1", "2" or "3" leaves this field as an
-                        ' empty string, not 16 spaces.
+                        Dim strFilling_Status As String = String.Empty.PadRight(16)
+                        ' Any marital status other than "1", "2" or "3" leaves this field as
+                        ' 16 spaces.
                         If objFormW4Data.MaritalStatus = "1" Then
                             strFilling_Status = "Single".PadRight(16)
                         ElseIf objFormW4Data.MaritalStatus = "2" Then
@@ -514,7 +514,7 @@ Public Class frmExportToFamousSoftware
                         strStateResFederal = strStateResFederal.Replace("FL", "")
                         strStateResFederal = strStateResFederal.PadRight(2)
 
-                        Dim strStateFilling_Status As String = String.Empty
+                        Dim strStateFilling_Status As String = String.Empty.PadRight(16)
                         If objFormW4Data.MaritalStatus = "1" Then
                             strStateFilling_Status = "Single".PadRight(16)
                         ElseIf objFormW4Data.MaritalStatus = "2" Then
@@ -523,7 +523,7 @@ Public Class frmExportToFamousSoftware
                             strStateFilling_Status = "Hd Hsld".PadRight(16)
                         End If
 
-                        Dim strNoOfAllowencesState As String = String.Empty
+                        Dim strNoOfAllowencesState As String = String.Empty.PadRight(4)
 
                         Dim int_DependentsNoOfChildrenx2000 As Integer = 0
                         If objFormW4Data.strDependentsNumberChildren.Trim <> "" Then
@@ -538,7 +538,7 @@ Public Class frmExportToFamousSoftware
                         End If
 
                         ' These are the raw counts. For example 2 children and 1 other gives "3"
-                        ' padded to 4. A total of zero leaves the field as an empty string.
+                        ' padded to 4. A total of zero leaves the field as 4 spaces.
                         Dim int_STATEDependentsNoOfAllowencesState As Integer = int_DependentsNoOfChildrenx2000 + int_DependentsOtherX500
 
                         If int_STATEDependentsNoOfAllowencesState <> 0 Then
@@ -578,8 +578,8 @@ Public Class frmExportToFamousSoftware
                         strText = String.Empty
                         ' The concatenation order is the record layout. Moving a piece or changing
                         ' a width shifts every column after it. The only pieces that can change
-                        ' length are the unset filing status, the empty-when-zero dependent
-                        ' fields, and any value padded but not cut.
+                        ' length are the empty-when-zero weighted dependents field at the end
+                        ' and any value padded but not cut.
                         strText = strEmployeeNo + strSocSecNo + strMaidenName + strDeductionType + strFirstName + strNickName + _
                                   strMiddleName + strLastName + strAptNo + strCity
 
