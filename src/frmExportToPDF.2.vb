@@ -120,11 +120,10 @@ Partial Public Class frmExportToPDF
             End If
 
             If objEmployerData.EmployerPrintNameFirst <> String.Empty Then
-                ' This rebuilds the combined string from strCompanyEmployerName, not the print
-                ' name from the step above. That makes it depend on the business name assigned at
-                ' 145 running first. For example, name "N", first "F", street "S" and city "C"
-                ' give "N, F, S, C".
-                strCompanyEmployerNameAddress = strCompanyEmployerName & ", " & objEmployerData.EmployerPrintNameFirst
+                ' This appends the first name to the combined string, which holds the print name
+                ' from the step above when one is set. For example, print name "N", first "F",
+                ' street "S" and city "C" give "N, F, S, C".
+                strCompanyEmployerNameAddress = strCompanyEmployerNameAddress & ", " & objEmployerData.EmployerPrintNameFirst
                 strCompanyEmployerFirstName = objEmployerData.EmployerPrintNameFirst
             End If
 
