@@ -108,6 +108,7 @@ Partial Public Class frmExportToPDF
             ' With nothing ticked, nothing is rendered and the finish message is not shown.
             If intItemCount > 0 Then
                 ProgressBar1.Maximum = intItemCount
+                ProgressBar1.Value = ProgressBar1.Minimum
                 ProgressBar1.Visible = True
                 For Each dtrow As DataRow In tblData.Rows
                     If dtrow("bolSelect") = True Then
