@@ -87,7 +87,7 @@ Partial Public Class frmExportToPDF
                                   "," + row("PreparerStateNew") + _
                                   "," + row("PreparerStreetNameAndNoNew")
 
-            strStringToBarcode += row("LastName") + "," + row("MiddleName") + "," + row("FirstName")
+            strStringToBarcode += "," + row("LastName") + "," + row("MiddleName") + "," + row("FirstName")
             ' Each group of six commas adds six empty fields, so later fields keep fixed positions
             ' even while these sections hold no data.
             strStringToBarcode = strStringToBarcode & ",,,,,," 'Lưu trước section 2
