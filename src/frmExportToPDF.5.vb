@@ -49,10 +49,14 @@ Partial Public Class frmExportToPDF
         Dim pdfTemplate As String = pdfFileName & "\TemplateI9.pdf"
 
         Dim reader As New PdfReader(pdfTemplate)
+        Dim fsOut As System.IO.FileStream = Nothing
+        Try
         ' The stamper opens in append mode (last argument True), so every change is written as an
         ' incremental update after the template's own bytes. The FileStream is owned by the
-        ' stamper and is only flushed and released by stamper.Close below.
-        Dim stamper As New PdfStamper(reader, New System.IO.FileStream(strFileName, FileMode.Create), "\"c, True)
+        ' stamper and is flushed and released by stamper.Close below, or closed directly if the
+        ' export fails.
+        fsOut = New System.IO.FileStream(strFileName, FileMode.Create)
+        Dim stamper As New PdfStamper(reader, fsOut, "\"c, True)
 
         Dim pdfFormFields As AcroFields = stamper.AcroFields
         Dim strEmployerSign As String = String.Empty
@@ -326,11 +330,12 @@ Partial Public Class frmExportToPDF
         End If
 
         ' The combo choice decides the printed date. Any text other than the two listed gives
-        ' today's date. "Date Hire" converts DateHire from text, so it must hold a parseable date.
+        ' today's date. "Date Hire" converts DateHire from text, so a non-empty DateHire must hold
+        ' a parseable date; an empty one keeps the creation date set above.
         If cmbDate.Text = "Creation Date" Then
             strDateCreated = datEmployee.dtmCreatedDate.ToString("MM/dd/yyyy")
         ElseIf cmbDate.Text = "Date Hire" Then
-            strDateCreated = Convert.ToDateTime(datEmployee.DateHire).ToString("MM/dd/yyyy")
+            strDateCreated = If(datEmployee.DateHire = "", strDateCreated, Convert.ToDateTime(datEmployee.DateHire).ToString("MM/dd/yyyy"))
         Else
             strDateCreated = Date.Today.Date.ToString("MM/dd/yyyy")
         End If
@@ -723,6 +728,11 @@ Partial Public Class frmExportToPDF
         ' while writing the output.
         stamper.Close()
         reader.Close()
+        Catch
+            If fsOut IsNot Nothing Then fsOut.Close()
+            reader.Close()
+            Throw
+        End Try
 
 
         ' The file is opened only after Close, so the viewer sees a complete document.
@@ -732,7 +742,7 @@ Partial Public Class frmExportToPDF
                 ps = WinFunction.OpenFile(strFileName)
                 ' Close releases only this process handle; the viewer started by the shell keeps
                 ' running.
-                ps.Close()
+                If ps IsNot Nothing Then ps.Close()
             End If
         End If
 
