@@ -55,6 +55,7 @@ Partial Public Class frmExportToPDF
         ' The last argument opens the stamper in append mode. The template's bytes are kept, and
         ' the field changes are added as an incremental update.
         Dim pdfStamper As PdfStamper = New PdfStamper(pdfReader, New FileStream(newFile, FileMode.Create), "\"c, True)
+        Try
         Dim pdfFormFields As AcroFields = pdfStamper.AcroFields
         Dim strFullName As String = objEmployee.LastName & ", " & objEmployee.FirstName & " " & objEmployee.MiddleName
         Dim strFirstMiddleLastName As String = objEmployee.FirstName & ", " & objEmployee.MiddleName & ", " & objEmployee.LastName
@@ -80,7 +81,7 @@ Partial Public Class frmExportToPDF
             strAptNo = ""
         End If
 
-        Dim strAddress As String = objEmployeeData.Address & strAptNo
+        Dim strAddress As String = objEmployee.Address & strAptNo
         pdfFormFields.SetField("txtAddress", strAddress)
 
         Dim strCityStateZip As String = objEmployee.City & ", " & objEmployee.State & ", " & objEmployee.PostalCode
@@ -153,15 +154,17 @@ Partial Public Class frmExportToPDF
 
         ' Fields are left editable in the saved PDF.
         pdfStamper.FormFlattening = False
+        Finally
         pdfStamper.Close()
         pdfReader.Close()
+        End Try
 
         If bolOpen = True Then
             If File.Exists(f) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
                 proc = WinFunction.OpenFile(f)
                 ' This only releases the local process handle. The PDF viewer stays open.
-                proc.Close()
+                If proc IsNot Nothing Then proc.Close()
             End If
         End If
 
@@ -205,6 +208,8 @@ Partial Public Class frmExportToPDF
         Dim newFile As String = strCustomPDFNew
         Dim pdfReader As PdfReader = New PdfReader(strCustomPDFSource)
         Dim pdfStamper As PdfStamper = New PdfStamper(pdfReader, New FileStream(newFile, FileMode.Create), "\"c, True)
+        Dim strName As String = String.Empty
+        Try
         Dim pdfFormFields As AcroFields = pdfStamper.AcroFields
 
         Dim strPreparerSignature = String.Empty
@@ -302,7 +307,7 @@ Partial Public Class frmExportToPDF
 
         If chkOverwriteSignaturePDF.Checked = True Then
             If strImgSignature.Trim() <> String.Empty Then
-                If File.Exists(strImgSignature) Then
+                If File.Exists(pdfTemplate & "\" & strImgSignature) Then
                     Dim strImgSource As String = pdfTemplate & "\" & strImgSignature
                     ' Only template fields whose names already end in "New" (numbered 1 to 20) are
                     ' replaced here. They get the "NewNew" suffix to keep names unique.
@@ -343,7 +348,7 @@ Partial Public Class frmExportToPDF
         pdfFormFields.SetField("txtMiddleName", objData.MiddleName)
         pdfFormFields.SetField("txtLastName", objData.LastName)
 
-        Dim strName As String = objData.LastName & ", " & objData.FirstName & " " & objData.MiddleName
+        strName = objData.LastName & ", " & objData.FirstName & " " & objData.MiddleName
         pdfFormFields.SetField("txtEmployeeName", strName)
         ' A blank middle name is skipped to avoid a double space. First "A", middle "" and last
         ' "B" give "A, B".
@@ -407,8 +412,10 @@ Partial Public Class frmExportToPDF
         pdfFormFields.SetField("txtCompanyName", objCompanyInformationData.CompanyName)
 
         pdfStamper.FormFlattening = False
+        Finally
         pdfStamper.Close()
         pdfReader.Close()
+        End Try
 
         ' Slots 1, 2 and 3 hold the English questionnaire, Spanish questionnaire and custom
         ' outputs. The array must already have at least four elements before any of these exports
