@@ -42,11 +42,12 @@ Partial Public Class frmExportToPDF
         Next
 
         Dim lbsucesss As Boolean = False
+        Dim reader As PdfReader = Nothing
+        Dim fs As FileStream = Nothing
         Try
             Dim lnPdfFileSize As Integer = 0
             Dim startPage As Integer = 0
             Dim strPdfName As String = String.Empty
-            Dim reader As PdfReader = Nothing
             Dim pageCount As Integer = 0
             Dim document As iTextSharp.text.Document = Nothing
             Dim writer As PdfWriter = Nothing
@@ -60,7 +61,8 @@ Partial Public Class frmExportToPDF
                 reader = New PdfReader(strPdfName)
                 pageCount = reader.NumberOfPages
                 document = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1), 18, 18, 18, 18)
-                writer = PdfWriter.GetInstance(document, New FileStream(outputPath, FileMode.Create))
+                fs = New FileStream(outputPath, FileMode.Create)
+                writer = PdfWriter.GetInstance(document, fs)
                 With document
                     .AddAuthor("GARVOVAN")
                     .AddCreationDate()
@@ -89,7 +91,7 @@ Partial Public Class frmExportToPDF
                         If rotation = 90 Then
                             cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(p).Height)
                         ElseIf rotation = 270 Then
-                            cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(p).Width + 60.0F, -30)
+                            cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(p).Width, 0)
                         Else
                             cb.AddTemplate(page, 1.0F, 0, 0, 1.0F, 0, 0)
                         End If
@@ -99,6 +101,9 @@ Partial Public Class frmExportToPDF
                     ' has been written.
                     If startPage < lnPdfFileSize Then
                         strPdfName = pdfFilesMerge(startPage)
+                        writer.FreeReader(reader)
+                        reader.Close()
+                        reader = Nothing
                         reader = New PdfReader(strPdfName)
                         pageCount = reader.NumberOfPages
                     End If
@@ -108,7 +113,10 @@ Partial Public Class frmExportToPDF
             End If
         Catch ex As Exception
             ' Callers receive a plain Exception that carries only the original message.
+            If fs IsNot Nothing Then fs.Close()
             Throw New Exception(ex.Message.ToString)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
         Return lbsucesss
     End Function
@@ -131,6 +139,8 @@ Partial Public Class frmExportToPDF
                 For lnIntPDFPage As Integer = 1 To reader.NumberOfPages
                     pdfCopy.AddPage(pdfCopy.GetImportedPage(reader, lnIntPDFPage))
                 Next
+                pdfCopy.FreeReader(reader)
+                reader.Close()
 
             End If
         Next
