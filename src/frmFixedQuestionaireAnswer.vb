@@ -129,6 +129,7 @@ Public Class frmFixedQuestionaireAnswer
 
             If intRow > 0 Then
                 ProgressBar1.Maximum = intRow
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 For Each row As DataRow In Dtbl.Rows
                     If row("bolSelect") = True Then
