@@ -90,7 +90,7 @@ Partial Public Class frmFormI9New
             strValueOfBarCode += "," + es("PreparerPrintNameNew") + "," + es("PreparerPrintNameFirstNew") + "," + es("PreparerCityNew") + "," + es("PreparerZipCodeNew") + "," + es("PreparerStateNew") + "," + es("PreparerStreetNameAndNoNew")
 
 
-            strValueOfBarCode += es("LastName") + "," + es("MiddleName") + "," + es("FirstName")
+            strValueOfBarCode += "," + es("LastName") + "," + es("MiddleName") + "," + es("FirstName")
             ' These four groups add 24 empty fields, keeping the field count of the first barcode
             ' fixed.
             strValueOfBarCode += ",,,,,,"
