@@ -36,9 +36,12 @@ Partial Public Class frmFormI9New
 
 
         pdfReader = New PdfReader(pdfTemplate)
+        Dim fsOutput As FileStream = Nothing
+        Try
+        fsOutput = New FileStream(newFile, FileMode.Create)
         ' The output stream is handed to the stamper, and the PDF is only complete once
         ' pdfStamper.Close runs at the end.
-        pdfStamper = New PdfStamper(pdfReader, New FileStream(newFile, FileMode.Create))
+        pdfStamper = New PdfStamper(pdfReader, fsOutput)
         pdfFormFields = pdfStamper.AcroFields
 
 
@@ -65,7 +68,7 @@ Partial Public Class frmFormI9New
         ' for the rest, and blanks the number fields that do not apply. The match is
         ' case-sensitive after trimming. A status matching none of the four strings leaves all
         ' seven of these fields as they are in the template.
-        If datFormI9.ImigrationStatus.Trim = "US Citizen" Then
+        If datFormI9.ImigrationStatus.Trim = "US Citizen" OrElse datFormI9.ImigrationStatus.Trim = "1" Then
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[1]", "")
             pdfFormFields.SetField("form1[0].#subform[3].alienworknumber[0]", "")
@@ -73,7 +76,7 @@ Partial Public Class frmFormI9New
             pdfFormFields.SetField("form1[0].#subform[3].noncitizennational[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "0")
-        ElseIf datFormI9.ImigrationStatus.Trim = "Permanent Resident" Then
+        ElseIf datFormI9.ImigrationStatus.Trim = "Permanent Resident" OrElse datFormI9.ImigrationStatus.Trim = "3" Then
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[1]", datFormI9.S1AlienNo)
             pdfFormFields.SetField("form1[0].#subform[3].alienworknumber[0]", "")
@@ -81,7 +84,7 @@ Partial Public Class frmFormI9New
             pdfFormFields.SetField("form1[0].#subform[3].noncitizennational[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "1")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "0")
-        ElseIf datFormI9.ImigrationStatus.Trim = "Resident Alien" Then
+        ElseIf datFormI9.ImigrationStatus.Trim = "Resident Alien" OrElse datFormI9.ImigrationStatus.Trim = "4" Then
             If (datFormI9.S1dtmAlienExpDate.ToString("MM/dd/yyyy") = "01/01/1900") Then
                 pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             Else
@@ -94,7 +97,7 @@ Partial Public Class frmFormI9New
             pdfFormFields.SetField("form1[0].#subform[3].noncitizennational[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "1")
-        ElseIf datFormI9.ImigrationStatus.Trim = "H2A" Then
+        ElseIf datFormI9.ImigrationStatus.Trim = "H2A" OrElse datFormI9.ImigrationStatus.Trim = "2" Then
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[1]", "")
             pdfFormFields.SetField("form1[0].#subform[3].alienworknumber[0]", "")
@@ -202,6 +205,10 @@ Partial Public Class frmFormI9New
         ' edited as a form. It must be set before Close, which writes the file.
         pdfStamper.FormFlattening = True
         pdfStamper.Close()
+        Finally
+            If fsOutput IsNot Nothing Then fsOutput.Dispose()
+            pdfReader.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -344,7 +351,7 @@ Partial Public Class frmFormI9New
     ''' <summary>
     ''' This sets up the drop-down before it opens. ColumnName and ColumnSize are comma lists
     ''' matched by position: State is 120 wide and Abbreviation 80, 200 in total inside a 350-wide
-    ''' grid. Any exception here is discarded without a message.
+    ''' grid. Any exception here is shown in a message.
     ''' </summary>
     Private Sub ddBtnS1State_BeforeClick(sender As GARVOVAN.ComponentLib.DropDownTableButton, e As EventArgs)
         Try
@@ -355,6 +362,7 @@ Partial Public Class frmFormI9New
             sender.DataGridSize = New System.Drawing.Size(350, 200)
             sender.DataSource = objState.GetDataTableForCombo
         Catch ex As Exception
+            p_ShowEx(ex)
         End Try
     End Sub
 
@@ -384,6 +392,7 @@ Partial Public Class frmFormI9New
             sender.DataGridSize = New System.Drawing.Size(350, 200)
             sender.DataSource = objDocumentTitle.GetDataTableForCombo("A")
         Catch ex As Exception
+            p_ShowEx(ex)
         End Try
     End Sub
 
