@@ -628,8 +628,20 @@ Partial Public Class frmFormI9New
     ''' section tabs are set not editable.
     ''' </summary>
     Private Sub p_ActiveEditButton()
+        btnNew.Visible = True
+        mnuRecNew.Enabled = True
         btnUpdate.Visible = True
         mnuRecUpdate.Enabled = True
+        btnDelete.Visible = True
+        mnuRecDelete.Enabled = True
+        btnFirst.Visible = True
+        mnuRecFirst.Enabled = True
+        btnPrev.Visible = True
+        mnuRecPrev.Enabled = True
+        btnNext.Visible = True
+        mnuRecNext.Enabled = True
+        btnLast.Visible = True
+        mnuRecLast.Enabled = True
         btnPrint.Visible = True
         btnPrintMulti.Visible = True
         btnGeneratePDF.Visible = False
