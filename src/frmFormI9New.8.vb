@@ -29,9 +29,12 @@ Partial Public Class frmFormI9New
         ' it is not there.
         Dim TemplateI9 As String = rootFolder & "\TemplateI9.pdf"
         Dim pdfReader As iTextSharp.text.pdf.PdfReader = New iTextSharp.text.pdf.PdfReader(TemplateI9)
+        Dim pdfOutput As System.IO.FileStream = Nothing
+        Try
         ' Append mode writes the changes as an incremental update after the unchanged template
         ' bytes. The stamper owns the FileStream and closes it when it is closed.
-        Dim pdfStamper As iTextSharp.text.pdf.PdfStamper = New iTextSharp.text.pdf.PdfStamper(pdfReader, New System.IO.FileStream(fPDF, IO.FileMode.Create), "\"c, True)
+        pdfOutput = New System.IO.FileStream(fPDF, IO.FileMode.Create)
+        Dim pdfStamper As iTextSharp.text.pdf.PdfStamper = New iTextSharp.text.pdf.PdfStamper(pdfReader, pdfOutput, "\"c, True)
         Dim pdfFormFields As iTextSharp.text.pdf.AcroFields = pdfStamper.AcroFields
 
         Dim strSignature As String = String.Empty
@@ -523,7 +526,12 @@ Partial Public Class frmFormI9New
         ' the file and releases it, and this must finish before the file is opened below.
         pdfStamper.FormFlattening = False
         pdfStamper.Close()
-        pdfReader.Close()
+        Finally
+            If pdfOutput IsNot Nothing Then
+                pdfOutput.Close()
+            End If
+            pdfReader.Close()
+        End Try
         Dim myProcess As New Process
         ' Process.Start opens the PDF with its associated viewer. It can return Nothing when an
         ' already running viewer takes the file. Close only releases the process handle and leaves
