@@ -79,7 +79,7 @@ Partial Public Class frmFormI9New
                         "," + row("PreparerStreetNameAndNoNew"))
 
             'EMPLOYEE FULLNAME
-            msg = msg + (row("LastName") + "," +
+            msg = msg + ("," + row("LastName") + "," +
                         row("MiddleName") + "," +
                         row("FirstName"))
 
