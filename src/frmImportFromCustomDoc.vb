@@ -94,6 +94,7 @@ Public Class frmImportFromCustomDoc
         strFilename = txtFileExcelPath.Text.Trim
 
         Dim DBConnection As SqlConnection = Nothing
+        Dim oConn As OleDbConnection = Nothing
         Try
 
             Dim strConnString As String = ""
@@ -109,7 +110,7 @@ Public Class frmImportFromCustomDoc
             strConnString = String.Format(strConnString, strFilename, "Yes")
 
             'create the database query
-            Dim oConn As New OleDbConnection(strConnString)
+            oConn = New OleDbConnection(strConnString)
             Dim oCmd As New OleDbCommand
             Dim oDa As New OleDbDataAdapter
             Dim dt As New DataTable
@@ -150,14 +151,16 @@ Public Class frmImportFromCustomDoc
             '   connect into DB connection.
             DBConnection = New SqlConnection(strConnection)
             DBConnection.Open()
+            Dim tran As SqlTransaction = DBConnection.BeginTransaction()
 
             Dim DBCommand As SqlCommand
             DBCommand = DBConnection.CreateCommand
+            DBCommand.Transaction = tran
 
             '   delete the current table for new data
             DBCommand.CommandText = "DELETE FROM QuestionaireQuestion;"
-            ' This runs before any row is saved and outside any transaction, so an error after it
-            ' leaves QuestionaireQuestion empty.
+            ' This runs before any row is saved, inside the transaction, so an error after it
+            ' is rolled back and QuestionaireQuestion keeps its rows.
             DBCommand.ExecuteNonQuery()
 
             Dim cmdSave As SqlDataAdapter
@@ -167,6 +170,7 @@ Public Class frmImportFromCustomDoc
             '   for update the contents of a DataTable to the database,
             '   do the SELECT statement return no rows
             cmdSave = New SqlDataAdapter("SELECT * FROM QuestionaireQuestion;", DBConnection)
+            cmdSave.SelectCommand.Transaction = tran
             dtSave = New DataTable
             cmdSave.Fill(dtSave)
 
@@ -204,6 +208,7 @@ Public Class frmImportFromCustomDoc
 
             'save all changes in to the database
             cmdSave.Update(dtSave)
+            tran.Commit()
 
             '   close the db connetion
             DBConnection.Close()
@@ -218,8 +223,13 @@ Public Class frmImportFromCustomDoc
                     DBConnection.Close()
                 End If
             End If
+            Throw
 
         Finally
+            If Not oConn Is Nothing Then
+                oConn.Dispose()
+            End If
+            ProgressBar1.Visible = False
         End Try
     End Sub
 
