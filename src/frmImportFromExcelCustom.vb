@@ -103,19 +103,23 @@ Public Class frmImportFromExcelCustom
         dTable = New DataTable
 
         oleCmd.Connection = oleConn
-        oleConn.Open()
-        schemaTable = oleConn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
-        tblName = schemaTable.Rows(0)("TABLE_NAME").ToString
-        oleConn.Close()
+        Try
+            oleConn.Open()
+            schemaTable = oleConn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
+            tblName = schemaTable.Rows(0)("TABLE_NAME").ToString
+            oleConn.Close()
 
-        oleConn.Open()
-        ' Always reads the sheet named Sheet1. It needs columns empid, firstname, middlename,
-        ' lastname, phone, residenceaddress, city, state, zip, socsec, gender, homecrewid and
-        ' homecrewname, or the row lookups throw.
-        oleCmd.CommandText = "SELECT * From [Sheet1$]"
-        oleAdapter.SelectCommand = oleCmd
-        oleAdapter.Fill(dTable)
-        oleConn.Close()
+            oleConn.Open()
+            ' Always reads the sheet named Sheet1. It needs columns empid, firstname, middlename,
+            ' lastname, phone, residenceaddress, city, state, zip, socsec, gender, homecrewid and
+            ' homecrewname, or the row lookups throw.
+            oleCmd.CommandText = "SELECT * From [Sheet1$]"
+            oleAdapter.SelectCommand = oleCmd
+            oleAdapter.Fill(dTable)
+            oleConn.Close()
+        Finally
+            oleConn.Dispose()
+        End Try
 
         Dim intTotalRow As Integer = 0
         Dim intTotalImport As Integer = 0
@@ -153,9 +157,11 @@ Public Class frmImportFromExcelCustom
             ' ticked, otherwise left untouched.
             If Not objEmployee.isDatExist(objEmployeeData.BadgeNo, "BadgeNo") Then
                 objEmployee.Insert(objEmployeeData)
+                intTotalImport = intTotalImport + 1
             Else
                 If chkUpdateExistingRecord.Checked = True Then
                     objEmployee.UpdateDataFromExcel(objEmployeeData)
+                    intTotalImport = intTotalImport + 1
                 End If
             End If
 
@@ -165,7 +171,6 @@ Public Class frmImportFromExcelCustom
             objCrewData.strDescription = DataRow("homecrewname").ToString.Trim
             objCrew.Insert(objCrewData)
 
-            intTotalImport = intTotalRow + 1
             ProgressBar1.Increment(1)
         Next
 
