@@ -81,6 +81,7 @@ Public Class frmImportFromExcelCustom2
 
         adoCmd.Connection = cn
 
+        Try
         cn.Open()
         dt = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
         tableNameStr = dt.Rows(0)("TABLE_NAME").ToString
@@ -94,6 +95,9 @@ Public Class frmImportFromExcelCustom2
         adp.SelectCommand = adoCmd
         adp.Fill(dtDatInExcel)
         cn.Close()
+        Finally
+            cn.Dispose()
+        End Try
 
         Dim sum As Integer = 0
         Dim counter As Integer = 0
