@@ -150,6 +150,8 @@ Public Class frmImportScript
         Dim intImportID As String
         Dim intCount As Integer
         Dim intMaxData As Integer
+        Dim bolFailed As Boolean = False
+
 
         Dim objImportScript As New MsImportScript.ImportScript
         Dim objImportScriptData As New MsImportScript.ImportScriptData
@@ -175,6 +177,7 @@ Public Class frmImportScript
         ProgressBar1.Maximum = intMaxData
 
         ' The file is opened again because the counting pass has already read to its end.
+        reader.Close()
         reader = New System.IO.StreamReader(strPathFileName.Trim)
 
         intCount = 0
@@ -188,16 +191,21 @@ Public Class frmImportScript
 
         Do
 
-            ' From here an error in a line is passed over, so the loop goes on and the next
-            ' statement still runs, including the history insert for that line.
+            ' From here an error in a line is passed over, so the loop goes on; a line that fails
+            ' is not recorded in the history and no success message is shown.
             On Error Resume Next
             strline = reader.ReadLine
             If strline Is Nothing Then Exit Do ' End of file
             ' The statement runs before it is recorded, and each line is treated as one complete
             ' statement.
+            Err.Clear()
             objImportScript.executeQuery(strline)
-            objImportScriptData.Query = strline
-            objImportScript.Insert(objImportScriptData)
+            If Err.Number = 0 Then
+                objImportScriptData.Query = strline
+                objImportScript.Insert(objImportScriptData)
+            Else
+                bolFailed = True
+            End If
 
             intCount = intCount + 1
             ProgressBar1.Increment(1)
@@ -205,7 +213,11 @@ Public Class frmImportScript
         Loop
         reader.Close()
         ProgressBar1.Visible = False
-        GARVOVAN.ComponentLib.Notification.ShowMessage("Script has been executed successfully")
+        If bolFailed Then
+            GARVOVAN.ComponentLib.Notification.ShowMessage("Some lines of the script could not be executed")
+        Else
+            GARVOVAN.ComponentLib.Notification.ShowMessage("Script has been executed successfully")
+        End If
     End Sub
 
 End Class
