@@ -249,6 +249,7 @@ Public Class frmLogin
             End If
         Loop
 
+        objReader.Close()
         objReader = New System.IO.StreamReader(strPathFileName.Trim)
         Dim i As Integer = 0
 
@@ -269,9 +270,12 @@ Public Class frmLogin
             If TextLine Is Nothing Then
                 Exit Do
             Else
+                Err.Clear()
                 objImportScript.executeQuery(TextLine)
-                objImportScriptData.Query = TextLine
-                objImportScript.Insert(objImportScriptData)
+                If Err.Number = 0 Then
+                    objImportScriptData.Query = TextLine
+                    objImportScript.Insert(objImportScriptData)
+                End If
             End If
 
             i = i + 1
