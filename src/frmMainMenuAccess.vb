@@ -163,6 +163,7 @@ Public Class frmMainMenuAccess
         Dim strTempCase As String = String.Empty
         strTempCase = Convert.ToString(cmbUserModule.SelectedValue).Trim()
         If strTempCase = "" Or strTempCase = "-Select-" Then
+        ElseIf Not ((strTempCase = "1" And dtgHeader1.Visible) Or (strTempCase = "2" And dtgHeader2.Visible) Or (strTempCase = "3" And dtgHeader3.Visible)) Then
 
         Else
             ' Existing rows for the module are removed first, so the inserts below make up the
