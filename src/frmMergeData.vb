@@ -38,7 +38,7 @@ Public Class frmMergeData
             ProgressBar1.Visible = True
             Dim strConnection As String = "Data Source=" + txtSecondDBPath.Text.Trim + ";" + "Persist Security Info=False;Password=YOUR_DB_PASSWORD; File Mode=Read Write; Max Database Size = 4091;"
 
-            Dim sqlConnection1 = New SqlCeConnection
+            Dim sqlConnection1 As SqlCeConnection
             sqlConnection1 = New SqlCeConnection(strConnection)
             Dim strQuery As String = "SELECT * FROM Employee"
 
@@ -48,9 +48,17 @@ Public Class frmMergeData
             Dim ds As New DataSet
             ' Fill opens the closed connection and closes it again, loading the whole Employee
             ' table into memory first.
-            da.Fill(ds, "MsEmployee2")
+            Try
+                da.Fill(ds, "MsEmployee2")
+            Finally
+                cb.Dispose()
+                da.Dispose()
+                sqlConnection1.Dispose()
+            End Try
 
             Dim dt As DataTable = ds.Tables("MsEmployee2")
+            ProgressBar1.Value = 0
+            ProgressBar1.Maximum = dt.Rows.Count
 
 
             ' Nothing wraps the loop in a transaction, so rows inserted before a failing row stay
@@ -81,15 +89,15 @@ Public Class frmMergeData
                 objEmployeeData.EmployeeImageReport = dr.Item("EmployeeImageReport")
                 objEmployee.Insert(objEmployeeData)
 
-                ' Maximum is never set, so it stays at its default of 100 and each row adds 1%.
-                ' With 40 rows the bar stops at 40%; with 250 it is full at row 100.
+                ' Maximum is set to the row count before the loop, so each row adds one step.
                 ProgressBar1.Increment(1)
             Next
 
             ShowMessage("Merge Data Completed")
-            ' This runs only on success; after an exception the bar stays visible.
+            ' This runs on success; the Catch block hides the bar after an exception.
             ProgressBar1.Visible = False
         Catch ex As Exception
+            ProgressBar1.Visible = False
             p_ShowEx(ex)
         End Try
     End Sub

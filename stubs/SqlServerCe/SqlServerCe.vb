@@ -38,6 +38,10 @@ Namespace System.Data.SqlServerCe
             Inner.Close()
         End Sub
 
+        Public Sub Dispose()
+            Inner.Dispose()
+        End Sub
+
         Public Function CreateCommand() As SqlCeCommand
             Return New SqlCeCommand(Inner.CreateCommand())
         End Function
@@ -145,6 +149,10 @@ Namespace System.Data.SqlServerCe
         Public Function Update(dataTable As DataTable) As Integer
             Return Inner.Update(dataTable)
         End Function
+
+        Public Sub Dispose()
+            Inner.Dispose()
+        End Sub
     End Class
 
     ''' <summary>Gives the adapter the INSERT, UPDATE and DELETE commands that Update needs.</summary>
@@ -153,6 +161,10 @@ Namespace System.Data.SqlServerCe
 
         Public Sub New(adapter As SqlCeDataAdapter)
             m_objInner = New SqliteCommandBuilder(adapter.Inner)
+        End Sub
+
+        Public Sub Dispose()
+            m_objInner.Dispose()
         End Sub
     End Class
 
