@@ -242,6 +242,7 @@ Public Class frmPrintMultiFormI9
             countWork = dv1.Count
 
             If countWork > 0 Then
+                ProgressBar1.Value = 0
                 ProgressBar1.Maximum = countWork
                 ProgressBar1.Visible = True
                 ' If FillFormI9 throws, the loop stops at that employee and the remaining ticked
@@ -282,7 +283,10 @@ Public Class frmPrintMultiFormI9
         Dim pdfNameGenerate = dataEmployee.EmployeeNo & " - " & dataEmployee.FirstName & " " & dataEmployee.MiddleName & " " & dataEmployee.LastName & ".PDF"
         Dim newFile As String = "PDF/English/Generate PDF/" + pdfNameGenerate
         Dim pdfReader As New PdfReader(pdfTemplate)
-        Dim pdfStamper As New PdfStamper(pdfReader, New FileStream(newFile, FileMode.Create))
+        Dim fsOutput As FileStream = Nothing
+        Try
+        fsOutput = New FileStream(newFile, FileMode.Create)
+        Dim pdfStamper As New PdfStamper(pdfReader, fsOutput)
         Dim pdfFormFields As AcroFields = pdfStamper.AcroFields
 
         pdfFormFields.SetField("form1[0].#subform[3].maidenname[0]", dataEmployee.MaidenName)
@@ -450,6 +454,10 @@ Public Class frmPrintMultiFormI9
 
         ' Closing the stamper is what writes the finished PDF.
         pdfStamper.Close()
+        Finally
+            If fsOutput IsNot Nothing Then fsOutput.Dispose()
+            pdfReader.Close()
+        End Try
     End Sub
 
 
