@@ -133,7 +133,7 @@ Public Class frmReportEmployeeDataIncomplete
             FillReport()
 
             Dim strRangeDate = "Created Date : " & dtmStartDate.Value.ToString("MM/dd/yyyy") & " to " & dtmEndDate.Value.ToString("MM/dd/yyyy")
-            Dim report As New xrEmployeeIncompleteData()
+            Using report As New xrEmployeeIncompleteData()
             report.DataSource = dtReport
             report.DataMember = "dtEmployeeDataIncomplete"
             report.Parameters("prmDate").Value = strRangeDate
@@ -142,6 +142,7 @@ Public Class frmReportEmployeeDataIncomplete
             report.CreateDocument()
             Using printtool As New ReportPrintTool(report)
                 printtool.ShowRibbonPreviewDialog()
+            End Using
             End Using
             ' The preview dialog is modal, so the bar is hidden only after it closes.
             Me.ProgressBar1.Visible = False
