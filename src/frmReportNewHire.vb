@@ -131,8 +131,9 @@ Public Class frmReportNewHire
     End Sub
 
     Private Sub p_ShowEx(ByVal objEx As Exception)
-        Dim obj As New frmExceptionHandlerMsgBox(objEx)
-        obj.ShowDialog()
+        Using obj As New frmExceptionHandlerMsgBox(objEx)
+            obj.ShowDialog()
+        End Using
     End Sub
 
 End Class
