@@ -56,6 +56,7 @@ Public Class frmReportQuestionaire
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim sForm As New ComponentLib.frmExceptionHandlerMsgBox(objEx)
         sForm.ShowDialog()
+        sForm.Dispose()
     End Sub
 
     Private Sub ddBtnBadgeID_BeforeClick(ByVal sender As ComponentLib.DropDownTableButton, ByVal e As System.EventArgs)
@@ -90,6 +91,7 @@ Public Class frmReportQuestionaire
             sender.DataGridSize = New System.Drawing.Size(350, 200)
             sender.DataSource = objEmployee.GetEmployeeTableForCombo
         Catch ex As Exception
+            p_ShowEx(ex)
         End Try
     End Sub
 
