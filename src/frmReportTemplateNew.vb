@@ -43,7 +43,7 @@ Public Class frmReportTemplateNew
         objAuditTrailData.strAction = strAction
         objAuditTrailData.strForm = strForm
         objAuditTrailData.strSubForm = ""
-        objAuditTrailData.strField = ""
+        objAuditTrailData.strField = strField
         objAuditTrailData.strID = strKey
         objAuditTrailData.strOldValue = strOldValue
         objAuditTrailData.strNewValue = strNewValue
@@ -62,11 +62,12 @@ Public Class frmReportTemplateNew
         Try
             Dim newID As String = CStr(lookupReportTemplate.EditValue)
             ' An audit entry is written only when the choice changes, but the ID is saved either
-            ' way. ReportID still holds the value read at load; it is not refreshed after saving.
+            ' way. ReportID holds the last saved value; it is refreshed after each save.
             If m_objCompanyInformationData.ReportID <> newID Then
                 InsertToAuditTrail("Update", "Setup Report Template", "Report ID", m_objCompanyInformationData.ReportID, newID, newID)
             End If
             m_objCompanyInformation.UpdateReportID(newID)
+            m_objCompanyInformationData.ReportID = newID
             ShowMessage("Data has been saved successfully")
         Catch ex As Exception
             p_ShowEx(ex)
