@@ -46,7 +46,8 @@ Public Class frmSelectFarm
 
     Private Sub btnDone_Click(sender As Object, e As EventArgs) Handles btnDone.Click
         ' The match ignores case. If the site list is empty, SelectedValue is Nothing and the
-        ' ToString call throws here.
+        ' click does nothing.
+        If cmbFarm.SelectedValue Is Nothing Then Return
         If cmbFarm.SelectedValue.ToString.ToUpper = "PACKING HOUSE" Then
             frmMainMenu.SetCompanyNameInReport("")
             frmMainMenu.SetLocationFarm("")
