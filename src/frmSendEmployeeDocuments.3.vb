@@ -65,8 +65,8 @@ Partial Public Class frmSendEmployeeDocuments
             Dim strSubject As String
 
             oServer = New SmtpServer(System.Configuration.ConfigurationManager.AppSettings("SmtpServer"))
-            oServer.User = "noreply.sender"
-            oServer.Password = "<SMTP_PASSWORD>"
+            oServer.User = System.Configuration.ConfigurationManager.AppSettings("SmtpUser")
+            oServer.Password = System.Configuration.ConfigurationManager.AppSettings("SmtpPassword")
             oServer.ConnectType = SmtpConnectType.ConnectSSLAuto
             oServer.Port = 465
 
