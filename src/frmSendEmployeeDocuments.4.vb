@@ -45,14 +45,18 @@ Partial Public Class frmSendEmployeeDocuments
             strPath = "\\" + strPath
         End If
 
-        Dim stamper As PdfStamper
-        Dim objPdfReader As PdfReader
+        Dim stamper As PdfStamper = Nothing
+        Dim objPdfReader As PdfReader = Nothing
+        Dim fsOutput As FileStream = Nothing
+        Dim bolWritten As Boolean = False
         ' The template is read from the application folder, not from strPathPDF.
         Dim filesFolder As String = strPath + "\TemplateI9.pdf"
+        Try
         objPdfReader = New PdfReader(filesFolder)
         ' With append True the stamper writes its changes as an incremental update after the
         ' template's original bytes, instead of rewriting the whole document.
-        stamper = New PdfStamper(objPdfReader, New FileStream(strFinalPDF2, FileMode.Create), "\"c, True)
+        fsOutput = New FileStream(strFinalPDF2, FileMode.Create)
+        stamper = New PdfStamper(objPdfReader, fsOutput, "\"c, True)
         ' Everything below writes through this AcroFields instance of the stamper, so field names
         ' must match the template exactly.
         Dim acroForm As AcroFields = stamper.AcroFields
@@ -246,15 +250,17 @@ Partial Public Class frmSendEmployeeDocuments
         acroForm.SetField("txtBirthday", IIf(data.dtmBOD.ToString("MM/dd/yyyy") = "01/01/1900", "", data.dtmBOD.ToString("MM/dd/yyyy")))
 
 
-        Dim strSocialSecurityNo As String = data.SocialSecurityNo.Trim
+        Dim strSocialSecurityNo As String = data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNoNew As String = String.Empty
-        ' The emptiness test ignores dashes, but the split uses the trimmed stored value as is. It
-        ' needs at least five characters. For example "123456789" becomes "123-45-6789".
-        If Not strSocialSecurityNo.Replace("-", "").Trim = String.Empty Then
+        ' Dashes are removed before the split. It needs at least five characters; a shorter value
+        ' prints as is. For example "123456789" becomes "123-45-6789".
+        If Not strSocialSecurityNo.Replace("-", "").Trim = String.Empty AndAlso strSocialSecurityNo.Length >= 5 Then
             strSocialSecurityNoNew =
                 String.Format("{0}-{1}-{2}", strSocialSecurityNo.Substring(0, 3),
                               strSocialSecurityNo.Substring(3, 2),
                               strSocialSecurityNo.Substring(5))
+        Else
+            strSocialSecurityNoNew = strSocialSecurityNo
         End If
         acroForm.SetField("txtSocialSecurityNo", strSocialSecurityNoNew)
         acroForm.SetField("txtEmailAddress", IIf(data.Email.Trim = String.Empty, "N/A", data.Email.Trim))
@@ -797,6 +803,7 @@ Partial Public Class frmSendEmployeeDocuments
         ' reader is closed, because the stamper still reads from it.
         stamper.Close()
         objPdfReader.Close()
+        bolWritten = True
 
         If (bolOpen = True) Then
             If System.IO.File.Exists(strFinalPDF2) Then
@@ -815,6 +822,20 @@ Partial Public Class frmSendEmployeeDocuments
         ' An audit entry is written only when a new file was generated, not when today's existing
         ' file was reused.
         InsertToAuditTrail("PDF I9", "Export to PDF", "", "", "", dataEmployee.EmployeeNo, strName)
+        Catch
+            If Not bolWritten Then
+                If stamper IsNot Nothing Then
+                    Try
+                        stamper.Close()
+                    Catch
+                    End Try
+                End If
+                If fsOutput IsNot Nothing Then fsOutput.Dispose()
+                If objPdfReader IsNot Nothing Then objPdfReader.Close()
+                If File.Exists(strFinalPDF2) Then File.Delete(strFinalPDF2)
+            End If
+            Throw
+        End Try
     End Sub
 #End Region
 #End Region
