@@ -66,7 +66,7 @@ Partial Public Class frmSetting
                 Dim Y As Integer = strTemp.Length
                 Dim strFileName = strTemp.Substring(X + 1, Y - X - 1)
                 ' Only the bare file name is kept, so two source files with the same name in
-                ' different folders map to the same destination.
+                ' different folders start from the same destination name.
                 Dim strDestinationFileRelativePath As String = "Employee Image\" + strFileName
                 ' Strips the URI prefix so the copy gets a plain file system path. For the example
                 ' above, "file:\C:\App" becomes "C:\App".
@@ -75,10 +75,13 @@ Partial Public Class frmSetting
                 ' The leading "\\" turns it back into the UNC form "\\server\share".
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
-                ' If a file with this name is already in the folder, it is kept and the new source
-                ' is not copied. The overwrite flag only matters if the file appears between this
-                ' check and the copy. Picking an image that already sits in Employee Image also
-                ' skips the copy, because the source and destination are the same file.
+                ' If a file with this name is already in the folder with different content, it is
+                ' kept and the new source is copied under a unique name instead. The overwrite flag
+                ' only matters if the file appears between this check and the copy. Picking an
+                ' image that already sits in Employee Image skips the copy, because the source and
+                ' destination hold the same content.
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     ' The Employee Image folder is not created here. File.Copy throws if the
                     ' folder is missing or the source cannot be read.
@@ -1026,6 +1029,27 @@ Partial Public Class frmSetting
         m_objSettingParameterData.bolBlankOnSection1No3 = chkBlankOnSection1No3.Checked
         m_objSettingParameterData.bolBlankOnSection1No1No2 = chkBlankOnSection1No1No2.Checked
     End Sub
+
+    ''' <summary>
+    ''' The file name under which a picked signature is copied: its own name, or, when a file with
+    ''' other content already has that name, the name with a unique suffix.
+    ''' </summary>
+    Private Function p_SignatureFileName(ByVal strSource As String, ByVal strDestination As String, ByVal strFileName As String) As String
+        If IO.File.Exists(strDestination) AndAlso IO.File.Exists(strSource) AndAlso Not p_SameFileContent(strSource, strDestination) Then
+            Return IO.Path.GetFileNameWithoutExtension(strFileName) + "_" + Guid.NewGuid().ToString("N") + IO.Path.GetExtension(strFileName)
+        End If
+        Return strFileName
+    End Function
+
+    Private Function p_SameFileContent(ByVal strPath1 As String, ByVal strPath2 As String) As Boolean
+        Dim arrBytes1 As Byte() = IO.File.ReadAllBytes(strPath1)
+        Dim arrBytes2 As Byte() = IO.File.ReadAllBytes(strPath2)
+        If arrBytes1.Length <> arrBytes2.Length Then Return False
+        For i As Integer = 0 To arrBytes1.Length - 1
+            If arrBytes1(i) <> arrBytes2(i) Then Return False
+        Next
+        Return True
+    End Function
 
 #End Region
 
