@@ -97,6 +97,7 @@ Public Class frmSetupField
         dtb = CType(dtgDetail.DataSource, DataView).Table()
 
         For Each rowRow As DataRow In dtb.Rows
+            If rowRow.RowState = DataRowState.Deleted Then Continue For
             Dim row As DataRow = ds.Tables("SetupField").NewRow()
 
             ' ToString turns DBNull into an empty string.
