@@ -90,6 +90,7 @@ Public Class frmShowCamera
     End Sub
 
     Private Sub btnTakePicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTakePicture.Click
+        If imgVideo Is Nothing Then Return
         Dim objFile As IO.FileInfo
         ' This is a relative path under the working directory, named after the trimmed badge ID.
         ' An existing file is deleted first so that Save writes a fresh file.
@@ -105,6 +106,7 @@ Public Class frmShowCamera
         ' For a 640 x 480 frame this gives x = 80, a width of 480 - 80 = 400 and a height of 480,
         ' so the portrait is 400 x 480 starting 80 pixels from the left. The names yend and xend
         ' hold the width and height, in that order.
+        SyncLock frameLock
         Dim x As Integer = (imgVideo.Width - imgVideo.Height) / 2
         yend = imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2
 
@@ -122,6 +124,7 @@ Public Class frmShowCamera
 
         objbitmap.Dispose()
         imgVideo.Dispose()
+        End SyncLock
         Disconnect()
         ' The entry form loads the picture from the file path, not from the bitmap.
         frmEmployeeInput.imgEmployee.ImageLocation = strFileName
@@ -177,10 +180,12 @@ Public Class frmShowCamera
             End If
 
             objSettingParameterData = objSettingParameter.getData
-            ' A saved resolution string takes priority. Otherwise the largest frame size is
-            ' selected.
+            ' A saved resolution index that is in the list takes priority. Otherwise the largest
+            ' frame size is selected.
             If objSettingParameterData.strDefaultWebcamResolution <> String.Empty Then
-                videoResolutionsCombo.SelectedText = objSettingParameterData.strDefaultWebcamResolution
+                Dim savedIndex As Integer
+                If Not Integer.TryParse(objSettingParameterData.strDefaultWebcamResolution, savedIndex) Then savedIndex = -1
+                videoResolutionsCombo.SelectedIndex = If(savedIndex >= 0 AndAlso savedIndex < videoResolutionsCombo.Items.Count, savedIndex, maxFrameSize)
             Else
                 videoResolutionsCombo.SelectedIndex = maxFrameSize
             End If
@@ -202,6 +207,7 @@ Public Class frmShowCamera
             End If
 
             'Add event handler
+            RemoveHandler videoDevice.NewFrame, AddressOf videoDevice_NewFrame
             AddHandler videoDevice.NewFrame, New AForge.Video.NewFrameEventHandler(AddressOf videoDevice_NewFrame)
 
             EnableConnectionControls(False)
@@ -211,8 +217,9 @@ Public Class frmShowCamera
 
         End If
 
-        ' The selected text is stored even when no device was connected.
-        objSettingParameter.updateDefaultWebcamResolution(videoResolutionsCombo.SelectedText)
+        ' The selected index is stored even when no device was connected, as the other camera
+        ' screens store it.
+        objSettingParameter.updateDefaultWebcamResolution(videoResolutionsCombo.SelectedIndex.ToString)
     End Sub
 
 
@@ -235,12 +242,15 @@ Public Class frmShowCamera
         End If
     End Sub
     Private imgVideo As Bitmap
+    Private ReadOnly frameLock As New Object
 
 
     ' New frame received by the player
     Private Sub videoDevice_NewFrame(ByVal sender As Object, ByVal eventArgs As AForge.Video.NewFrameEventArgs)
         ' The frame is cloned because the player owns the event frame only while the handler runs.
         ' imgVideo keeps the latest frame for btnTakePicture_Click.
+        SyncLock frameLock
+        If imgVideo IsNot Nothing Then imgVideo.Dispose()
         imgVideo = DirectCast(eventArgs.Frame.Clone(), Bitmap)
         ' This uses the same crop arithmetic as the one in btnTakePicture_Click, so the saved file
         ' matches the preview. Integer assignment rounds the division result.
@@ -257,11 +267,17 @@ Public Class frmShowCamera
             g.DrawImage(imgVideo, New Rectangle(0, 0, objbitmap.Width, objbitmap.Height), objRectangle, GraphicsUnit.Pixel)
         End Using
 
-        imgEmployee.Image = objbitmap
+        imgEmployee.BeginInvoke(New Action(Sub()
+                                               Dim oldImage As Image = imgEmployee.Image
+                                               imgEmployee.Image = objbitmap
+                                               If oldImage IsNot Nothing Then oldImage.Dispose()
+                                           End Sub))
+        End SyncLock
 
     End Sub
 
     Private Sub frmShowCamera_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Microsoft.Win32.SystemEvents.DisplaySettingsChanged, AddressOf DetectScreenRotation
         Disconnect()
     End Sub
 End Class
