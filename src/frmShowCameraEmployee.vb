@@ -19,6 +19,7 @@ Public Class frmShowCameraEmployee
     Private snapshotCapabilities As VideoCapabilities()
 
     Private imgVideo As Bitmap
+    Private ReadOnly frameLock As New Object
     Dim resolutionWidth As Integer
     Dim resolutionHeight As Integer
 
@@ -106,13 +107,16 @@ Public Class frmShowCameraEmployee
             objFileInfo.Delete()
         End If
 
-        Dim srcImage As Bitmap = CType(imgVideo.Clone(), Bitmap)
+        Dim srcImage As Bitmap
+        SyncLock frameLock
+            srcImage = CType(imgVideo.Clone(), Bitmap)
+        End SyncLock
 
         ' The same crop as the preview in videoDevice_NewFrame, so the saved file matches what was
         ' shown.
-        Dim cropAreaX As Integer = (imgVideo.Width - imgVideo.Height) / 2
-        Dim maxHeight As Integer = imgVideo.Height - (((imgVideo.Width - imgVideo.Height) / 2))
-        Dim maxWidth As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
+        Dim cropAreaX As Integer = (srcImage.Width - srcImage.Height) / 2
+        Dim maxHeight As Integer = srcImage.Height - (((srcImage.Width - srcImage.Height) / 2))
+        Dim maxWidth As Integer = srcImage.Width - (srcImage.Width - srcImage.Height)
         Dim cropArea As New Rectangle(cropAreaX, 0, maxHeight, maxWidth)
 
         Dim croppedImage As New Bitmap(cropArea.Width, cropArea.Height)
@@ -139,6 +143,8 @@ Public Class frmShowCameraEmployee
             Dim r As New Region(gp)
             contents.Clip = r
             contents.DrawImage(src, Point.Empty)
+            r.Dispose()
+            gp.Dispose()
 
         Finally
             If (Not contents Is Nothing) Then
@@ -152,7 +158,10 @@ Public Class frmShowCameraEmployee
         '--- save to path
         croppedImage.Save(sSourceImagePath, System.Drawing.Imaging.ImageFormat.Jpeg)
         croppedImage.Dispose()
-        imgVideo.Dispose()
+        target.Dispose()
+        SyncLock frameLock
+            imgVideo.Dispose()
+        End SyncLock
         srcImage.Dispose()
 
 
@@ -227,6 +236,8 @@ Public Class frmShowCameraEmployee
                 ' A stored index past the end of the list is not applied.
                 If iDefaultResolution + 1 <= videoResolutionsCombo.Items.Count Then
                     videoResolutionsCombo.SelectedIndex = iDefaultResolution
+                Else
+                    videoResolutionsCombo.SelectedIndex = maximumResolutionArea
                 End If
             Else
                 videoResolutionsCombo.SelectedIndex = maximumResolutionArea
@@ -246,10 +257,12 @@ Public Class frmShowCameraEmployee
                 videoDevice.VideoResolution = videoCapabilities(videoResolutionsCombo.SelectedIndex)
             End If
 
+            RemoveHandler videoDevice.NewFrame, AddressOf videoDevice_NewFrame
             AddHandler videoDevice.NewFrame, AddressOf videoDevice_NewFrame
             videoSourcePlayer.VideoSource = videoDevice
 
             videoSourcePlayer.Start()
+            EnableConnectionControls(False)
         End If
 
         ' This saves the combo index, not the frame size, and it is read back at the next device
@@ -281,7 +294,11 @@ Public Class frmShowCameraEmployee
 
         ' The frame belongs to the video source and is only valid during this handler, so it is
         ' cloned before being kept in imgVideo.
-        imgVideo = CType(eventArgs.Frame.Clone(), Bitmap)
+        Dim frame As Bitmap = CType(eventArgs.Frame.Clone(), Bitmap)
+        Dim croppedImage As Bitmap
+        SyncLock frameLock
+        If imgVideo IsNot Nothing Then imgVideo.Dispose()
+        imgVideo = frame
 
         ' The frame is cropped to a portrait region. For 640x480, x = 80 and the region is 400
         ' wide (maxHeight) and 480 high (maxWidth). "/" yields a Double that is rounded when
@@ -291,12 +308,19 @@ Public Class frmShowCameraEmployee
         Dim maxWidth As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
         Dim cropArea As New Rectangle(cropAreaX, 0, maxHeight, maxWidth)
 
-        Dim croppedImage As New Bitmap(cropArea.Width, cropArea.Height)
+        croppedImage = New Bitmap(cropArea.Width, cropArea.Height)
         Using g As Graphics = Graphics.FromImage(croppedImage)
             g.DrawImage(imgVideo, New Rectangle(0, 0, croppedImage.Width, croppedImage.Height), cropArea, GraphicsUnit.Pixel)
         End Using
+        End SyncLock
 
-        imgEmployee.Image = croppedImage
+        Me.BeginInvoke(New Action(Of Bitmap)(AddressOf ShowFrame), croppedImage)
+    End Sub
+
+    Private Sub ShowFrame(ByVal frame As Bitmap)
+        Dim oldImage As Image = imgEmployee.Image
+        imgEmployee.Image = frame
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         ' TAKE stays disabled until the first frame has set imgVideo, because btnTakePicture_Click
         ' reads it.
@@ -305,6 +329,7 @@ Public Class frmShowCameraEmployee
 
 
     Private Sub frmShowCamera_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        RemoveHandler Microsoft.Win32.SystemEvents.DisplaySettingsChanged, AddressOf Me.DetectScreenRotation
         Disconnect()
     End Sub
 
