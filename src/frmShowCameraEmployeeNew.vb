@@ -98,16 +98,19 @@ Public Class frmShowCameraEmployeeNew
 
         'For Auto Crop Image
 
-        Dim WebCamImage As Bitmap = CType(imgVideo.Clone(), Bitmap)
+        Dim WebCamImage As Bitmap
+        SyncLock imgVideoLock
+            WebCamImage = CType(imgVideo.Clone(), Bitmap)
+        End SyncLock
 
         'Left
-        Dim CropPosX As Integer = (imgVideo.Width - imgVideo.Height) / 2
+        Dim CropPosX As Integer = (WebCamImage.Width - (WebCamImage.Height - (WebCamImage.Width - WebCamImage.Height) / 2)) / 2
 
         'Width
-        Dim CropWidth As Integer = imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2
+        Dim CropWidth As Integer = WebCamImage.Height - (WebCamImage.Width - WebCamImage.Height) / 2
 
         'Height
-        Dim CropHeight As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
+        Dim CropHeight As Integer = WebCamImage.Width - (WebCamImage.Width - WebCamImage.Height)
         ' This is the same crop as the live preview, so the saved JPEG matches what imgEmployee
         ' showed.
         Dim CropRect = New Rectangle(CropPosX, 0, CropWidth, CropHeight)
@@ -120,7 +123,9 @@ Public Class frmShowCameraEmployeeNew
 
         target.Save(d, ImageFormat.Jpeg)
         target.Dispose()
-        imgVideo.Dispose()
+        SyncLock imgVideoLock
+            imgVideo.Dispose()
+        End SyncLock
         WebCamImage.Dispose()
         Disconnect()
 
@@ -152,6 +157,7 @@ Public Class frmShowCameraEmployeeNew
     Private snapshotCapabilities As VideoCapabilities()
 
     Private imgVideo As Bitmap
+    Private ReadOnly imgVideoLock As New Object
     Private resolutionWidth As Integer
     Private resolutionHeight As Integer
 
@@ -233,6 +239,7 @@ Public Class frmShowCameraEmployeeNew
             End If
 
             ' Starting video source
+            RemoveHandler videoDevice.NewFrame, New NewFrameEventHandler(AddressOf videoDevice_NewFrame)
             AddHandler videoDevice.NewFrame, New NewFrameEventHandler(AddressOf videoDevice_NewFrame)
             videoSourcePlayer.VideoSource = videoDevice
             videoSourcePlayer.Start()
@@ -263,36 +270,48 @@ Public Class frmShowCameraEmployeeNew
     Private Sub videoDevice_NewFrame(ByVal sender As Object, ByVal eventArgs As NewFrameEventArgs)
         ' New frame arrived
         ' Cloning bitmap - storing in new variable
-        imgVideo = eventArgs.Frame.Clone()
+        Dim frame As Bitmap = CType(eventArgs.Frame.Clone(), Bitmap)
 
 
         'Left
-        Dim CropPosX As Integer = (imgVideo.Width - imgVideo.Height) / 2
+        Dim CropPosX As Integer = (frame.Width - (frame.Height - (frame.Width - frame.Height) / 2)) / 2
 
         'Width
-        Dim CropWidth As Integer = imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2
+        Dim CropWidth As Integer = frame.Height - (frame.Width - frame.Height) / 2
 
         'Height
-        Dim CropHeight As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
-        ' Each frame is cropped for the preview. For 640 x 480 this gives X 80, width 480 - 160 /
-        ' 2 = 400 and height 480, a centred 400 x 480 portrait strip.
+        Dim CropHeight As Integer = frame.Width - (frame.Width - frame.Height)
+        ' Each frame is cropped for the preview. For 640 x 480 this gives X 120, width 400 and
+        ' height 480, a centred 400 x 480 portrait strip.
         Dim CropRect = New Rectangle(CropPosX, 0, CropWidth, CropHeight)
 
         Dim target As New Bitmap(CropRect.Width, CropRect.Height)
 
         Using g As Graphics = Graphics.FromImage(target)
-            g.DrawImage(imgVideo, New Rectangle(0, 0, target.Width, target.Height), CropRect, GraphicsUnit.Pixel)
+            g.DrawImage(frame, New Rectangle(0, 0, target.Width, target.Height), CropRect, GraphicsUnit.Pixel)
         End Using
 
-        imgEmployee.Image = target
-        ' TAKE stays disabled from load until a frame has filled imgVideo, which
-        ' btnTakePicture_Click needs.
-        btnTakePicture.Enabled = True
+        SyncLock imgVideoLock
+            If imgVideo IsNot Nothing Then imgVideo.Dispose()
+            imgVideo = frame
+        End SyncLock
+
+        Me.BeginInvoke(New MethodInvoker(Sub() ShowPreview(target)))
 
 
     End Sub
 
+    Private Sub ShowPreview(ByVal target As Bitmap)
+        Dim oldPreview As Image = imgEmployee.Image
+        imgEmployee.Image = target
+        If oldPreview IsNot Nothing Then oldPreview.Dispose()
+        ' TAKE stays disabled from load until a frame has filled imgVideo, which
+        ' btnTakePicture_Click needs.
+        btnTakePicture.Enabled = True
+    End Sub
+
     Private Sub frmShowCamera_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Microsoft.Win32.SystemEvents.DisplaySettingsChanged, New EventHandler(AddressOf DetectScreenRotation)
         Disconnect()
     End Sub
 End Class
