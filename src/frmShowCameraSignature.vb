@@ -100,8 +100,8 @@ Public Class frmShowCameraSignature
 
         bmp.Dispose()
 
-        imgVideo.Dispose()
         Disconnect()
+        imgVideo.Dispose()
         frmEmployeeInput.imgSignature.ImageLocation = strPath
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -160,6 +160,7 @@ Public Class frmShowCameraSignature
                 ' check if video resolution is configurable
                 videoDevice.VideoResolution = Me.videoCapabilities(videoResolutionsCombo.SelectedIndex)
             End If
+            RemoveHandler videoDevice.NewFrame, AddressOf videoDevice_NewFrame
             AddHandler videoDevice.NewFrame, AddressOf videoDevice_NewFrame
             Me.EnableConnectionControls(False)
             videoSourcePlayer.VideoSource = videoDevice
@@ -187,23 +188,33 @@ Public Class frmShowCameraSignature
     Private Sub videoDevice_NewFrame(ByVal sender As Object, ByVal eventArgs As AForge.Video.NewFrameEventArgs)
         ' The frame is cloned because AForge disposes it after this handler returns. The clone is
         ' kept as the source for TAKE.
-        imgVideo = DirectCast(eventArgs.Frame.Clone(), Bitmap)
+        Dim frame As Bitmap = DirectCast(eventArgs.Frame.Clone(), Bitmap)
 
         ' Uses the same crop as TAKE, so the preview matches the saved file.
-        Dim x1 As Integer = CInt((imgVideo.Width() - 477) / 2)
+        Dim x1 As Integer = CInt((frame.Width() - 477) / 2)
         Dim width As Integer = 477
         Dim height As Integer = 384
         Dim cropImageArea As New Rectangle(x1, 0, width, height)
 
         Dim bmp As New Bitmap(cropImageArea.Width, cropImageArea.Height)
         Using g As Graphics = Graphics.FromImage(bmp)
-            g.DrawImage(imgVideo, New Rectangle(0, 0, bmp.Width, bmp.Height), cropImageArea, GraphicsUnit.Pixel)
+            g.DrawImage(frame, New Rectangle(0, 0, bmp.Width, bmp.Height), cropImageArea, GraphicsUnit.Pixel)
         End Using
 
+        Me.BeginInvoke(New Action(Of Bitmap, Bitmap)(AddressOf ShowFrame), frame, bmp)
+    End Sub
+
+    Private Sub ShowFrame(ByVal frame As Bitmap, ByVal bmp As Bitmap)
+        Dim oldVideo As Bitmap = imgVideo
+        Dim oldImage As Image = imgEmployee.Image
+        imgVideo = frame
         imgEmployee.Image = bmp
+        If oldVideo IsNot Nothing Then oldVideo.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub frmShowCamera_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Microsoft.Win32.SystemEvents.DisplaySettingsChanged, New EventHandler(AddressOf DetectScreenRotation)
         Disconnect()
     End Sub
 
