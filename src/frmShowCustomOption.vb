@@ -62,18 +62,6 @@ Public Class frmShowCustomOption
         End Try
     End Sub
     Private Sub InitData()
-        ' In auto mode the document is produced here, before the employer values below are read,
-        ' so it takes the name, address and EIN from company information and settings. The disable
-        ' flags are also not yet applied at this point.
-        If strAuto.ToUpper = "AUTO" Then
-            objSetupData = objSetup.getDatByID
-            ' "1" picks English; any other value, including empty, picks Spanish.
-            If objSetupData.strDefaultPDFDoc = "1" Then
-                btnLanguageEnglish.PerformClick()
-            Else
-                btnLanguageEspanol.PerformClick()
-            End If
-        End If
         Dim strEmployerID As String = frmMainMenu.GetEmployerID()
         ' An employer ID of "" or "0" means no employer, so the company-wide values stay in use.
         If strEmployerID <> "" And strEmployerID <> "0" Then
@@ -88,13 +76,13 @@ Public Class frmShowCustomOption
                 strCompanyEmployerAddress = datEmployer.EmployerStreetNameAndNo
             End If
             If datEmployer.EmployerCity <> String.Empty Then
-                strCompanyEmployerAddress = strCompanyEmployerAddress + ", " + datEmployer.EmployerCity
+                strCompanyEmployerAddress = strCompanyEmployerAddress + If(strCompanyEmployerAddress = String.Empty, "", ", ") + datEmployer.EmployerCity
             End If
             If datEmployer.EmployerState <> String.Empty Then
-                strCompanyEmployerAddress = strCompanyEmployerAddress + ", " + datEmployer.EmployerState
+                strCompanyEmployerAddress = strCompanyEmployerAddress + If(strCompanyEmployerAddress = String.Empty, "", ", ") + datEmployer.EmployerState
             End If
             If datEmployer.EmployerZipCode <> String.Empty Then
-                strCompanyEmployerAddress = strCompanyEmployerAddress + ", " + datEmployer.EmployerZipCode
+                strCompanyEmployerAddress = strCompanyEmployerAddress + If(strCompanyEmployerAddress = String.Empty, "", ", ") + datEmployer.EmployerZipCode
             End If
             If datEmployer.EmployerIdentificationNumber <> String.Empty Then
                 strCompanyEmployerEIN = datEmployer.EmployerIdentificationNumber
@@ -109,6 +97,17 @@ Public Class frmShowCustomOption
 
         If objSettingParameterData.bolDisableSpanishPacket Then
             btnLanguageEspanol.Enabled = False
+        End If
+        ' In auto mode the document is produced here, after the employer values are read and the
+        ' disable flags are applied; a disabled button does not respond to PerformClick.
+        If strAuto.ToUpper = "AUTO" Then
+            objSetupData = objSetup.getDatByID
+            ' "1" picks English; any other value, including empty, picks Spanish.
+            If objSetupData.strDefaultPDFDoc = "1" Then
+                btnLanguageEnglish.PerformClick()
+            Else
+                btnLanguageEspanol.PerformClick()
+            End If
         End If
     End Sub
     Private Sub btnLanguageEspanol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLanguageEspanol.Click
@@ -158,9 +157,12 @@ Public Class frmShowCustomOption
         Dim strTemplateFile As String = strPdfFormFile
         Dim strOutputFile As String = strNewPdfFormFile
         Dim reader As New PdfReader(strTemplateFile)
+        Dim outputStream As System.IO.FileStream = Nothing
+        Try
         ' FileMode.Create overwrites an existing file of the same name. Append mode True writes
         ' the changes as an incremental update after the template's original bytes.
-        Dim stamper As New PdfStamper(reader, New System.IO.FileStream(strOutputFile, System.IO.FileMode.Create), "\"c, True)
+        outputStream = New System.IO.FileStream(strOutputFile, System.IO.FileMode.Create)
+        Dim stamper As New PdfStamper(reader, outputStream, "\"c, True)
         Dim formFields As AcroFields = stamper.AcroFields
 
         'Employee name
@@ -268,8 +270,8 @@ Public Class frmShowCustomOption
         formFields.SetField("txtEmployerIdentificationNumber", strEmployerEIN)
 
         'Employee signature
-        If System.IO.File.Exists(datEmployee.EmployeeSignature) Then
-            Dim strSignatureFile As String = sourcefile + "\" + datEmployee.EmployeeSignature
+        Dim strSignatureFile As String = System.IO.Path.Combine(sourcefile, If(datEmployee.EmployeeSignature, ""))
+        If System.IO.File.Exists(strSignatureFile) Then
             ' Placeholders imgSignature1 to imgSignature27; names missing from the template return
             ' Nothing and are skipped.
             For intIndex As Integer = 1 To 27
@@ -301,8 +303,8 @@ Public Class frmShowCustomOption
         End If
 
         'Employer signature
-        If System.IO.File.Exists(objSettingData.EmployerSignature) Then
-            Dim strEmployerSignatureFile As String = sourcefile + "\" + objSettingData.EmployerSignature
+        Dim strEmployerSignatureFile As String = System.IO.Path.Combine(sourcefile, If(objSettingData.EmployerSignature, ""))
+        If System.IO.File.Exists(strEmployerSignatureFile) Then
             For intIndex As Integer = 1 To 2
                 Dim strFieldName As String = "imgEmployerSignature" + intIndex.ToString()
                 Dim strNewFieldName As String = "imgEmployerSignature" + intIndex.ToString() + "New"
@@ -328,6 +330,14 @@ Public Class frmShowCustomOption
         ' Closing the stamper writes the output file; it must come before the reader is closed,
         ' the name is recorded and the file is opened.
         stamper.Close()
+        Catch
+            If outputStream IsNot Nothing Then
+                outputStream.Close()
+                System.IO.File.Delete(strOutputFile)
+            End If
+            reader.Close()
+            Throw
+        End Try
         reader.Close()
         objEmployee.UpdatePDFFileName(strID, strFileName)
 
