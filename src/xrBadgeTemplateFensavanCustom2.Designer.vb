@@ -63,7 +63,7 @@ Partial Class xrBadgeTemplateFensavanCustom2
         'Detail1
         '
         Me.Detail1.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.lblCompanyLogo})
-        Me.Detail1.HeightF = 201.375!
+        Me.Detail1.HeightF = 200.0!
         Me.Detail1.Name = "Detail1"
         '
         'lblCompanyLogo
