@@ -422,9 +422,12 @@ Public Class frmExportToDatatrack
             End If
 
         Catch ex As Exception
-            ' A failure while writing rows is reported, but the partial file is still closed and
-            ' copied below.
-            p_ShowEx(ex)
+            ' A failure while writing rows closes and removes the partial file and passes the
+            ' error to the caller, so nothing is copied or logged.
+            objFileStream.Close()
+            IO.File.Delete(strFile)
+            ProgressBar1.Visible = False
+            Throw
         End Try
 
         ' The file must be closed before copying so that the copies contain every written line.
