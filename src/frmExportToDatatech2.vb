@@ -239,7 +239,7 @@ Public Class frmExportToDatatech2
         End If
 
         strFilename = IncT.ToString
-        strFullFilename = strPathDataTech & "/" & strFilename
+        strFullFilename = Path.Combine(strPathDataTech, strFilename)
         ' An existing file of the same name is removed before writing, so each export replaces the
         ' previous one rather than appending to it.
         If System.IO.File.Exists(strFullFilename) Then

@@ -223,7 +223,7 @@ Public Class frmExportToFamousSoftware
         strFileName = vResult.ToString()
 
         ' The file goes into the company's configured export folder, joined with "/".
-        Dim strFileNamewithPath As String = objCompanyInformationData.ExportToFamousPath + "/" + strFileName
+        Dim strFileNamewithPath As String = Path.Combine(objCompanyInformationData.ExportToFamousPath, strFileName)
 
         ' An existing file of the same name is replaced, not appended to.
         If File.Exists(strFileNamewithPath) = True Then
