@@ -282,13 +282,14 @@ Public Class frmExportToBadgeOnline
 
                 ' The workbook must be saved before it is closed and Excel is quit. COM objects
                 ' are released only after Quit.
-                xlWs.SaveAs(strFileNameExcel)
+                xlWs.SaveAs(System.IO.Path.GetFullPath(strFileNameExcel))
                 xlWb.Close()
                 xlAp.Quit()
 
                 releaseObject(xlAp)
                 releaseObject(xlWb)
                 releaseObject(xlWs)
+                xlAp = Nothing
 
                 If System.IO.File.Exists(strFileNameExcel) = True Then
                     zip.AddFile(strFileNameExcel, "GarvovanFR")
@@ -303,6 +304,14 @@ Public Class frmExportToBadgeOnline
             End If
         Catch ex As Exception
             p_ShowEx(ex)
+        Finally
+            If xlAp IsNot Nothing Then
+                xlWb.Close(False)
+                xlAp.Quit()
+                releaseObject(xlWs)
+                releaseObject(xlWb)
+                releaseObject(xlAp)
+            End If
         End Try
         End Using
     End Sub

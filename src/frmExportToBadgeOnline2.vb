@@ -163,6 +163,7 @@ Public Class frmExportToBadgeOnline2
         ' Row 1 holds the headers, so data rows start at row 2.
         intCounter = 2
 
+        Try
         If intTotalRow > 0 Then
             ' Two steps are already counted, so the rows are added on top of them. For example, 10
             ' rows gives Maximum 12, and the value moves from 2 to 12.
@@ -220,7 +221,7 @@ Public Class frmExportToBadgeOnline2
 
             ' The workbook is saved and Excel is closed and released before the spreadsheet is
             ' zipped, so the file is complete when it is added.
-            sheet.SaveAs(strExcelFileName)
+            sheet.SaveAs(System.IO.Path.GetFullPath(strExcelFileName))
             workbook.Close()
             app.Quit()
 
@@ -230,6 +231,7 @@ Public Class frmExportToBadgeOnline2
             releaseObject(workbook)
 
             releaseObject(sheet)
+            app = Nothing
 
 
             If IO.File.Exists(strExcelFileName) Then
@@ -252,9 +254,19 @@ Public Class frmExportToBadgeOnline2
             releaseObject(app)
             releaseObject(workbook)
             releaseObject(sheet)
+            app = Nothing
 
             Me.ProgressBar1.Visible = False
         End If
+        Finally
+            If app IsNot Nothing Then
+                workbook.Close(False)
+                app.Quit()
+                releaseObject(sheet)
+                releaseObject(workbook)
+                releaseObject(app)
+            End If
+        End Try
 
         End Using
 
