@@ -160,13 +160,14 @@ Public Class frmImportFromExcelCustom2
             ' any message.
             If objEmployee.isDatExist(objEmployeeData.BadgeNo, "BadgeNo") = False Then
                 objEmployee.InsertFromExcelCustom(objEmployeeData, maritalstatus)
+                counter = counter + 1
             Else
                 If chkUpdateExistingRecord.Checked = True Then
                     objEmployee.UpdateDataFromExcel(objEmployeeData)
+                    counter = counter + 1
                 End If
             End If
 
-            counter = sum + 1
 
             ProgressBar1.Increment(1)
         Next
