@@ -51,9 +51,13 @@ Partial Public Class frmFormI9New
         ' authorized to work, and "1,2" when neither box is checked.
         If Me.chkS1LawfullPermanentResident.Checked = True Then
             objFormI9Data.chkCitizen = "3"
-            ' This branch sets only the alien number. The alien expiry date, I-94 number, passport
-            ' number and country of issuance are not assigned here and keep their prior values.
+            ' This branch sets the alien number and clears the alien expiry date, I-94 number,
+            ' passport number and country of issuance.
             objFormI9Data.S1AlienNo = Me.txtS1PermanentResidentALienNo.Text.Trim
+            objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
+            objFormI9Data.S1I94AdmissionNumber = String.Empty
+            objFormI9Data.S1ForeignPassportNo = String.Empty
+            objFormI9Data.S1CountryOfIssuance = String.Empty
         ElseIf Me.chkS1AlienAuthorizedToWork.Checked = True Then
             objFormI9Data.chkCitizen = "4"
             ' chkAlien1 is tested before chkAlien2. The sub-status is "1" for the
@@ -66,6 +70,9 @@ Partial Public Class frmFormI9New
                 ' to the other pickers below.
                 objFormI9Data.S1dtmAlienExpDate = Me.dtpS1ResidentAlien.Value.Date
                 objFormI9Data.S1ResidentAlienDate = Me.txtS1ResidentAlienDate.Text
+                objFormI9Data.S1I94AdmissionNumber = String.Empty
+                objFormI9Data.S1ForeignPassportNo = String.Empty
+                objFormI9Data.S1CountryOfIssuance = String.Empty
             ElseIf Me.chkAlien2.Checked = True Then
                 objFormI9Data.chkAlienAuthorizedToWork = "2"
                 objFormI9Data.S1AlienNo = String.Empty
@@ -74,7 +81,7 @@ Partial Public Class frmFormI9New
                 objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
                 objFormI9Data.S1ResidentAlienDate = String.Empty
                 ' The I-94, passport and country fields are filled only on this path. The
-                ' chkAlien1 path leaves them unassigned.
+                ' chkAlien1 path clears them.
                 objFormI9Data.S1I94AdmissionNumber = Me.txtS1I94AdmissionNumber.Text.Trim
                 objFormI9Data.S1ForeignPassportNo = Me.txtS1ForeignPassportNumber.Text.Trim
                 objFormI9Data.S1CountryOfIssuance = Me.cmbS1CountryOfIssuance.Text.Trim
@@ -89,11 +96,16 @@ Partial Public Class frmFormI9New
             End If
 
         Else
-            ' This branch does not reset chkAlienAuthorizedToWork, S1ResidentAlienDate, or the
+            ' This branch also resets chkAlienAuthorizedToWork, S1ResidentAlienDate, and the
             ' I-94 and passport fields.
             objFormI9Data.chkCitizen = "1,2"
             objFormI9Data.S1AlienNo = String.Empty
             objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
+            objFormI9Data.chkAlienAuthorizedToWork = "0"
+            objFormI9Data.S1ResidentAlienDate = String.Empty
+            objFormI9Data.S1I94AdmissionNumber = String.Empty
+            objFormI9Data.S1ForeignPassportNo = String.Empty
+            objFormI9Data.S1CountryOfIssuance = String.Empty
         End If
         objFormI9Data.S1AptNo = Me.txtS1AptNo.Text.Trim
 
@@ -290,19 +302,19 @@ Partial Public Class frmFormI9New
         objFormI9Data.S2ListADocNo2 = Me.txts2ADocumentNo2.Text.Trim
         objFormI9Data.S2ListADocNo3 = Me.txts2ADocumentNo3.Text.Trim
 
-        objFormI9Data.S2ListADocTitle = IIf(Me.cmbs2ADocumentTitle1.Text = "", "", Me.cmbs2ADocumentTitle1.SelectedText)
-        objFormI9Data.S2ListADocTitle2 = IIf(Me.cmbs2ADocumentTitle2.Text = "", "", Me.cmbs2ADocumentTitle2.SelectedText)
-        objFormI9Data.S2ListADocTitle3 = IIf(Me.cmbs2ADocumentTitle3.Text = "", "", Me.cmbs2ADocumentTitle3.SelectedText)
+        objFormI9Data.S2ListADocTitle = IIf(Me.cmbs2ADocumentTitle1.Text = "", "", Me.cmbs2ADocumentTitle1.Text)
+        objFormI9Data.S2ListADocTitle2 = IIf(Me.cmbs2ADocumentTitle2.Text = "", "", Me.cmbs2ADocumentTitle2.Text)
+        objFormI9Data.S2ListADocTitle3 = IIf(Me.cmbs2ADocumentTitle3.Text = "", "", Me.cmbs2ADocumentTitle3.Text)
         objFormI9Data.S2ListAIssuingAuthority = Me.txts2AIssuingAuth1.Text.Trim
         objFormI9Data.S2ListAIssuingAuthority2 = Me.txts2AIssuingAuth2.Text.Trim
         objFormI9Data.S2ListAIssuingAuthority3 = Me.txts2AIssuingAuth3.Text.Trim
         objFormI9Data.S2ListBDocExpirationDate = Me.dtps2BExpirationDate.Value.Date
         objFormI9Data.S2ListBDocNo = Me.txts2BDocumentNo.Text.Trim
-        objFormI9Data.S2ListBDocTitle = IIf(Me.cmbs2BDocumentTitle.Text = "", "", Me.cmbs2BDocumentTitle.SelectedText)
+        objFormI9Data.S2ListBDocTitle = IIf(Me.cmbs2BDocumentTitle.Text = "", "", Me.cmbs2BDocumentTitle.Text)
         objFormI9Data.S2ListBIssuingAuthority = Me.txts2BIssuingAuth.Text.Trim
         objFormI9Data.S2ListCDocExpirationDate = Me.dtps2CExpirationDate.Value.Date
         objFormI9Data.S2ListCDocNo = Me.txts2CDocumentNo.Text.Trim
-        objFormI9Data.S2ListCDocTitle = IIf(Me.cmbs2CDocumentTitle.Text = "", "", Me.cmbs2CDocumentTitle.SelectedText)
+        objFormI9Data.S2ListCDocTitle = IIf(Me.cmbs2CDocumentTitle.Text = "", "", Me.cmbs2CDocumentTitle.Text)
         objFormI9Data.S2ListCIssuingAuthority = Me.txts2CIssuingAuth.Text.Trim
 
         ' An empty combo stores "0" as the title ID but "" as the title. A non-empty combo stores
