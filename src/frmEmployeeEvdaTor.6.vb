@@ -29,14 +29,17 @@ Partial Public Class frmEmployeeEvdaTor
         'S1Sub1
         If chkS1LawfullPermanentResident.Checked = True Then
             objFormI9Data.chkCitizen = "3"
-            ' This branch leaves chkAlienAuthorizedToWork, S1I94AdmissionNumber,
-            ' S1ForeignPassportNo and S1CountryOfIssuance unchanged.
+            ' This branch leaves chkAlienAuthorizedToWork unchanged and clears
+            ' S1I94AdmissionNumber, S1ForeignPassportNo and S1CountryOfIssuance.
             objFormI9Data.S1AlienNo = txtS1PermanentResidentALienNo.Text.Trim
             ' Written in place of an expiration date when none applies. "1/1/1900" reads the same
             ' in month/day and day/month cultures, so Convert.ToDateTime gives the same date
             ' either way.
             objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
             objFormI9Data.S1ResidentAlienDate = String.Empty
+            objFormI9Data.S1I94AdmissionNumber = String.Empty
+            objFormI9Data.S1ForeignPassportNo = String.Empty
+            objFormI9Data.S1CountryOfIssuance = String.Empty
         ElseIf chkS1AlienAuthorizedToWork.Checked = True Then
             objFormI9Data.chkCitizen = "4"
             ' The expiration date comes from the picker, while S1ResidentAlienDate keeps the raw,
@@ -44,10 +47,13 @@ Partial Public Class frmEmployeeEvdaTor
             objFormI9Data.S1dtmAlienExpDate = dtpS1ResidentAlien.Value.Date
             objFormI9Data.S1ResidentAlienDate = txtS1ResidentAlienDate.Text
             ' chkAlien1 is tested first, so it takes priority if both sub-options are checked.
-            ' This sub-branch leaves the I-94, passport and country fields unchanged.
+            ' This sub-branch clears the I-94, passport and country fields.
             If chkAlien1.Checked = True Then
                 objFormI9Data.chkAlienAuthorizedToWork = "1"
                 objFormI9Data.S1AlienNo = txtS1AlienRegistrationNumber.Text.Trim
+                objFormI9Data.S1I94AdmissionNumber = String.Empty
+                objFormI9Data.S1ForeignPassportNo = String.Empty
+                objFormI9Data.S1CountryOfIssuance = String.Empty
             ElseIf chkAlien2.Checked = True Then
                 objFormI9Data.chkAlienAuthorizedToWork = "2"
                 objFormI9Data.S1AlienNo = String.Empty
@@ -69,6 +75,10 @@ Partial Public Class frmEmployeeEvdaTor
             objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
             objFormI9Data.S1dtmAlienExpDate = Convert.ToDateTime("1/1/1900")
             objFormI9Data.S1ResidentAlienDate = String.Empty
+            objFormI9Data.chkAlienAuthorizedToWork = "0"
+            objFormI9Data.S1I94AdmissionNumber = String.Empty
+            objFormI9Data.S1ForeignPassportNo = String.Empty
+            objFormI9Data.S1CountryOfIssuance = String.Empty
         End If
 
         ' Whitespace-only counts as blank. "N/A" is written back into the textbox itself, so the
