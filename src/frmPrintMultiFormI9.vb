@@ -312,7 +312,7 @@ Public Class frmPrintMultiFormI9
         ' The status must match one of these four strings exactly after trimming. Any other value
         ' leaves the citizenship boxes, alien numbers and expiry date as the template has them.
         ' Each branch sets exactly one of the four boxes to "1".
-        If dataFormI9.ImigrationStatus.Trim = "US Citizen" Then
+        If dataFormI9.ImigrationStatus.Trim = "US Citizen" OrElse dataFormI9.ImigrationStatus.Trim = "1" Then
 
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             ' LPRAlienNumber[1] holds the number text and LPRAlienNumber[0] holds the box value.
@@ -323,7 +323,7 @@ Public Class frmPrintMultiFormI9
             pdfFormFields.SetField("form1[0].#subform[3].noncitizennational[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "0")
-        ElseIf dataFormI9.ImigrationStatus.Trim = "Permanent Resident" Then
+        ElseIf dataFormI9.ImigrationStatus.Trim = "Permanent Resident" OrElse dataFormI9.ImigrationStatus.Trim = "3" Then
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[1]", dataFormI9.S1AlienNo)
             pdfFormFields.SetField("form1[0].#subform[3].alienworknumber[0]", "")
@@ -331,7 +331,7 @@ Public Class frmPrintMultiFormI9
             pdfFormFields.SetField("form1[0].#subform[3].noncitizennational[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "1")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "0")
-        ElseIf dataFormI9.ImigrationStatus.Trim = "Resident Alien" Then
+        ElseIf dataFormI9.ImigrationStatus.Trim = "Resident Alien" OrElse dataFormI9.ImigrationStatus.Trim = "4" Then
 
             ' Only the Resident Alien branch prints an expiry date. The other branches blank it.
             If dataFormI9.S1dtmAlienExpDate.ToString("MM/dd/yyyy") = "01/01/1900" Then
@@ -346,7 +346,7 @@ Public Class frmPrintMultiFormI9
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[0]", "0")
             pdfFormFields.SetField("form1[0].#subform[3].alienauthorizedtowork[0]", "1")
 
-        ElseIf dataFormI9.ImigrationStatus.Trim = "H2A" Then
+        ElseIf dataFormI9.ImigrationStatus.Trim = "H2A" OrElse dataFormI9.ImigrationStatus.Trim = "2" Then
             pdfFormFields.SetField("form1[0].#subform[3].expirationdate[0]", "")
             pdfFormFields.SetField("form1[0].#subform[3].LPRAlienNumber[1]", "")
             pdfFormFields.SetField("form1[0].#subform[3].alienworknumber[0]", "")
