@@ -40,9 +40,9 @@ Partial Public Class frmEmployeeEvdaTor
             strCompanyEmployerNameAddress = objEmployerData.EmployerPrintName
             strCompanyEmployerLastName = objEmployerData.EmployerPrintName
         End If
-        ' The W-4 line reads "business name, first name, street, city, state, zip".
+        ' The W-4 line reads "print name, first name, street, city, state, zip".
         If objEmployerData.EmployerPrintNameFirst <> String.Empty Then
-            strCompanyEmployerNameAddress = strCompanyEmployerName & ", " & objEmployerData.EmployerPrintNameFirst
+            strCompanyEmployerNameAddress = strCompanyEmployerNameAddress & ", " & objEmployerData.EmployerPrintNameFirst
             strCompanyEmployerFirstName = objEmployerData.EmployerPrintNameFirst
         End If
         If objEmployerData.EmployerStreetNameAndNo <> String.Empty Then

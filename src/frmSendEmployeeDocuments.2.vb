@@ -115,10 +115,10 @@ Partial Public Class frmSendEmployeeDocuments
                 strCompanyEmployerLastName = objDataEmployer.EmployerPrintName
             End If
             If objDataEmployer.EmployerPrintNameFirst <> String.Empty Then
-                ' This restarts the name-address string from strCompanyEmployerName, so the print
-                ' name assigned above is replaced whenever a first name exists. With business name
-                ' "N", first name "F", street "S" and city "C", the result is "N, F, S, C".
-                strCompanyEmployerNameAddress = strCompanyEmployerName & ", " & objDataEmployer.EmployerPrintNameFirst
+                ' This appends the first name to the combined string, which holds the print name
+                ' from the step above when one is set. With print name "N", first name "F",
+                ' street "S" and city "C", the result is "N, F, S, C".
+                strCompanyEmployerNameAddress = strCompanyEmployerNameAddress & ", " & objDataEmployer.EmployerPrintNameFirst
                 strCompanyEmployerFirstName = objDataEmployer.EmployerPrintNameFirst
             End If
             ' Street, city, state and zip are appended in this fixed order with ", " separators.
