@@ -103,11 +103,11 @@ Public Class frmShowCamera
 
         Dim yend As Integer
         Dim xend As Integer
-        ' For a 640 x 480 frame this gives x = 80, a width of 480 - 80 = 400 and a height of 480,
-        ' so the portrait is 400 x 480 starting 80 pixels from the left. The names yend and xend
+        ' For a 640 x 480 frame this gives x = 120, a width of 480 - 80 = 400 and a height of 480,
+        ' so the portrait is 400 x 480 in the middle of the frame. The names yend and xend
         ' hold the width and height, in that order.
         SyncLock frameLock
-        Dim x As Integer = (imgVideo.Width - imgVideo.Height) / 2
+        Dim x As Integer = (imgVideo.Width - (imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2)) / 2
         yend = imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2
 
         xend = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
@@ -254,7 +254,7 @@ Public Class frmShowCamera
         imgVideo = DirectCast(eventArgs.Frame.Clone(), Bitmap)
         ' This uses the same crop arithmetic as the one in btnTakePicture_Click, so the saved file
         ' matches the preview. Integer assignment rounds the division result.
-        Dim x As Integer = (imgVideo.Width - imgVideo.Height) / 2
+        Dim x As Integer = (imgVideo.Width - (imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2)) / 2
         Dim yend As Integer = imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2
 
         Dim xend As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)

@@ -114,7 +114,7 @@ Public Class frmShowCameraEmployee
 
         ' The same crop as the preview in videoDevice_NewFrame, so the saved file matches what was
         ' shown.
-        Dim cropAreaX As Integer = (srcImage.Width - srcImage.Height) / 2
+        Dim cropAreaX As Integer = (srcImage.Width - (srcImage.Height - (srcImage.Width - srcImage.Height) / 2)) / 2
         Dim maxHeight As Integer = srcImage.Height - (((srcImage.Width - srcImage.Height) / 2))
         Dim maxWidth As Integer = srcImage.Width - (srcImage.Width - srcImage.Height)
         Dim cropArea As New Rectangle(cropAreaX, 0, maxHeight, maxWidth)
@@ -300,10 +300,10 @@ Public Class frmShowCameraEmployee
         If imgVideo IsNot Nothing Then imgVideo.Dispose()
         imgVideo = frame
 
-        ' The frame is cropped to a portrait region. For 640x480, x = 80 and the region is 400
+        ' The frame is cropped to a portrait region. For 640x480, x = 120 and the region is 400
         ' wide (maxHeight) and 480 high (maxWidth). "/" yields a Double that is rounded when
         ' stored in an Integer.
-        Dim cropAreaX As Integer = (imgVideo.Width - imgVideo.Height) / 2
+        Dim cropAreaX As Integer = (imgVideo.Width - (imgVideo.Height - (imgVideo.Width - imgVideo.Height) / 2)) / 2
         Dim maxHeight As Integer = imgVideo.Height - (((imgVideo.Width - imgVideo.Height) / 2))
         Dim maxWidth As Integer = imgVideo.Width - (imgVideo.Width - imgVideo.Height)
         Dim cropArea As New Rectangle(cropAreaX, 0, maxHeight, maxWidth)
