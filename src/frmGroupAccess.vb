@@ -113,6 +113,7 @@ Public Class frmGroupAccess
         Next
 
         dtgHeader.DataSource = dtb
+        dtgHeader.Tag = CStr(cmbUserModule.SelectedValue)
     End Sub
     Private Sub p_DGridCustomize()
         ' Columns not listed here are not styled. Form Name and Action are passed True and the
@@ -142,6 +143,8 @@ Public Class frmGroupAccess
         If strModuleID = "" Or strModuleID = "-Select-" Then
             Return
         End If
+        ' Only the rights of the module whose forms the grid shows are replaced.
+        If Convert.ToString(dtgHeader.Tag) <> strModuleID Then Return
 
         ' Save replaces the saved rights rather than merging them. Every record for this group and
         ' module is deleted first, then one record is inserted for each grid row.
@@ -189,6 +192,7 @@ Public Class frmGroupAccess
             dr.Item("bolPrint") = True
         Next
         dtgHeader.DataSource = dtb
+        dtgHeader.Tag = CStr(cmbUserModule.SelectedValue)
     End Sub
 
     Private Sub btnDeselectAll_Click(sender As Object, e As EventArgs) Handles btnDeselectAll.Click
@@ -209,6 +213,7 @@ Public Class frmGroupAccess
             dr.Item("bolPrint") = False
         Next
         dtgHeader.DataSource = dtb
+        dtgHeader.Tag = CStr(cmbUserModule.SelectedValue)
     End Sub
 
     ''' <summary>
