@@ -110,8 +110,8 @@ Partial Public Class frmSetting
         m_objSettingData.PreparerZipCode2 = Me.txtPreparerZipCode2.Text
         m_objSettingData.PreparerState2 = IIf(Me.cmbPreparerState2.SelectedValue Is Nothing, "", Me.cmbPreparerState2.SelectedValue)
         ' Preparer 2 signature follows the same copy rules as preparer 1. It shares the Employee
-        ' Image folder with every other slot, so a file name already used by another slot is not
-        ' copied again.
+        ' Image folder with every other slot, so a file name already used by another slot for
+        ' another picture is copied under a unique name.
         If Me.imgPreparerSignature2.ImageLocation <> "" Then
             Dim StartPath As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
             If Me.imgPreparerSignature2.Image Is Nothing Then
@@ -126,6 +126,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature2.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature2.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -159,6 +161,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature3.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature3.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -192,6 +196,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature4.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature4.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -225,6 +231,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature5.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature5.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -266,6 +274,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature6.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature6.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -300,6 +310,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature7.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature7.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -334,6 +346,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature8.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature8.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -368,6 +382,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature9.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature9.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -402,6 +418,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature10.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature10.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -436,6 +454,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature11.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature11.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -470,6 +490,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature12.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature12.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -504,6 +526,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature13.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature13.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -538,6 +562,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature14.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature14.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -572,6 +598,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature15.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature15.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -606,6 +634,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature16.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature16.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -640,6 +670,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature17.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature17.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -674,6 +706,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature18.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature18.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -708,6 +742,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature19.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature19.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -742,6 +778,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature20.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature20.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -776,6 +814,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature21.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature21.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -810,6 +850,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature22.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature22.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -844,6 +886,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature23.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature23.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -878,6 +922,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature24.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature24.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -913,6 +959,8 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgPreparerSignature25.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgPreparerSignature25.ImageLocation, strDestinationFileFullPath, True)
                 End If
@@ -958,8 +1006,10 @@ Partial Public Class frmSetting
                 Dim strBasePath As String = StartPath.Replace("file:\", "").Replace("file:", "")
                 If strBasePath.Contains(":") = False And Not strBasePath.StartsWith("/") Then strBasePath = "\\" + strBasePath
                 Dim strDestinationFileFullPath As String = strBasePath & "\" & strDestinationFileRelativePath
-                ' As with the preparers, an existing file of the same name is kept and the new
-                ' source is not copied.
+                ' As with the preparers, an existing file of the same name with other content is
+                ' kept and the new source is copied under a unique name.
+                strDestinationFileRelativePath = "Employee Image\" + p_SignatureFileName(Me.imgEmployerSignature.ImageLocation, strDestinationFileFullPath, strFileName)
+                strDestinationFileFullPath = strBasePath & "\" & strDestinationFileRelativePath
                 If IO.File.Exists(strDestinationFileFullPath) = False Then
                     IO.File.Copy(Me.imgEmployerSignature.ImageLocation, strDestinationFileFullPath, True)
                 End If
