@@ -767,7 +767,7 @@ Partial Public Class frmEmployeeEvdaTor
         If IO.File.Exists(strExportFileName) = True Then
             Dim proc1 As New Process
             proc1 = WinFunction.OpenFile(strExportFileName)
-            proc1.Close()
+            If proc1 IsNot Nothing Then proc1.Close()
         End If
 
         ' The audit entry is written after generation whether or not the file could be opened.

@@ -238,7 +238,7 @@ Partial Public Class frmExportToPDF
                 Dim objStartPDF As New Process
                 objStartPDF = WinFunction.OpenFile(strPathFileName)
                 ' Close only releases the process handle. The viewer stays open.
-                objStartPDF.Close()
+                If objStartPDF IsNot Nothing Then objStartPDF.Close()
             End If
         End If
 
@@ -473,7 +473,7 @@ Partial Public Class frmExportToPDF
             If File.Exists(strPathFileName) Then
                 Dim objStartPDF As New Process
                 objStartPDF = WinFunction.OpenFile(strPathFileName)
-                objStartPDF.Close()
+                If objStartPDF IsNot Nothing Then objStartPDF.Close()
             End If
         End If
 

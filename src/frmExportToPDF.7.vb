@@ -426,7 +426,7 @@ Partial Public Class frmExportToPDF
             If File.Exists(strCustomPDFNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
                 proc = WinFunction.OpenFile(strCustomPDFNew)
-                proc.Close()
+                If proc IsNot Nothing Then proc.Close()
             End If
         End If
 
@@ -492,7 +492,7 @@ Partial Public Class frmExportToPDF
             If File.Exists(strQAEnglishNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
                 proc = WinFunction.OpenFile(strQAEnglishNew)
-                proc.Close()
+                If proc IsNot Nothing Then proc.Close()
             End If
         End If
 
@@ -550,7 +550,7 @@ Partial Public Class frmExportToPDF
             If File.Exists(strQASpanishNew) Then
                 Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
                 proc = WinFunction.OpenFile(strQASpanishNew)
-                proc.Close()
+                If proc IsNot Nothing Then proc.Close()
             End If
         End If
 

@@ -158,7 +158,7 @@ Partial Public Class frmSendEmployeeDocuments
                 ' Process.Start opens the file in the default PDF viewer. Close only releases this
                 ' handle and leaves the viewer open.
                 p1 = WinFunction.OpenFile(strOutputPath)
-                p1.Close()
+                If p1 IsNot Nothing Then p1.Close()
             End If
         End If
         Call InsertToAuditTrail("PDF EWAC", "Export to PDF", "", "", "", DefaultData.EmployeeNo, strName)
@@ -235,7 +235,7 @@ Partial Public Class frmSendEmployeeDocuments
             If File.Exists(strOutputPath) Then
                 Dim p As New Diagnostics.Process
                 p = WinFunction.OpenFile(strOutputPath)
-                p.Close()
+                If p IsNot Nothing Then p.Close()
             End If
         End If
 
@@ -275,7 +275,7 @@ Partial Public Class frmSendEmployeeDocuments
             If File.Exists(strOutputPath) Then
                 Dim p As New Diagnostics.Process
                 p = WinFunction.OpenFile(strOutputPath)
-                p.Close()
+                If p IsNot Nothing Then p.Close()
             End If
         End If
 
@@ -437,7 +437,7 @@ Partial Public Class frmSendEmployeeDocuments
             If File.Exists(outputPath) Then
                 Dim p As New Diagnostics.Process
                 p = WinFunction.OpenFile(outputPath)
-                p.Close()
+                If p IsNot Nothing Then p.Close()
             End If
         End If
 
