@@ -349,10 +349,10 @@ Partial Public Class frmEmployeeEvdaTor
         If cmbDate.Text = "Creation Date" Then
             dtmCreated = objEmployeeData.dtmCreatedDate.ToString("MM/dd/yyyy")
         ElseIf cmbDate.Text = "Date Hire" Then
-            ' Date Hire must parse as a date under the current culture, or Convert.ToDateTime
-            ' throws. An empty DateHire fails here. Any text other than the two options uses
-            ' today's date.
-            dtmCreated = Convert.ToDateTime(objEmployeeData.DateHire).ToString("MM/dd/yyyy")
+            ' A non-empty Date Hire must parse as a date under the current culture, or
+            ' Convert.ToDateTime throws. An empty DateHire keeps the creation date set above. Any
+            ' text other than the two options uses today's date.
+            dtmCreated = If(objEmployeeData.DateHire = "", dtmCreated, Convert.ToDateTime(objEmployeeData.DateHire).ToString("MM/dd/yyyy"))
         Else
             dtmCreated = Date.Today.Date.ToString("MM/dd/yyyy")
         End If

@@ -307,8 +307,8 @@ Partial Public Class frmSendEmployeeDocuments
         If (cmbDate.Text = "Creation Date") Then
             strCreatedDate = dataEmployee.dtmCreatedDate.ToString("MM/dd/yyyy")
         ElseIf (cmbDate.Text = "Date Hire") Then
-            ' Convert.ToDateTime throws if DateHire is empty or not a parseable date.
-            strCreatedDate = Convert.ToDateTime(dataEmployee.DateHire).ToString("MM/dd/yyyy")
+            ' An empty DateHire keeps the creation date set above; any other must parse as a date.
+            strCreatedDate = If(dataEmployee.DateHire = "", strCreatedDate, Convert.ToDateTime(dataEmployee.DateHire).ToString("MM/dd/yyyy"))
         Else
             strCreatedDate = Today.Date.ToString("MM/dd/yyyy")
         End If
