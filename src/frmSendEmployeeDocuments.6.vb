@@ -39,6 +39,7 @@ Partial Public Class frmSendEmployeeDocuments
         ' The last argument turns on append mode, so the template's bytes are kept and the filled
         ' values are added after them.
         Dim pdfStamper As New iTextSharp.text.pdf.PdfStamper(pdfReader, New FileStream(newFile, FileMode.Create), CChar("\"), True)
+        Try
         Dim pdfFormFields As AcroFields = pdfStamper.AcroFields
 
         Dim strEmployeeName, strSSN, strAddress, strAptNo, strCityStateZipCode As String
@@ -64,7 +65,7 @@ Partial Public Class frmSendEmployeeDocuments
         Else
             strAptNo = ""
         End If
-        strAddress = objEmployeeData.Address + strAptNo
+        strAddress = DefaultData.Address + strAptNo
         pdfFormFields.SetField("txtAddress", strAddress)
 
         strCityStateZipCode = DefaultData.City + ", " + DefaultData.State + ", " + DefaultData.PostalCode
@@ -149,8 +150,10 @@ Partial Public Class frmSendEmployeeDocuments
         End If
         ' Leaving flattening off keeps the filled fields editable in the output.
         pdfStamper.FormFlattening = False
+        Finally
         pdfStamper.Close()
         pdfReader.Close()
+        End Try
 
         If bolOpen = True Then
             If File.Exists(strOutputPath) Then
