@@ -430,6 +430,8 @@ Partial Public Class frmSendEmployeeDocuments
             For i As Integer = 1 To reader.NumberOfPages
                 pdf.AddPage(pdf.GetImportedPage(reader, i))
             Next
+            pdf.FreeReader(reader)
+            reader.Close()
 
         Next
         ' Closing the PdfCopy also writes out and closes the output file. The function returns
