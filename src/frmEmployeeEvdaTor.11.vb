@@ -275,11 +275,11 @@ Partial Public Class frmEmployeeEvdaTor
         ' 1 Jan 1900 is the stored "no date" value. It prints blank here, not N/A.
         fields.SetField("txtBirthday", IIf(objFormI9Data.dtmBOD.ToString("MM/dd/yyyy") = "01/01/1900", "", objFormI9Data.dtmBOD.ToString("MM/dd/yyyy")))
 
-        Dim strSSN As String = objFormI9Data.SocialSecurityNo.Trim
+        Dim strSSN As String = objFormI9Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNo As String = "N/A"
-        If strSSN.Replace("-", "").Trim <> String.Empty Then
-            ' Expects the stored number without dashes and at least five characters long, or
-            ' Substring throws. For example, "123456789" becomes "123-45-6789". When empty, this
+        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
+            ' Stored dashes are removed first, and a value shorter than five characters is not
+            ' split. For example, "123456789" becomes "123-45-6789". When empty, this
             ' field always shows "N/A", even when bolNotUseNAForSection1 would blank the other
             ' Section 1 fields.
             strSocialSecurityNo = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))

@@ -257,13 +257,13 @@ Partial Public Class frmExportToPDF
         pdfFormFields.SetField("txtBirthday", IIf(datFormI9.dtmBOD.ToString("MM/dd/yyyy") = "01/01/1900", "", datFormI9.dtmBOD.ToString("MM/dd/yyyy")))
 
         'format ssn : --
-        Dim strSSN As String = datFormI9.SocialSecurityNo.Trim
+        Dim strSSN As String = datFormI9.SocialSecurityNo.Replace("-", "").Trim
         Dim strFinalSSN As String = "N/A"
 
-        ' Dashes are stripped only to test for emptiness. The substrings are taken from the stored
-        ' text, so it is expected as nine digits with no dashes: "123456789" becomes
-        ' "123-45-6789". An empty value prints "N/A" regardless of the Section 1 N/A setting.
-        If strSSN.Replace("-", "").Trim <> String.Empty Then
+        ' Stored dashes are removed before the split, so "123456789" and "123-45-6789" both
+        ' become "123-45-6789"; a value shorter than five characters is not split. An empty value
+        ' prints "N/A" regardless of the Section 1 N/A setting.
+        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
             strFinalSSN = String.Format("{0}-{1}-{2}",
                                 (strSSN.Substring(0, 3)),
                                 (strSSN.Substring(3, 2)),

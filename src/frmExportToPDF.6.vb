@@ -76,11 +76,11 @@ Partial Public Class frmExportToPDF
             objAcroFields.SetField("txtFullName", strName1)
         End If
 
-        Dim strSSN As String = objFormW4Data.SocialSecurityNo.Trim
+        Dim strSSN As String = objFormW4Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNumber As String = String.Empty
-        If strSSN.Replace("-", "").Trim <> "" Then
-            ' Expects an undashed number of at least five characters, e.g. "123456789" becomes
-            ' "123-45-6789". A shorter value makes Substring throw.
+        If strSSN.Replace("-", "").Trim <> "" AndAlso strSSN.Length >= 5 Then
+            ' Stored dashes are removed first, so "123456789" and "123-45-6789" both become
+            ' "123-45-6789". A value shorter than five characters is left out.
             strSocialSecurityNumber = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         objAcroFields.SetField("txtSocialSecurityNo", strSocialSecurityNumber)
@@ -331,9 +331,9 @@ Partial Public Class frmExportToPDF
 
         End If
 
-        Dim strSSN As String = objFormW4Data.SocialSecurityNo.Trim
+        Dim strSSN As String = objFormW4Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNumber As String = String.Empty
-        If strSSN.Replace("-", "").Trim <> "" Then
+        If strSSN.Replace("-", "").Trim <> "" AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNumber = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         objAcroFields.SetField("txtSocialSecurityNo", strSocialSecurityNumber)

@@ -62,12 +62,12 @@ Partial Public Class frmExportToPDF
         pdfFormFields.SetField("txtFullName", strFullName)
         pdfFormFields.SetField("txtFirstMiddleLastName", strFirstMiddleLastName)
 
-        Dim strSSN As String = objEmployee.SocialSecurityNo.Trim()
+        Dim strSSN As String = objEmployee.SocialSecurityNo.Replace("-", "").Trim()
         Dim strSSNFormat As String = String.Empty
         ' A number made only of dashes or blanks leaves the field empty. Otherwise it is split
-        ' 3-2-rest, so "123456789" prints as "123-45-6789". Fewer than five characters make
-        ' Substring throw.
-        If strSSN.Replace("-", "").Trim() <> String.Empty Then
+        ' 3-2-rest without its stored dashes, so "123456789" prints as "123-45-6789". Fewer
+        ' than five characters leave the field empty.
+        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSSNFormat = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSSN", strSSNFormat)
@@ -355,9 +355,9 @@ Partial Public Class frmExportToPDF
         Dim strReverseName As String = CStr(objData.FirstName + IIf(objData.MiddleName.Trim() = "", "", " " & objData.MiddleName) + ", " + objData.LastName)
         pdfFormFields.SetField("txtEmployeeNameReverse", strReverseName)
         pdfFormFields.SetField("txtEmployeeNo", objData.EmployeeNo)
-        Dim strSSN As String = objData.SocialSecurityNo.Trim
+        Dim strSSN As String = objData.SocialSecurityNo.Replace("-", "").Trim
         Dim strSSNFormatCustomPDF As String = String.Empty
-        If strSSN.Replace("-", "").Trim() <> String.Empty Then
+        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSSNFormatCustomPDF = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSocialSecurityNo", strSSNFormatCustomPDF)

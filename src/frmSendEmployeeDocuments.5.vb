@@ -96,11 +96,11 @@ Partial Public Class frmSendEmployeeDocuments
             strFullName = objW4Data.LastName & ", " & objW4Data.FirstName & " " & objW4Data.MiddleName 'strName
             form.SetField("txtFullName", strFullName)
         End If
-        strSSN = objW4Data.SocialSecurityNo.Trim
+        strSSN = objW4Data.SocialSecurityNo.Replace("-", "").Trim
         strSocialSecurityNo = String.Empty
         ' An SSN of only dashes or spaces is left blank. Otherwise the dashes are rebuilt from the
-        ' raw text, so 123456789 prints as 123-45-6789.
-        If strSSN.Replace("-", "").Trim <> String.Empty Then
+        ' digits, so 123456789 and 123-45-6789 print as 123-45-6789.
+        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNo = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         form.SetField("txtSocialSecurityNo", strSocialSecurityNo)
@@ -373,9 +373,9 @@ Partial Public Class frmSendEmployeeDocuments
             End If
             form.SetField("txtFirstMiddleLastName", strFirstMiddleLastName)
         End If
-        strSSN = objW4Data.SocialSecurityNo.Trim
+        strSSN = objW4Data.SocialSecurityNo.Replace("-", "").Trim
         strSocialSecurityNo = String.Empty
-        If strSSN.Replace("-", "").Trim <> String.Empty Then
+        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNo = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         form.SetField("txtSocialSecurityNo", strSocialSecurityNo)

@@ -48,11 +48,11 @@ Partial Public Class frmSendEmployeeDocuments
         strFirstNameLastName = DefaultData.FirstName + ", " + DefaultData.MiddleName + ", " + DefaultData.LastName
         pdfFormFields.SetField("txtFullName", strEmployeeName)
         pdfFormFields.SetField("txtFirstMiddleLastName", strFirstNameLastName)
-        strSSN = DefaultData.SocialSecurityNo.Trim
+        strSSN = DefaultData.SocialSecurityNo.Replace("-", "").Trim
         Dim strFormatSSN As String = String.Empty
-        ' The SSN is expected as nine undashed digits, e.g. "123456789" becomes "123-45-6789".
-        ' Substring throws if a non-empty value has fewer than five characters.
-        If strSSN.Replace("-", "").Trim() <> String.Empty Then
+        ' Stored dashes are removed first, e.g. "123456789" and "123-45-6789" become
+        ' "123-45-6789". A value of fewer than five characters is left out.
+        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
             strFormatSSN = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSSN", strFormatSSN)
