@@ -284,6 +284,7 @@ Partial Public Class frmSendEmployeeDocuments
         Catch
             fs.Close()
             reader.Close()
+            System.IO.File.Delete(newfile)
             Throw
         End Try
     End Sub
@@ -537,6 +538,7 @@ Partial Public Class frmSendEmployeeDocuments
         Catch
             fs.Close()
             reader.Close()
+            System.IO.File.Delete(newfile)
             Throw
         End Try
     End Sub
