@@ -61,8 +61,10 @@ Partial Public Class frmEmployeeEvdaTor
         Dim reader As PdfReader = New PdfReader(strTemplateFile)
         ' The final True opens the stamper in append mode, so the filled values are written as an
         ' incremental update after the unchanged template bytes. The FileStream belongs to the
-        ' stamper and is closed by stamper.Close.
-        Dim stamper As PdfStamper = New PdfStamper(reader, New FileStream(strExportFileName, FileMode.Create), "\"c, True)
+        ' stamper and is closed by stamper.Close; when filling fails, Finally closes it.
+        Dim fsOutput As FileStream = New FileStream(strExportFileName, FileMode.Create)
+        Try
+        Dim stamper As PdfStamper = New PdfStamper(reader, fsOutput, "\"c, True)
         Dim fields As AcroFields = stamper.AcroFields
 
         Dim strEmployeeSignature As String = String.Empty
@@ -761,7 +763,10 @@ Partial Public Class frmEmployeeEvdaTor
         ' The stamper must close before the reader, because closing writes the output from the
         ' reader's data and closes the file.
         stamper.Close()
-        reader.Close()
+        Finally
+            fsOutput.Close()
+            reader.Close()
+        End Try
 
         ' The file opens with the system's default PDF handler.
         If IO.File.Exists(strExportFileName) = True Then
