@@ -223,8 +223,8 @@ Partial Public Class frmFormI9New
     End Sub
 
     ''' <summary>
-    ''' The lookup grid is rebuilt on every click. Any exception is ignored, leaving the dropdown
-    ''' without fresh data.
+    ''' The lookup grid is rebuilt on every click. Any exception is shown in a message, leaving the
+    ''' dropdown without fresh data.
     ''' </summary>
     Private Sub ddBtnEmployeeID_BeforeClick(sender As GARVOVAN.ComponentLib.DropDownTableButton, e As System.EventArgs) Handles ddBtnEmployeeID.BeforeClick
         Try
@@ -235,6 +235,7 @@ Partial Public Class frmFormI9New
             sender.DataGridSize = New Size(350, 200)
             sender.DataSource = objEmployee.GetEmployeeTableForCombo
         Catch ex As Exception
+            p_ShowEx(ex)
         End Try
 
 
