@@ -70,6 +70,7 @@ Public Class frmDownloadListEmployee
         End If
 
         ProgressBar1.Maximum = 2
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         ProgressBar1.Increment(1)
 
@@ -118,6 +119,7 @@ Public Class frmDownloadListEmployee
                 ' The two setup steps already taken count toward the total; 10 rows give a maximum
                 ' of 12.
                 ProgressBar1.Maximum = CountImportData + 2
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
 
                 For Each row As DataRow In dtEmployee.Rows

@@ -641,6 +641,7 @@ Partial Public Class frmEmployeeEvdaTor
             If str.Length > 1 Then
                 ' Maximum is str.Length, but at most Length - 1 increments happen.
                 ProgressBar1.Maximum = str.Length
+                ProgressBar1.Value = 0
                 ' Entry 0 already holds the file. Blank entries, such as the one after a trailing
                 ' ';', are skipped. Existing copies are overwritten.
                 For Count = 1 To str.Length - 1 Step 1

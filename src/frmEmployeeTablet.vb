@@ -201,6 +201,7 @@ Public Class frmEmployeeTablet
             intCount += 1
             ProgressBar1.Increment(0)
             ProgressBar1.Maximum = dtUpdate.Rows.Count
+            ProgressBar1.Value = 0
             ProgressBar1.Refresh()
             ProgressBar1.Visible = True
 

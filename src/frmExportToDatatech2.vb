@@ -271,6 +271,7 @@ Public Class frmExportToDatatech2
             If intCounter > 0 Then
 
                 ProgressBar1.Maximum = intCounter
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 intIndex = 0
 

@@ -333,6 +333,7 @@ Public Class frmExportToDatatrack
 
             If jmlDTW > 0 Then
                 ProgressBar1.Maximum = jmlDTW
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 For Each dr As DataRow In dt.Rows
                     If dr("bolSelect") = True Then
@@ -437,6 +438,7 @@ Public Class frmExportToDatatrack
             If strFolderItems.Length > 1 Then
                 Dim idxFolder As Integer
                 ProgressBar1.Maximum = strFolderItems.Length
+                ProgressBar1.Value = 0
 
                 For idxFolder = 1 To strFolderItems.Length - 1
                     If strFolderItems(idxFolder).Trim <> String.Empty Then

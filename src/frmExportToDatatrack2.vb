@@ -193,6 +193,7 @@ Public Class frmExportToDatatrack2
             ' With no matching rows the file still holds the notice line and the seed line.
             If jumlahData > 0 Then
                 ProgressBar1.Maximum = jumlahData
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 For Each dtr In dtDataTable.Rows
                     ProgressBar1.Increment(1)
@@ -306,6 +307,7 @@ Public Class frmExportToDatatrack2
         Try
             If arrPath.Length > 1 Then
                 ProgressBar1.Maximum = arrPath.Length
+                ProgressBar1.Value = 0
                 For i As Integer = 1 To (arrPath.Length - 1)
                     If Not arrPath(i).Trim = String.Empty Then
                         If Not Directory.Exists(arrPath(i)) Then

@@ -219,6 +219,7 @@ Public Class frmExportToExcel
             ' earlier one and no message is shown.
             If nCount > 0 Then
                 ProgressBar1.Maximum = nCount
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 For Each row As DataRow In tblTimeSheet.Rows
                     If row("bolSelect") = True Then

@@ -251,6 +251,7 @@ Public Class frmExportToFamousSoftware
             ' appears.
             If TotalRow > 0 Then
                 ProgressBar1.Maximum = TotalRow
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
 
                 For Each Row As DataRow In dtgData.Rows

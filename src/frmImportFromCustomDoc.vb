@@ -80,6 +80,7 @@ Public Class frmImportFromCustomDoc
         ' With a maximum of 2, the single increment shows the bar half full while the workbook
         ' opens.
         ProgressBar1.Maximum = 2 ' this code is assumed that the connection of excel is openning, just increase 1
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         ProgressBar1.Increment(1)
 
@@ -179,6 +180,7 @@ Public Class frmImportFromCustomDoc
 
             ' The bar is then reset to count one step per Excel row.
             ProgressBar1.Maximum = dataCount
+            ProgressBar1.Value = 0
             ProgressBar1.Visible = True
 
             '   importing the file excel row return into current datatable

@@ -134,6 +134,7 @@ Public Class frmImportFromExcelCustom
         ' One increment per row, so the bar ends full. An empty sheet skips the loop and reports
         ' "0 of 0".
         ProgressBar1.Maximum = intTotalRow
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
         For Each DataRow In dTable.Rows
             objEmployeeData = New MsEmployees.EmployeesData

@@ -104,6 +104,7 @@ Public Class frmImportFromExcelCustom2
 
         sum = dtDatInExcel.Rows.Count
         ProgressBar1.Maximum = sum
+        ProgressBar1.Value = 0
         ProgressBar1.Visible = True
 
         For Each row As DataRow In dtDatInExcel.Rows

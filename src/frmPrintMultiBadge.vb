@@ -619,6 +619,7 @@ Public Class frmPrintMultiBadge
             ' header and seed lines and is still copied.
             If TotalData > 0 Then
                 ProgressBar1.Maximum = TotalData
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
                 For Each dr As DataRow In dt.Rows
                     If dr("bolSelect") = True Then
@@ -687,6 +688,7 @@ Public Class frmPrintMultiBadge
         Try
             If arr.Length > 1 Then
                 ProgressBar1.Maximum = arr.Length
+                ProgressBar1.Value = 0
                 For i As Integer = 1 To arr.Length - 1
                     If arr(i).Trim <> String.Empty Then
                         If Not System.IO.Directory.Exists(arr(i)) Then

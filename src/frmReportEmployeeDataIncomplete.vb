@@ -76,6 +76,7 @@ Public Class frmReportEmployeeDataIncomplete
         If iRow > 0 Then
             Me.ProgressBar1.Visible = True
             Me.ProgressBar1.Maximum = iRow
+            Me.ProgressBar1.Value = 0
             Dim strEmployeeNo As String = String.Empty
             Dim strBadgeNo As String = String.Empty
             Dim strCompanyName As String = String.Empty

@@ -95,6 +95,7 @@ Partial Public Class frmSendEmployeeDocuments
             ' is not closed.
             If iCount > 0 Then
                 ProgressBar1.Maximum = iCount
+                ProgressBar1.Value = 0
                 ProgressBar1.Visible = True
 
 
