@@ -53,6 +53,7 @@ Public Class frmAuditTrailHistory
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frm As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click

@@ -60,6 +60,7 @@ Partial Public Class frmBadgeEntry
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmExceptionHandlerMsgBox As New frmExceptionHandlerMsgBox(objEx)
         objfrmExceptionHandlerMsgBox.ShowDialog()
+        objfrmExceptionHandlerMsgBox.Dispose()
     End Sub
 
     Private Sub p_SetUIValuesFromDataGrid()

@@ -154,6 +154,7 @@ Public Class frmDownloadEmployeePictures
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objFrmException As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objFrmException.ShowDialog()
+        objFrmException.Dispose()
     End Sub
 
     Private Sub btnCloseForm_Click(sender As Object, e As EventArgs) Handles btnClose.Click

@@ -155,6 +155,7 @@ Public Class frmDownloadListEmployee
     Private Sub p_ShowEx(ByVal objEx As System.Exception)
         Dim objExceptionHandler As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objExceptionHandler.ShowDialog()
+        objExceptionHandler.Dispose()
     End Sub
 
     Private Sub btnCloseForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -72,6 +72,7 @@ Partial Public Class frmEmployee
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objExceptionHandler As New frmExceptionHandlerMsgBox(objEx)
         objExceptionHandler.ShowDialog()
+        objExceptionHandler.Dispose()
     End Sub
 #End Region
 

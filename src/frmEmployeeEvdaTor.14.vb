@@ -211,6 +211,7 @@ Partial Public Class frmEmployeeEvdaTor
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objExceptionHandler As New frmExceptionHandlerMsgBox(objEx)
         objExceptionHandler.ShowDialog()
+        objExceptionHandler.Dispose()
     End Sub
 
     Private Function ReadFile(ByVal sPath As String) As Byte()

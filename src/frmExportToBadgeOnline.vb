@@ -125,6 +125,7 @@ Public Class frmExportToBadgeOnline
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmException As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         frmException.ShowDialog()
+        frmException.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click

@@ -92,6 +92,7 @@ Public Class frmExportToBadgeOnline2
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmExceptionHandlerMsgBox As New frmExceptionHandlerMsgBox(objEx)
         objfrmExceptionHandlerMsgBox.ShowDialog()
+        objfrmExceptionHandlerMsgBox.Dispose()
     End Sub
     Private Sub ExportToBadgeOnline()
 

@@ -145,6 +145,7 @@ Public Class frmExportToDatatech2
         Dim objExForm As GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox
         objExForm = New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objExForm.ShowDialog()
+        objExForm.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click

@@ -134,6 +134,7 @@ Public Class frmExportToDatatrack
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmMsgBox As New frmExceptionHandlerMsgBox(objEx)
         frmMsgBox.ShowDialog()
+        frmMsgBox.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click

@@ -92,6 +92,7 @@ Public Class frmExportToDatatrack2
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmHandler As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         frmHandler.ShowDialog()
+        frmHandler.Dispose()
     End Sub
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click

@@ -116,6 +116,7 @@ Public Class frmExportToExcel
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objExceptionMsgBox As New frmExceptionHandlerMsgBox(objEx)
         objExceptionMsgBox.ShowDialog()
+        objExceptionMsgBox.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click

@@ -124,6 +124,7 @@ Public Class frmExportToFamousSoftware
     Private Sub p_ShowEx(objEx As Exception)
         Dim objExceptionHandler As New frmExceptionHandlerMsgBox(objEx)
         objExceptionHandler.ShowDialog()
+        objExceptionHandler.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click

@@ -23,6 +23,7 @@ Partial Public Class frmExportToPDF
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmEx As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         frmEx.ShowDialog()
+        frmEx.Dispose()
     End Sub
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click
         Dim tblData As New DataTable

@@ -29,6 +29,7 @@ Public Class frmFixedQuestionaireAnswer
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objMsgBox As New frmExceptionHandlerMsgBox(objEx)
         objMsgBox.ShowDialog()
+        objMsgBox.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(sender As Object, e As System.EventArgs) Handles btnSelectAll.Click

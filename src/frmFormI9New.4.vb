@@ -132,6 +132,7 @@ Partial Public Class frmFormI9New
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objExceptionHandlerMsgBox As New frmExceptionHandlerMsgBox(objEx)
         objExceptionHandlerMsgBox.ShowDialog()
+        objExceptionHandlerMsgBox.Dispose()
     End Sub
 
     ''' <summary>

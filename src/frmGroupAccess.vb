@@ -131,6 +131,7 @@ Public Class frmGroupAccess
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frm As frmExceptionHandlerMsgBox = New frmExceptionHandlerMsgBox(objEx)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim strgroupaccess As String = String.Empty

@@ -56,6 +56,7 @@ Public Class frmImportFromCustomDoc
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frm As New frmExceptionHandlerMsgBox(objEx)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 #End Region
 

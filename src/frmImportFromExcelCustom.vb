@@ -50,6 +50,7 @@ Public Class frmImportFromExcelCustom
     Private Sub p_ShowEx(objEx As Exception)
         Dim msgErr As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         msgErr.ShowDialog()
+        msgErr.Dispose()
     End Sub
 
     ''' <summary>

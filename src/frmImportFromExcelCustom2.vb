@@ -43,6 +43,7 @@ Public Class frmImportFromExcelCustom2
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim msg As New frmExceptionHandlerMsgBox(objEx)
         msg.ShowDialog()
+        msg.Dispose()
     End Sub
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click

@@ -79,6 +79,7 @@ Public Class frmImportScript
     Private Sub p_ShowEx(ByVal objEx As System.Exception)
         Dim objFrmError As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objFrmError.ShowDialog()
+        objFrmError.Dispose()
     End Sub
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click

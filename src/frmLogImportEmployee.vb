@@ -89,6 +89,7 @@ Public Class frmLogImportEmployee
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objFormException As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objFormException.ShowDialog()
+        objFormException.Dispose()
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click

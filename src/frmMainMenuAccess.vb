@@ -154,6 +154,7 @@ Public Class frmMainMenuAccess
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmExceptionHandlerMsgBox As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objfrmExceptionHandlerMsgBox.ShowDialog()
+        objfrmExceptionHandlerMsgBox.Dispose()
     End Sub
 
     ''' <summary>

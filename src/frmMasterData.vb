@@ -213,6 +213,7 @@ Public Class frmMasterData
     Friend Shared Sub p_ShowEx(ByVal objEx As Exception)
         Dim frm As New frmExceptionHandlerMsgBox(objEx)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 #End Region
 

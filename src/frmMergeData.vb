@@ -31,6 +31,7 @@ Public Class frmMergeData
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmExceptionHandlerMsgBox As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objfrmExceptionHandlerMsgBox.ShowDialog()
+        objfrmExceptionHandlerMsgBox.Dispose()
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click

@@ -132,6 +132,7 @@ Public Class frmPrintMultiBadge
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmErrMsgBox As New frmExceptionHandlerMsgBox(objEx)
         frmErrMsgBox.ShowDialog()
+        frmErrMsgBox.Dispose()
     End Sub
 
     ''' <summary>

@@ -129,6 +129,7 @@ Public Class frmPrintMultiFormI9
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim dlg As New frmExceptionHandlerMsgBox(objEx)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 #End Region
 

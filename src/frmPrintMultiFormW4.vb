@@ -56,6 +56,7 @@ Public Class frmPrintMultiFormW4
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objerror As New frmExceptionHandlerMsgBox(objEx)
         objerror.ShowDialog()
+        objerror.Dispose()
     End Sub
     Private Sub btnSelectAll_Click(sender As System.Object, e As System.EventArgs) Handles btnSelectAll.Click
         Dim dt As New DataTable

@@ -118,6 +118,7 @@ Public Class frmReportEmployeeDataIncomplete
     Private Sub p_ShowEx(ByVal objEx As System.Exception)
         Dim objfrmMsgboxEx As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objfrmMsgboxEx.ShowDialog()
+        objfrmMsgboxEx.Dispose()
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click

@@ -245,6 +245,7 @@ Partial Public Class frmSendEmployeeDocuments
         Dim objFormEx As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
 
         objFormEx.ShowDialog()
+        objFormEx.Dispose()
     End Sub
 
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click

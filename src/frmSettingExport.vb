@@ -97,6 +97,7 @@ Public Class frmSettingExport
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmException As New frmExceptionHandlerMsgBox(objEx)
         objfrmException.ShowDialog()
+        objfrmException.Dispose()
     End Sub
 
 #End Region

@@ -66,6 +66,7 @@ Public Class frmSetupField
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim frmHandler As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         frmHandler.ShowDialog()
+        frmHandler.Dispose()
     End Sub
 
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click

@@ -131,6 +131,7 @@ Public Class frmUpload
     Private Sub p_ShowEx(ByVal objEx As Exception)
         Dim objfrmExceptionHandlerMsgBox As New GARVOVAN.ComponentLib.frmExceptionHandlerMsgBox(objEx)
         objfrmExceptionHandlerMsgBox.ShowDialog()
+        objfrmExceptionHandlerMsgBox.Dispose()
     End Sub
 #End Region
 
