@@ -123,6 +123,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
 
                     Exit Select
 
@@ -134,6 +135,7 @@ Partial Public Class frmEmployeeEvdaTor
                     ' Layouts 2 to 14 open the preview straight from the report rather than
                     ' through ReportPrintTool.
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "3":
@@ -142,6 +144,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "4":
@@ -150,6 +153,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "5":
@@ -158,6 +162,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "6":
@@ -166,6 +171,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "7":
@@ -174,6 +180,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "8":
@@ -182,6 +189,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "9":
@@ -190,6 +198,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "10":
@@ -198,6 +207,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "11":
@@ -206,6 +216,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "12":
@@ -214,6 +225,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "13":
@@ -222,6 +234,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "14":
@@ -230,6 +243,7 @@ Partial Public Class frmEmployeeEvdaTor
                     xBadge.ShowPrintMarginsWarning = False
                     xBadge.CreateDocument()
                     DirectCast(xBadge, IReport).ShowRibbonPreviewDialog()
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "15":
@@ -251,6 +265,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
                 Case "16":
                     Dim xBadge As Object
@@ -285,6 +300,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "18":
@@ -336,6 +352,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "21":
@@ -347,6 +364,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "22":
@@ -358,6 +376,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "23":
@@ -369,6 +388,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "24":
@@ -380,6 +400,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
                 Case "25":
@@ -391,6 +412,7 @@ Partial Public Class frmEmployeeEvdaTor
                     Using tool As New ReportPrintTool(xBadge)
                         tool.ShowRibbonPreviewDialog()
                     End Using
+                    xBadge.Dispose()
                     Exit Select
 
             End Select

@@ -262,6 +262,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report001.Dispose()
                 Case "2"
                     Dim report As New xrBadgeTemplate2(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -272,6 +273,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "3"
                     Dim report As New xrBadgeTemplate3(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -282,6 +284,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "4"
                     Dim report As New xrBadgeTemplate4(objCompanyInformationData.UseCompanyNameInReport, objCompanyInformationData.strCrew)
                     report.DataSource = dt1
@@ -292,6 +295,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "5"
                     Dim report As New xrBadgeTemplate5(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -302,6 +306,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "6"
                     Dim report As New xrBadgeTemplate6(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -312,6 +317,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "7"
                     Dim report As New xrBadgeTemplate7(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -322,6 +328,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "8"
                     Dim report As New xrBadgeTemplate8(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -332,6 +339,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "9"
                     Dim report As New xrBadgeTemplate9(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -342,6 +350,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "10"
                     Dim report As New xrBadgeTemplate10(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -352,6 +361,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "11"
                     Dim report As New xrBadgeTemplate11(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -362,6 +372,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "12"
                     Dim report As New xrBadgeTemplate12(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -372,6 +383,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "13"
                     Dim report As New xrBadgeTemplate13(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -382,6 +394,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "14"
                     Dim report As New xrBadgeTemplate14(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -392,6 +405,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "15"
                     ' Declared without a type so either template class can be assigned; calls on
                     ' it are late-bound.
@@ -440,6 +454,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "18"
                     Dim report As New xrBadgeTemplate18(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -450,6 +465,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "19"
                     Dim report As New xrBadgeTemplate19(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -460,6 +476,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "20"
                     Dim report As New xrBadgeTemplate20(objCompanyInformationData.UseCompanyNameInReport, "")
                     report.DataSource = dt1
@@ -470,6 +487,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "21"
                     Dim report As New xrBadgeTemplate21(objCompanyInformationData.UseCompanyNameInReport, "")
                     report.DataSource = dt1
@@ -480,6 +498,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "22"
                     Dim report As New xrBadgeTemplate22(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -490,6 +509,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "23"
                     Dim report As New xrBadgeTemplate23(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -500,6 +520,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "24"
                     Dim report As New xrBadgeTemplate24(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -510,6 +531,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
                 Case "25"
                     Dim report As New xrBadgeTemplate25(objCompanyInformationData.UseCompanyNameInReport)
                     report.DataSource = dt1
@@ -520,6 +542,7 @@ Public Class frmPrintMultiBadge
                         ' and load the report document to it
                         printTool.ShowRibbonPreviewDialog()
                     End Using
+                    report.Dispose()
             End Select
         Catch ex As Exception
             p_ShowEx(ex)

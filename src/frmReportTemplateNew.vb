@@ -101,6 +101,7 @@ Public Class frmReportTemplateNew
         Using printTool As New DevExpress.XtraReports.UI.ReportPrintTool(xr)
             printTool.ShowRibbonPreviewDialog()
         End Using
+        xr.Dispose()
     End Sub
 
 End Class
