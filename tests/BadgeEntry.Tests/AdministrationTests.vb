@@ -336,6 +336,9 @@ Public Class AdministrationTests
             frmMain.mnuMainMenu.PerformClick()
             Assert.Empty(p_Click(Sub() frmAccess.btnSave.PerformClick()))
             frmAccess.cmbUserModule.SelectedValue = "1"
+            ' before Load Data the module's rights are not shown, so Save keeps them
+            Assert.Empty(p_Click(Sub() frmAccess.btnSave.PerformClick()))
+            Assert.True(New MsMainMenuAccess.MainMenuAccess().getDatByID("1").bolFormI9)
             Assert.Empty(p_Click(Sub() frmAccess.btnLoadData.PerformClick()))
             Assert.True(frmAccess.dtgHeader1.Visible)
             Dim dtb As DataTable = CType(frmAccess.dtgHeader1.DataSource, DataTable)
@@ -585,8 +588,19 @@ Public Class AdministrationTests
             dtb.Rows.Add("R1", "Ranch", "Valley")
             p_Click(Sub() frmField.btnSave.PerformClick())
             frmField.Close()
-            frmPdf.Close()
             Assert.Equal("Valley", p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R1"))
+
+            ' a stored row deleted in the grid, and another added
+            frmPdf.btnCustomField.PerformClick()
+            frmField = Global.BadgeEntry.My.MyProject.Forms.frmSetupField
+            dtb = CType(frmField.dtgDetail.DataSource, DataView).Table
+            dtb.Select("strID = 'R1'")(0).Delete()
+            dtb.Rows.Add("R2", "Crew", "North")
+            Assert.Equal({"Data has been saved successfully"}, p_Click(Sub() frmField.btnSave.PerformClick()))
+            frmField.Close()
+            frmPdf.Close()
+            Assert.Null(p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R1"))
+            Assert.Equal("North", p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R2"))
         Finally
             p_LogOut()
         End Try

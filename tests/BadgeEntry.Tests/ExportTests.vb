@@ -196,7 +196,11 @@ Public Class ExportTests
         Assert.Equal(2, strLines.Length)
         Assert.StartsWith("ACCT_NUM,", strLines(0))
         Assert.Equal(45, strLines(0).Split(","c).Length)
-        Assert.Contains("Lopez", strLines(1).Split(","c))
+        Dim strFields() As String = strLines(1).Split(","c)
+        Assert.Contains("Lopez", strFields)
+        ' one field under each caption, and the hire date written whole
+        Assert.Equal(45, strFields.Length)
+        Assert.Contains("01/15/2026", strFields)
     End Sub
 
     <Fact>
@@ -365,6 +369,8 @@ Public Class ExportTests
         Assert.DoesNotContain(0, lstPages)
         Using objReader As New iTextSharp.text.pdf.PdfReader(Path.Combine(strFolder, lstFiles(2)))
             Assert.Equal("Lopez", objReader.AcroFields.GetField("txtLastName"))
+            ' the number is stored with its dashes
+            Assert.Equal("123-45-6789", objReader.AcroFields.GetField("txtSocialSecurityNo"))
         End Using
         ' The merge holds the state W-4, both questionnaires and the custom PDF.
         Assert.Equal(lstPages(5) + lstPages(3) + lstPages(4) + lstPages(0), lstPages(7))
@@ -374,11 +380,16 @@ Public Class ExportTests
     Public Sub J59_AnEmployeeWhoseFormsWereNeverFilledIsExportedToPdf()
         LogIn()
         Dim strFolder As String = SetExportFolder()
-        AddEmployee("PD59E", "591")
+        Dim objEmployees As New MsEmployees.Employees
+        Dim objEmployeeData As MsEmployees.EmployeesData = objEmployees.getDatByID(AddEmployee("PD59E", "591"))
+        objEmployeeData.DateHire = ""
+        objEmployees.Update(objEmployeeData)
         Dim frmExport As frmExportToPDF = Global.BadgeEntry.My.MyProject.Forms.frmExportToPDF
         Try
             frmExport.Show()
             SelectOnly(frmExport.dtgHeader, "PD59E")
+            ' the hire date is chosen, and none was entered
+            frmExport.cmbDate.Text = "Date Hire"
             frmExport.chkI9.Checked = True
             frmExport.chkW4.Checked = True
             Dim lstMessages As List(Of String) = Click(frmExport.btnExport)
@@ -491,6 +502,9 @@ Public Class ExportTests
         Dim strName As String = "ML60 - Lopez, Ana Maria - " & Today.ToString("dd_MM_yyyy")
         Assert.Equal({strName & ".PDF", strName & ".PDF", strName & " - NJ.PDF"}, objMail.Attachments.Select(Function(a) CType(a, MimeKit.MimePart).FileName).ToArray)
         Assert.Equal(3, Directory.GetFiles(strFolder, "*.PDF", SearchOption.AllDirectories).Length)
+        Using objReader As New iTextSharp.text.pdf.PdfReader(Path.Combine(strFolder, "I9", strName & ".PDF"))
+            Assert.Equal("123-45-6789", objReader.AcroFields.GetField("txtSocialSecurityNo"))
+        End Using
     End Sub
 
     <Fact>
@@ -560,5 +574,7 @@ Public Class ExportTests
         Dim strWithout As String = strLines.Single(Function(s) s.StartsWith("FSD2"))
         Assert.EndsWith("450000   ", strWith)
         Assert.DoesNotContain("450000", strWithout)
+        ' fixed width: only the weighted dependents at the end are left empty without dependents
+        Assert.Equal(strWith.Length - 9, strWithout.Length)
     End Sub
 End Class

@@ -403,11 +403,13 @@ Public Class FormI9Tests
             Assert.False(frmI9.btnGeneratePDF.Visible)
             Assert.True(frmI9.chkS1USCitizen.Checked)
             frmI9.txtS1AptNo.Text = "7"
+            frmI9.cmbs2ADocumentTitle1.Text = "U.S. Passport"
             ClickToolbar(frmI9.Toolbar, frmI9.btnSave)
             Assert.Empty(objWatcher.Messages)
         End Using
         Assert.Equal("1,2", New MsFormI9.FormI9().getDatByID(strID).chkCitizen)
         Assert.Equal("7", New MsFormI9.FormI9().getDatByID(strID).S1AptNo)
+        Assert.Equal("U.S. Passport", New MsFormI9.FormI9().getDatByID(strID).S2ListADocTitle)
     End Sub
 
     <Fact>
