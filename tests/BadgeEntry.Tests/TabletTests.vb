@@ -83,10 +83,14 @@ Public Class TabletTests
             Assert.StartsWith(Path.Combine("Employee Image", "EmpSig_"), frm.imgSignature.ImageLocation)
             Assert.True(File.Exists(frm.imgSignature.ImageLocation))
 
-            ' the cameras: the badge's photo and signature files, which Save stores
+            ' the cameras: the badge's photo and signature files, which Save stores; the
+            ' resolution is stored as its index in the list, as the employee screen's camera does
+            Dim objSetting As New MsSettingParameter.SettingParameter
+            objSetting.updateDefaultWebcamResolution("0")
             Using objWatcher As New MessageBoxWatcher
                 ClickButton(frm.btnWebcam)
                 TakePicture(objForms.frmShowCamera.imgEmployee, objForms.frmShowCamera.btnTakePicture)
+                Assert.Equal("0", objSetting.getData().strDefaultWebcamResolution)
                 ClickButton(frm.btnSignatureCamera)
                 TakePicture(objForms.frmShowCameraSignature.imgEmployee, objForms.frmShowCameraSignature.btnTakePicture)
                 ClickButton(frm.btnSave)
