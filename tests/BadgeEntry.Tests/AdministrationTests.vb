@@ -456,10 +456,22 @@ Public Class AdministrationTests
             ' opened again, the screen shows the stored signature
             frmMain.btnGarvovanFRSetting.PerformClick()
             Assert.NotNull(Global.BadgeEntry.My.MyProject.Forms.frmSetting.imgPreparerSignature.Image)
+
+            ' another picture of the same name replaces it
+            Dim strOther As String = Path.Combine(Directory.CreateDirectory(strFile & ".d").FullName, Path.GetFileName(strFile))
+            Using bmp As New Drawing.Bitmap(30, 10)
+                bmp.Save(strOther, Drawing.Imaging.ImageFormat.Png)
+            End Using
+            Global.BadgeEntry.My.MyProject.Forms.frmSetting.imgPreparerSignature.Load(strOther)
+            p_Click(Sub() Global.BadgeEntry.My.MyProject.Forms.frmSetting.btnApply.PerformClick())
             Global.BadgeEntry.My.MyProject.Forms.frmSetting.Close()
+            Dim strStored As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, New MsSettingPreparerAndEmployer.SettingPreparerAndEmployer().getData().PreparerSignature.Replace("\", Path.DirectorySeparatorChar))
+            Assert.Equal(File.ReadAllBytes(strOther), File.ReadAllBytes(strStored))
+            File.Delete(strStored)
         Finally
             p_LogOut()
             File.Delete(strFile)
+            If Directory.Exists(strFile & ".d") Then Directory.Delete(strFile & ".d", True)
             File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Employee Image", Path.GetFileName(strFile)))
         End Try
     End Sub
