@@ -108,7 +108,7 @@ Public Class EmployeeEntryTests
         Return frm.txtID.Text
     End Function
 
-    ' ---- J33 employee entry ----
+    ' ---- employee entry ----
 
     <Fact>
     Public Sub EmployeeIsAddedEditedAndDeletedWithItsFormI9AndW4()
@@ -182,7 +182,7 @@ Public Class EmployeeEntryTests
         Assert.Equal({"Findmea"}, CType(frm.dtgHeader.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("LastName").ToString).ToArray)
     End Sub
 
-    ' ---- J37 photo ----
+    ' ---- photo ----
 
     <Fact>
     Public Sub TakePictureSavesThePhotoOfTheEmployee()
@@ -208,7 +208,7 @@ Public Class EmployeeEntryTests
         ClickToolbar(frm, "Cancel")
     End Sub
 
-    ' ---- J38 signature ----
+    ' ---- signature ----
 
     <Fact>
     Public Sub SignatureDrawnOnThePadIsSavedAndShown()
@@ -238,7 +238,7 @@ Public Class EmployeeEntryTests
         ClickToolbar(frm, "Cancel")
     End Sub
 
-    ' ---- J40 new-hire packet ----
+    ' ---- new-hire packet ----
 
     <Fact>
     Public Sub NewHirePackIsFilledFromTheEmployee()
@@ -262,7 +262,7 @@ Public Class EmployeeEntryTests
         File.Delete(strFile)
     End Sub
 
-    ' ---- J48 one badge, J49 many badges ----
+    ' ---- one badge, many badges ----
 
     <Fact>
     Public Sub PrintBadgeShowsTheBadgeAndLogsThePrint()

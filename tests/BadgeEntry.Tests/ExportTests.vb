@@ -127,7 +127,7 @@ Public Class ExportTests
     End Function
 
     <Fact>
-    Public Sub J51_SelectedEmployeeIsExportedToDatatrackWithItsButtonNumber()
+    Public Sub SelectedEmployeeIsExportedToDatatrackWithItsButtonNumber()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddEmployee("DT51", "4242", AddPosition("T51"))
@@ -144,7 +144,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J52_EmployeesCreatedInTheDateRangeAreExportedToDatatrack()
+    Public Sub EmployeesCreatedInTheDateRangeAreExportedToDatatrack()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddEmployee("DT52", "4242", AddPosition("T52"))
@@ -161,7 +161,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J53_SelectedEmployeeIsWrittenToTheFamousSoftwareFile()
+    Public Sub SelectedEmployeeIsWrittenToTheFamousSoftwareFile()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddEmployee("FS53", "53")
@@ -181,7 +181,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J54_SelectedEmployeeIsWrittenToTheDatatechCsvUnderItsHeader()
+    Public Sub SelectedEmployeeIsWrittenToTheDatatechCsvUnderItsHeader()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddEmployee("DX54", "54")
@@ -204,7 +204,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J55_ExcelCsvFollowsTheOrderOfTheExportSetting()
+    Public Sub ExcelCsvFollowsTheOrderOfTheExportSetting()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddEmployee("EX55", "55")
@@ -266,7 +266,7 @@ Public Class ExportTests
     End Function
 
     <Fact>
-    Public Sub J56_SelectedEmployeeGoesToBadgeOnlineWithItsPhoto()
+    Public Sub SelectedEmployeeGoesToBadgeOnlineWithItsPhoto()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         Dim strPhoto As String = AddPhoto(AddEmployee("BO56", "56"), strFolder)
@@ -282,7 +282,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J57_EmployeesInTheDateAndIdRangeGoToBadgeOnline()
+    Public Sub EmployeesInTheDateAndIdRangeGoToBadgeOnline()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         Dim strID As String = AddEmployee("BO57", "57")
@@ -303,7 +303,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J58_EmployeeListIsWrittenWithAndWithoutImages()
+    Public Sub EmployeeListIsWrittenWithAndWithoutImages()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         AddPhoto(AddEmployee("LW58", "581"), strFolder)
@@ -326,7 +326,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J59_EveryChosenFormIsExportedToPdfAndMerged()
+    Public Sub EveryChosenFormIsExportedToPdfAndMerged()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         Dim strID As String = AddEmployee("PD59", "59")
@@ -377,7 +377,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub J59_AnEmployeeWhoseFormsWereNeverFilledIsExportedToPdf()
+    Public Sub AnEmployeeWhoseFormsWereNeverFilledIsExportedToPdf()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         Dim objEmployees As New MsEmployees.Employees
@@ -464,7 +464,7 @@ Public Class ExportTests
     End Class
 
     <Fact>
-    Public Sub J60_SelectedEmployeeIsMailedTheirDocuments()
+    Public Sub SelectedEmployeeIsMailedTheirDocuments()
         LogIn()
         Dim strFolder As String = SetExportFolder()
         Dim strID As String = AddEmployee("ML60", "60")

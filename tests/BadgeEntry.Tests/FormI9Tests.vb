@@ -133,7 +133,7 @@ Public Class FormI9Tests
         Return m_objEmployee.GetDataTableSearch(strBadgeNo, "", "", "", "", New Date(1990, 1, 1), Today, "").Rows(0)("ID").ToString.Trim
     End Function
 
-    ' ---- J34 employee entry (module "2") ----
+    ' ---- employee entry (module "2") ----
 
     <Fact>
     Public Sub EmployeeEntryAddsEditsAndDeletesAnEmployeeWithApartmentAndPhoto()
@@ -226,7 +226,7 @@ Public Class FormI9Tests
         Assert.Equal(intBefore + 1, New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory().GetDataTableByID(frm.txtID.Text).Rows.Count)
     End Sub
 
-    ' ---- J35 badge entry (module "3") ----
+    ' ---- badge entry (module "3") ----
 
     <Fact>
     Public Sub BadgeEntrySavesRfcNssImssCustomFieldsCrewAndPhoto()
@@ -343,7 +343,7 @@ Public Class FormI9Tests
         Assert.Equal({"1", "350301"}, {frm.dtgHeader.GetRecordCount.ToString, frm.txtBadgeNo.Text})
     End Sub
 
-    ' ---- J5 access password ----
+    ' ---- access password ----
 
     <Fact>
     Public Sub AccessPasswordUnlocksEmployeeInformation()
@@ -381,7 +381,7 @@ Public Class FormI9Tests
         Assert.False(frmI9.panelInformationDetailLogin.Visible)
     End Sub
 
-    ' ---- J42 Form I-9 ----
+    ' ---- Form I-9 ----
 
     <Fact>
     Public Sub FormI9IsEnteredFromTheEmployeeAndSaved()
@@ -503,7 +503,7 @@ Public Class FormI9Tests
         Assert.Empty(Application.OpenForms.OfType(Of frmFormI9New))
     End Sub
 
-    ' ---- J43 Form W-4 ----
+    ' ---- Form W-4 ----
 
     <Fact>
     Public Sub FormW4IsEnteredAndSavedForThePickedEmployee()
@@ -528,7 +528,7 @@ Public Class FormI9Tests
         Assert.Equal("CA", objW4.WorkingState.Trim)
     End Sub
 
-    ' ---- J45 W-4 PDF from the employee screen ----
+    ' ---- W-4 PDF from the employee screen ----
 
     <Fact>
     Public Sub PrintW4WritesTheFederalW4Pdf()
@@ -553,7 +553,7 @@ Public Class FormI9Tests
         objReader.Close()
     End Sub
 
-    ' ---- J46 / J47 multi-employee prints ----
+    ' ---- multi-employee prints ----
 
     <Fact>
     Public Sub PrintMultiFormI9FillsTheReportWithTheTickedEmployees()

@@ -300,7 +300,7 @@ Public Class MasterDataTests
     End Sub
 #End Region
 
-#Region "Tablet: setup (J22) and new hire (J36)"
+#Region "Tablet: setup and new hire"
     <Fact>
     Public Sub TabletSetupIsSavedAndEachChangeAudited()
         LogIn("admin", "admin")
@@ -396,7 +396,7 @@ Public Class MasterDataTests
     End Sub
 #End Region
 
-#Region "Import of tablet export files (J62), import history (J67), download of server data (J74)"
+#Region "Import of tablet export files, import history, download of server data"
     Private Shared Function TabletLine(ByVal strEmployeeNo As String, ByVal strBadge As String, ByVal strSSN As String, ByVal strPhoto As String) As String
         Dim arr(43) As String
         For i As Integer = 0 To 43

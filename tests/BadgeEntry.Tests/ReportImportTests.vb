@@ -93,7 +93,7 @@ Public Class ReportImportTests
     End Function
 
     <Fact>
-    Public Sub J73_UpdateScriptBesideTheProgramRunsAtLoginAndIsLogged()
+    Public Sub UpdateScriptBesideTheProgramRunsAtLoginAndIsLogged()
         Dim strFile As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(frmLogin).Assembly.CodeBase).LocalPath), "UpdateScript.upd")
         Dim strInsert As String = "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('G6UPD', 'first')"
         Dim strUpdate As String = "UPDATE MsCrew SET strDescription = 'second' WHERE strCrew = 'G6UPD'"
@@ -112,7 +112,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J75_UpdateRunsTheServerScriptsNewerThanTheLastUpdateOnce()
+    Public Sub UpdateRunsTheServerScriptsNewerThanTheLastUpdateOnce()
         Dim frmMain As frmMainMenu = LogIn()
         Execute(BadgeEntry.strConnection, "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('G6SRV', '')")
         Execute(ConfigurationManager.AppSettings("UpdateServerConnection"), "INSERT INTO EvdaTorSqlExpress (strScript, dtmDate) VALUES (@p0, @p1)",
@@ -133,7 +133,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J68_NewHireReportListsTheNewHiresOrTheOthers()
+    Public Sub NewHireReportListsTheNewHiresOrTheOthers()
         Dim frmMain As frmMainMenu = LogIn()
         AddEmployee("G6NH1", "1")
         AddEmployee("G6NH0", "0")
@@ -166,7 +166,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J69_DailyReportShowsTheEmployeesCreatedInTheRange()
+    Public Sub DailyReportShowsTheEmployeesCreatedInTheRange()
         Dim frmMain As frmMainMenu = LogIn()
         AddEmployee("G6DAY", "0")
         frmMain.mnuRptDailyReport.PerformClick()
@@ -188,7 +188,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J70_IncompleteDataReportNamesEachMissingField()
+    Public Sub IncompleteDataReportNamesEachMissingField()
         Dim frmMain As frmMainMenu = LogIn()
         Dim strID As String = AddEmployee("G6INC", "0", "", "")
         Call New MsFormI9.FormI9().Insert(New MsFormI9.FormI9Data With {.EmployeeID = strID})
@@ -202,7 +202,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J71_QuestionaireReportShowsTheAnswersOfTheChosenEmployeeInItsLanguage()
+    Public Sub QuestionaireReportShowsTheAnswersOfTheChosenEmployeeInItsLanguage()
         Dim frmMain As frmMainMenu = LogIn()
         Dim strID As String = AddEmployee("G6QST", "0")
         Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireQuestion (ItemID, EnglishText, SpanishText, OrderNo, DataType, strGroup) VALUES ('G6Q1', 'Do you drive?', 'Maneja usted?', 1, 1, 1)")
@@ -230,7 +230,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J64_FixCopiesTheEmployeeColumnIntoTheSelectedAnswers()
+    Public Sub FixCopiesTheEmployeeColumnIntoTheSelectedAnswers()
         Dim frmMain As frmMainMenu = LogIn()
         AddEmployee("G6FX1", "0")
         AddEmployee("G6FX2", "0")
@@ -257,7 +257,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J66_ErrorLogSearchFindsTheImportErrorsOfTheRange()
+    Public Sub ErrorLogSearchFindsTheImportErrorsOfTheRange()
         Dim frmMain As frmMainMenu = LogIn()
         Dim objLog As New MsLogImportEmployee.LogImportEmployee
         objLog.Insert(New MsLogImportEmployee.LogImportEmployeeData With {.ImportID = "G6IMP", .BadgeNo = "Badge# : 77 - Emp# : 7", .ErrorMessage = "Badge No is empty", .dtmDate = Today.Date})
@@ -273,7 +273,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J76_UploadListsTheEmployeesAndSelectAllTicksThem()
+    Public Sub UploadListsTheEmployeesAndSelectAllTicksThem()
         Dim frmMain As frmMainMenu = LogIn()
         AddEmployee("G6UPL", "0")
         frmMain.mnuUpload.PerformClick()
@@ -287,7 +287,7 @@ Public Class ReportImportTests
     End Sub
 
     <Fact>
-    Public Sub J72_SupervisorCardListsOnlyTheEmployeesMarkedSupervisor()
+    Public Sub SupervisorCardListsOnlyTheEmployeesMarkedSupervisor()
         Dim frmMain As frmMainMenu = LogIn()
         Execute(BadgeEntry.strConnection, "UPDATE Employee SET strSupervisor = '1' WHERE ID = @p0", AddEmployee("G6SUP", "0"))
         AddEmployee("G6WRK", "0")
