@@ -19,7 +19,7 @@ Namespace Microsoft.Reporting.WinForms
             Next
             Dim sbKids As New StringBuilder()
             For Each objPage As RdlPage In lstPages
-                Dim intPage As Integer = lstObjs.Count + 1
+                Dim intPageObj As Integer = lstObjs.Count + 1
                 lstObjs.Add(Nothing)
                 Dim sb As New StringBuilder(), sbImages As New StringBuilder()
                 Dim H As Single = objPage.Height
@@ -40,9 +40,9 @@ Namespace Microsoft.Reporting.WinForms
                     End Select
                 Next
                 lstObjs.Add(StreamObject("", Latin(sb.ToString())))
-                lstObjs(intPage - 1) = Latin(F("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 {0} {1}] /Resources << /Font << /F1 3 0 R /F2 4 0 R /F3 5 0 R /F4 6 0 R >> /XObject << {2}>> >> /Contents {3} 0 R >>",
+                lstObjs(intPageObj - 1) = Latin(F("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 {0} {1}] /Resources << /Font << /F1 3 0 R /F2 4 0 R /F3 5 0 R /F4 6 0 R >> /XObject << {2}>> >> /Contents {3} 0 R >>",
                     objPage.Width, objPage.Height, sbImages, lstObjs.Count))
-                sbKids.Append(intPage & " 0 R ")
+                sbKids.Append(intPageObj & " 0 R ")
             Next
             lstObjs(0) = Latin("<< /Type /Catalog /Pages 2 0 R >>")
             lstObjs(1) = Latin("<< /Type /Pages /Kids [" & sbKids.ToString() & "] /Count " & lstPages.Count & " >>")

@@ -568,8 +568,7 @@ Friend Class SqlParser
                 s.Options.Add(ParseName().ToUpperInvariant())
             Loop While AcceptOp(",")
         End If
-        Dim v = NextTok()
-        s.Value = v.Text.ToUpperInvariant()
+        s.Value = NextTok().Text.ToUpperInvariant()
         Return s
     End Function
 

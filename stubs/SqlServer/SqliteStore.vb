@@ -73,8 +73,7 @@ Friend Class Database
     Public Function GetTable(strName As String) As TableInfo
         If m_dicTables Is Nothing Then
             Dim dic As New Dictionary(Of String, TableInfo)(StringComparer.OrdinalIgnoreCase)
-            Dim lstTables = Query("SELECT name, sql FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite_%'", Nothing)
-            For Each row In lstTables
+            For Each row In Query("SELECT name, sql FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite_%'", Nothing)
                 Dim t As New TableInfo With {.Name = CStr(row(0))}
                 Dim blnAutoInc = CStr(row(1)).IndexOf("AUTOINCREMENT", StringComparison.OrdinalIgnoreCase) >= 0
                 For Each c In Query("PRAGMA table_info(" & Translator.Q(t.Name) & ")", Nothing)
@@ -179,8 +178,8 @@ End Class
 Friend Interface IResultSink
     ''' <summary>A result set; lstRows is Nothing under SET FMTONLY ON (metadata only).</summary>
     Sub ResultSet(lstCols As List(Of ColInfo), lstRows As List(Of Object()))
-    ''' <summary>End of a statement; intCount Nothing = no row count (SET NOCOUNT ON).</summary>
-    Sub Done(intCount As Long?, intCurCmd As Integer)
+    ''' <summary>End of a statement; lngCount Nothing = no row count (SET NOCOUNT ON).</summary>
+    Sub Done(lngCount As Long?, intCurCmd As Integer)
 End Interface
 
 ''' <summary>One connection's state and the execution of its batches.</summary>

@@ -480,10 +480,10 @@ Friend Class TdsSession
         Return System.Convert.ToDecimal(v, Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    Public Sub Done(intCount As Long?, intCurCmd As Integer) Implements IResultSink.Done
-        Dim intStatus = 1 Or If(intCount.HasValue, &H10, 0)
+    Public Sub Done(lngCount As Long?, intCurCmd As Integer) Implements IResultSink.Done
+        Dim intStatus = 1 Or If(lngCount.HasValue, &H10, 0)
         m_intDoneStatusPos = m_objOut.Position + 1
-        WriteDone(m_objOut, If(m_blnRpc, &HFF, &HFD), intStatus, intCurCmd, If(intCount, 0))
+        WriteDone(m_objOut, If(m_blnRpc, &HFF, &HFD), intStatus, intCurCmd, If(lngCount, 0))
     End Sub
 
     Private Shared Sub WriteDone(w As TdsWriter, bytToken As Byte, intStatus As Integer, intCurCmd As Integer, lngCount As Long)

@@ -187,8 +187,7 @@ Friend Class Translator
                     Throw New SqlError(107, "The column prefix '" & it.Value.Parts.Last() & "' does not match with a table name or alias name used in the query.")
                 End If
             Else
-                Dim te = Emit(it.Value, p.Scope)
-                p.Items.Add(te)
+                p.Items.Add(Emit(it.Value, p.Scope))
                 p.Names.Add(If(it.Alias, If(it.Value.Kind = EK.Col, it.Value.Parts.Last(), "")))
             End If
         Next
@@ -298,8 +297,7 @@ Friend Class Translator
         Dim ident = s.Columns.FirstOrDefault(Function(c) c.Identity)
         Dim lstParts As New List(Of String)
         For Each c In s.Columns
-            Dim blnPkIdent = ident Is c
-            lstParts.Add(ColumnSql(c, blnPkIdent, lstPk.Contains(c.Name, StringComparer.OrdinalIgnoreCase)))
+            lstParts.Add(ColumnSql(c, ident Is c, lstPk.Contains(c.Name, StringComparer.OrdinalIgnoreCase)))
         Next
         Dim lstOtherPk = lstPk.Where(Function(n) ident Is Nothing OrElse Not String.Equals(n, ident.Name, StringComparison.OrdinalIgnoreCase)).ToList()
         If lstOtherPk.Count > 0 Then
@@ -447,8 +445,7 @@ Friend Class Translator
         End If
         If strOp = "+" OrElse strOp = "-" Then
             If ka = TK.DateTime AndAlso kb <> TK.DateTime Then
-                Dim n = Coerce(b, New SqlType(TK.Float))
-                Return New TExpr("tsql('dateadd', 'day', " & If(strOp = "-", "-", "") & n & ", " & a.Sql & ")", a.Type)
+                Return New TExpr("tsql('dateadd', 'day', " & If(strOp = "-", "-", "") & Coerce(b, New SqlType(TK.Float)) & ", " & a.Sql & ")", a.Type)
             ElseIf kb = TK.DateTime AndAlso ka <> TK.DateTime AndAlso strOp = "+" Then
                 Return New TExpr("tsql('dateadd', 'day', " & Coerce(a, New SqlType(TK.Float)) & ", " & b.Sql & ")", b.Type)
             End If

@@ -155,7 +155,7 @@ Public Class TsqlFunction
         If TypeOf v Is DateTime Then Return CDate(v)
         Dim s = System.Convert.ToString(v, CultureInfo.InvariantCulture)
         Dim dtm As DateTime
-        If s.Length = 23 AndAlso DateTime.TryParseExact(s, DATE_FORMAT, CultureInfo.InvariantCulture, DateTimeStyles.None, dtm) Then Return dtm
+        If s.Length = DATE_FORMAT.Length AndAlso DateTime.TryParseExact(s, DATE_FORMAT, CultureInfo.InvariantCulture, DateTimeStyles.None, dtm) Then Return dtm
         Return ParseDate(s, intStyle)
     End Function
 
@@ -233,8 +233,7 @@ Public Class TsqlFunction
 
     Private Shared Function MonthNumber(s As String) As Integer
         For i = 1 To 12
-            Dim strFull = s_objEnUs.DateTimeFormat.GetMonthName(i)
-            If strFull.StartsWith(s, StringComparison.OrdinalIgnoreCase) AndAlso s.Length >= 3 Then Return i
+            If s_objEnUs.DateTimeFormat.GetMonthName(i).StartsWith(s, StringComparison.OrdinalIgnoreCase) AndAlso s.Length >= 3 Then Return i
         Next
         Throw DateError()
     End Function

@@ -52,19 +52,19 @@ Namespace DevExpress.XtraPrinting.BarCode
 
         ''' <summary>The characters to draw, start and stop included; Nothing when there is nothing to encode.</summary>
         Friend Function Encode(ByVal text As String) As String
-            Dim strData As New System.Text.StringBuilder()
+            Dim sbData As New System.Text.StringBuilder()
             For Each c As Char In If(text, "").ToUpperInvariant()
-                If c <> "*"c AndAlso strChars.IndexOf(c) >= 0 Then strData.Append(c)
+                If c <> "*"c AndAlso strChars.IndexOf(c) >= 0 Then sbData.Append(c)
             Next
-            If strData.Length = 0 Then Return Nothing
+            If sbData.Length = 0 Then Return Nothing
             If CalcCheckSum Then
                 Dim intSum As Integer = 0
-                For Each c As Char In strData.ToString()
+                For Each c As Char In sbData.ToString()
                     intSum += strChars.IndexOf(c)
                 Next
-                strData.Append(strChars(intSum Mod 43))
+                sbData.Append(strChars(intSum Mod 43))
             End If
-            Return "*" & strData.ToString() & "*"
+            Return "*" & sbData.ToString() & "*"
         End Function
 
         Friend Overrides Sub Draw(ByVal g As Graphics, ByVal area As RectangleF, ByVal text As String, ByVal brush As Brush,
