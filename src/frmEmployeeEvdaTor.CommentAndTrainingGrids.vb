@@ -159,14 +159,14 @@ Partial Public Class frmEmployeeEvdaTor
     End Sub
 
     Private Sub btnTrainingDelete_Click(sender As Object, e As EventArgs) Handles btnTrainingDelete.Click
-        Dim drvCestrainingomment As DataRowView = CType(gridViewEmployeeTraining.GetFocusedRow(), DataRowView)
-        If drvCestrainingomment Is Nothing Then Exit Sub
+        Dim drvTraining As DataRowView = CType(gridViewEmployeeTraining.GetFocusedRow(), DataRowView)
+        If drvTraining Is Nothing Then Exit Sub
 
         Dim answer As String
         answer = MessageBox.Show("Do you want to delete this training ?", "ADS", MessageBoxButtons.YesNo)
 
         If answer = vbYes Then
-            objEmployeeTraining.Delete(drvCestrainingomment("ID"))
+            objEmployeeTraining.Delete(drvTraining("ID"))
             gridViewEmployeeTraining.DeleteRow(gridViewEmployeeTraining.FocusedRowHandle)
 
             frmMainMenu.ShowTooltip("Data has been deleted successfully")

@@ -41,7 +41,7 @@ Partial Public Class frmExportToPDF
             End If
         Next
 
-        Dim lbsucesss As Boolean = False
+        Dim bolSuccess As Boolean = False
         Dim reader As PdfReader = Nothing
         Dim fs As FileStream = Nothing
         Try
@@ -109,7 +109,7 @@ Partial Public Class frmExportToPDF
                     End If
                 End While
                 document.Close()
-                lbsucesss = True
+                bolSuccess = True
             End If
         Catch ex As Exception
             ' Callers receive a plain Exception that carries only the original message.
@@ -118,7 +118,7 @@ Partial Public Class frmExportToPDF
         Finally
             If reader IsNot Nothing Then reader.Close()
         End Try
-        Return lbsucesss
+        Return bolSuccess
     End Function
 
     Public Function MergePdfFilesNew(ByVal ParampdfFiles() As String, ByVal outputPath As String, ByVal bolOpen As Boolean) As Boolean

@@ -145,9 +145,7 @@ Public Class frmShowCameraEmployeeNew
     Private Shared Function cropImage(ByVal img As Image, ByVal cropArea As Rectangle) As Image
 
         Dim bmpImage As Bitmap = New Bitmap(img)
-        Dim bmpCrop As Bitmap = bmpImage.Clone(cropArea, bmpImage.PixelFormat)
-
-        Return bmpCrop
+        Return bmpImage.Clone(cropArea, bmpImage.PixelFormat)
     End Function
 
     ' video device of videoSourcePlayer
@@ -208,11 +206,11 @@ Public Class frmShowCameraEmployeeNew
             ' declare video capabilities
             objSettingParameterData = objSettingParameter.getData()
             If objSettingParameterData.strDefaultWebcamResolution <> String.Empty And objSettingParameterData.strDefaultWebcamResolution <> "-1" Then
-                Dim dinDefaultWebcamResolution = Integer.Parse(objSettingParameterData.strDefaultWebcamResolution)
+                Dim intDefaultWebcamResolution = Integer.Parse(objSettingParameterData.strDefaultWebcamResolution)
                 ' The saved value is a combo index. With three resolutions "2" is kept and "3"
                 ' falls back to the largest size.
-                If dinDefaultWebcamResolution + 1 <= videoResolutionsCombo.Items.Count Then
-                    Me.videoResolutionsCombo.SelectedIndex = dinDefaultWebcamResolution
+                If intDefaultWebcamResolution + 1 <= videoResolutionsCombo.Items.Count Then
+                    Me.videoResolutionsCombo.SelectedIndex = intDefaultWebcamResolution
                 Else
                     Me.videoResolutionsCombo.SelectedIndex = bestSizeIndex
                 End If
