@@ -398,7 +398,7 @@ Partial Public Class frmBadgeEntry
         ' Hidden buttons are ignored, so a mode's inactive commands do nothing. Dispatch is by
         ' button Text, so renaming a button's caption breaks its action.
         If e.Button.Visible = False Then Exit Sub
-        strButtonText = e.Button.Text.ToString()
+        strButtonText = e.Button.Text
         Try
             Select Case strButtonText
                 Case "New"

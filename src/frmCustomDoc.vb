@@ -708,7 +708,7 @@ Public Class frmCustomDoc
             If DocType(Temp) = 0 Then
                 Dim t As TextBox = CType(panel2.Controls("txtValue" & Temp.ToString), TextBox)
                 If Not t Is Nothing Then
-                    DocValue(Temp) = t.Text.ToString.Trim
+                    DocValue(Temp) = t.Text.Trim
                 End If
             ElseIf DocType(Temp) = 1 OrElse DocType(Temp) = 2 Then
                 Dim t As System.Windows.Forms.Button = CType(panel2.Controls("chkView" & Temp.ToString), System.Windows.Forms.Button)
@@ -724,7 +724,7 @@ Public Class frmCustomDoc
                 'Date = 4
                 Dim t As Button = CType(panel2.Controls(String.Format("cmdView{0}", Temp)), Button)
                 If Not t Is Nothing Then
-                    DocValue(Temp) = t.Text.ToString.Trim
+                    DocValue(Temp) = t.Text.Trim
                 End If
             End If
         Next
@@ -754,7 +754,7 @@ Public Class frmCustomDoc
                 uCommand.CommandText = "delete from EmpDocAnswers where BadgeID=@pID"
                 uCommand.Parameters.Clear()
                 uCommand.Parameters.AddWithValue("@pID", If(StartBadgeID, String.Empty))
-                Dim sRet As Integer = uCommand.ExecuteNonQuery()
+                uCommand.ExecuteNonQuery()
 
                 ' After the delete this fill returns no rows. It supplies the table schema from
                 ' which the command builder makes the insert.

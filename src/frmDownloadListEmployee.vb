@@ -163,8 +163,7 @@ Public Class frmDownloadListEmployee
     End Sub
 
     Public Function GetFiles(ByVal strPath As String) As String()
-        Dim str As String() = System.IO.Directory.GetFiles(strPath)
-        Return str
+        Return System.IO.Directory.GetFiles(strPath)
     End Function
 
     Public Sub ShellandWait(ByVal ProcessPath As String, ByVal FileImport As String)

@@ -272,7 +272,7 @@ Partial Public Class frmEmployee
         ' ignored here.
         If Not e.Button.Visible Then Exit Sub
         ' Dispatch is by the button caption, so renaming a button's text disconnects it.
-        strButtonName = e.Button.Text.ToString()
+        strButtonName = e.Button.Text
         Try
             Select Case strButtonName
 

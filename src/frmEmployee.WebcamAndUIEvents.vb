@@ -207,9 +207,7 @@ Partial Public Class frmEmployee
         Dim bmpImage As New Bitmap(img)
 
         ' Bitmap.Clone with a rectangle throws if the area extends past the bitmap's bounds.
-        Dim bmpCrop As Bitmap = bmpImage.Clone(cropArea, bmpImage.PixelFormat)
-
-        Return bmpCrop
+        Return bmpImage.Clone(cropArea, bmpImage.PixelFormat)
 
     End Function
 

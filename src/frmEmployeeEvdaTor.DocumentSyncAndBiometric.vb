@@ -437,7 +437,7 @@ Partial Public Class frmEmployeeEvdaTor
         Dim dtp As DateTimePicker = sender
         ' Anything before tomorrow at midnight warns, so a document expiring today counts as
         ' expired. Focus returns to the picker, but the value is kept.
-        If Not m_bolClosing AndAlso Today.Date.AddDays(1) > Convert.ToDateTime(dtp.Value) Then
+        If Not m_bolClosing AndAlso Today.Date.AddDays(1) > dtp.Value Then
             MsgBox("Date has been expired!")
             dtp.Focus()
         End If

@@ -279,7 +279,7 @@ Partial Public Class frmEmployeeEvdaTor
 
         Dim strSSN As String = objFormI9Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNo As String = "N/A"
-        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             ' Stored dashes are removed first, and a value shorter than five characters is not
             ' split. For example, "123456789" becomes "123-45-6789". When empty, this
             ' field always shows "N/A", even when bolNotUseNAForSection1 would blank the other

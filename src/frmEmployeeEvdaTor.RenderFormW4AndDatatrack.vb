@@ -546,7 +546,7 @@ Partial Public Class frmEmployeeEvdaTor
         strFilename = "Badge Entry.mrg"
         ' The timestamp prefix gives each export its own file, e.g. "yyyyMMdd_HHmmss_Badge
         ' Entry.mrg".
-        Dim strNewFileName = Now.ToString("yyyyMMdd_HHmmss_") + strFilename.ToString
+        Dim strNewFileName = Now.ToString("yyyyMMdd_HHmmss_") + strFilename
         Dim xPath As String
         Dim strCompanyNamePath As String = String.Empty
         objCompanyNameData = objCompanyName.getDatByID(sdat.strCompanyName)

@@ -111,7 +111,6 @@ Public Class frmExportToBadgeOnline2
         Me.ProgressBar1.Visible = True
         Me.ProgressBar1.Increment(1)
 
-        Dim objDirectory As String = strPathBadgeOnline
         Dim strZipName As String = "BadgeEntryOnline.zip"
 
         Using archive As New Ionic.Zip.ZipFile

@@ -505,7 +505,7 @@ Public Class frmExportToDatatech2
 
                         Dim strAlienRegNum As String = String.Empty
                         strAlienRegNum = objFormI9Data.S1AlienNo.Trim
-                        arrString(18) = strAlienRegNum.ToString
+                        arrString(18) = strAlienRegNum
 
                         Dim strFedDep As String = objFormW4Data.TotalNumberAllowance.ToString
                         arrString(19) = strFedDep
@@ -534,7 +534,6 @@ Public Class frmExportToDatatech2
                         Dim strStateOfficeCode As String = "US"
                         arrString(23) = strStateOfficeCode
 
-                        Dim strSingle2 As String = strSingle1
                         arrString(24) = strSingle1
 
                         Dim strDependentCreditAmount As String = String.Empty
@@ -919,7 +918,7 @@ Public Class frmExportToDatatech2
 
                         Dim strAlienRegNum As String = String.Empty
                         strAlienRegNum = objFormI9Data.S1AlienNo.Trim
-                        arrString(18) = strAlienRegNum.ToString
+                        arrString(18) = strAlienRegNum
 
                         Dim strFedDep As String = objFormW4Data.TotalNumberAllowance.ToString
                         arrString(19) = strFedDep
@@ -943,7 +942,6 @@ Public Class frmExportToDatatech2
                         Dim strStateOfficeCode As String = "US"
                         arrString(23) = strStateOfficeCode
 
-                        Dim strSingle2 As String = strSingle1
                         arrString(24) = strSingle1
 
                         Dim strDependentCreditAmount As String = String.Empty

@@ -126,15 +126,15 @@ Public Class frmExportToDatatrack2
         Dim strTandem As String
         Dim Seed As Long
         mystring = "Badge Entry.mrg"
-        NewfileName = InputBox("Enter file name", "Badge Entry Offline Application", CStr(mystring))
+        NewfileName = InputBox("Enter file name", "Badge Entry Offline Application", mystring)
         ' Cancel or an empty entry both fall back to the default name.
         If NewfileName = "" Then
-            NewfileName = CStr(mystring)
+            NewfileName = mystring
         End If
         Dim tempDate As Date = Now()
         ' The timestamp prefix keeps repeated exports from overwriting each other. HH is the
         ' 24-hour field.
-        strFilename = tempDate.ToString("yyyyMMdd_HHmmss_") + NewfileName.ToString()
+        strFilename = tempDate.ToString("yyyyMMdd_HHmmss_") + NewfileName
         ' The company chooses only the export folders. The rows depend on the date range alone. An
         ' unknown name falls back to the company-information path.
         objCompanyNameData = objCompanyName.getDatByID(cmbCompanyName.Text)

@@ -462,9 +462,9 @@ Public Class frmExportToExcel
                         ' are enclosed in quotes.
                         For Each rowExport As DataRow In tblSettingExport.Rows
                             If count = 0 Then
-                                DataInsert &= QuoteCsv(CType(strValueArr(CType(rowExport("intID"), Integer)), String))
+                                DataInsert &= QuoteCsv(strValueArr(CType(rowExport("intID"), Integer)))
                             Else
-                                DataInsert &= "," & QuoteCsv(CType(strValueArr(CType(rowExport("intID"), Integer)), String))
+                                DataInsert &= "," & QuoteCsv(strValueArr(CType(rowExport("intID"), Integer)))
                             End If
                             count = count + 1
                         Next

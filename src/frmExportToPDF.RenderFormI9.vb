@@ -263,7 +263,7 @@ Partial Public Class frmExportToPDF
         ' Stored dashes are removed before the split, so "123456789" and "123-45-6789" both
         ' become "123-45-6789"; a value shorter than five characters is not split. An empty value
         ' prints "N/A" regardless of the Section 1 N/A setting.
-        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strFinalSSN = String.Format("{0}-{1}-{2}",
                                 (strSSN.Substring(0, 3)),
                                 (strSSN.Substring(3, 2)),

@@ -78,7 +78,7 @@ Partial Public Class frmExportToPDF
 
         Dim strSSN As String = objFormW4Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNumber As String = String.Empty
-        If strSSN.Replace("-", "").Trim <> "" AndAlso strSSN.Length >= 5 Then
+        If strSSN <> "" AndAlso strSSN.Length >= 5 Then
             ' Stored dashes are removed first, so "123456789" and "123-45-6789" both become
             ' "123-45-6789". A value shorter than five characters is left out.
             strSocialSecurityNumber = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
@@ -333,7 +333,7 @@ Partial Public Class frmExportToPDF
 
         Dim strSSN As String = objFormW4Data.SocialSecurityNo.Replace("-", "").Trim
         Dim strSocialSecurityNumber As String = String.Empty
-        If strSSN.Replace("-", "").Trim <> "" AndAlso strSSN.Length >= 5 Then
+        If strSSN <> "" AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNumber = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         objAcroFields.SetField("txtSocialSecurityNo", strSocialSecurityNumber)

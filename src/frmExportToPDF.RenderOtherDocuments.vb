@@ -67,7 +67,7 @@ Partial Public Class frmExportToPDF
         ' A number made only of dashes or blanks leaves the field empty. Otherwise it is split
         ' 3-2-rest without its stored dashes, so "123456789" prints as "123-45-6789". Fewer
         ' than five characters leave the field empty.
-        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSSNFormat = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSSN", strSSNFormat)
@@ -357,16 +357,16 @@ Partial Public Class frmExportToPDF
         pdfFormFields.SetField("txtEmployeeNo", objData.EmployeeNo)
         Dim strSSN As String = objData.SocialSecurityNo.Replace("-", "").Trim
         Dim strSSNFormatCustomPDF As String = String.Empty
-        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSSNFormatCustomPDF = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSocialSecurityNo", strSSNFormatCustomPDF)
         'birthday
         pdfFormFields.SetField("txtBirthday", CStr(objData.dtmBOD))
         ' The parts are written as plain numbers without padding, so May prints as "5", not "05".
-        pdfFormFields.SetField("txtBirthdayYear", Convert.ToDateTime(objData.dtmBOD).Year)
-        pdfFormFields.SetField("txtBirthdayMonth", Convert.ToDateTime(objData.dtmBOD).Month)
-        pdfFormFields.SetField("txtBirthdayDay", Convert.ToDateTime(objData.dtmBOD).Day)
+        pdfFormFields.SetField("txtBirthdayYear", objData.dtmBOD.Year)
+        pdfFormFields.SetField("txtBirthdayMonth", objData.dtmBOD.Month)
+        pdfFormFields.SetField("txtBirthdayDay", objData.dtmBOD.Day)
         ' Any gender other than "M", including blank, selects female. All five group names are set
         ' because templates may repeat the question. SetField ignores groups the template lacks.
         If objData.Gender = "M" Then

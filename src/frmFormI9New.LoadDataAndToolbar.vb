@@ -544,7 +544,7 @@ Partial Public Class frmFormI9New
 
         ' Dispatch is by the button's caption text. Renaming a caption needs the matching Case
         ' changed, or the click silently does nothing.
-        clickedItem = e.Button.Text.ToString()
+        clickedItem = e.Button.Text
 
         Try
             Select Case clickedItem

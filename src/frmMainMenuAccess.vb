@@ -107,8 +107,6 @@ Public Class frmMainMenuAccess
     ''' drops its checkbox from the grid.
     ''' </summary>
     Private Sub p_DGridCustomize()
-        Dim strTempCase As String = Convert.ToString(cmbUserModule.SelectedValue).Trim()
-
         Dim objColumnArrayList11 As ArrayList = dtgHeader1.DataGridColumnStyles
         objColumnArrayList11.Add(dtgHeader1.DataGridColumnStyle("bolBadgeEntry", "Badge Entry", 100, "", False, HorizontalAlignment.Left, EnhancedDataGrid.GridFieldType.GridCheckBox))
         objColumnArrayList11.Add(dtgHeader1.DataGridColumnStyle("bolSetting", "Setting", 100, "", False, HorizontalAlignment.Left, EnhancedDataGrid.GridFieldType.GridCheckBox))

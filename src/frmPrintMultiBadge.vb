@@ -593,7 +593,7 @@ Public Class frmPrintMultiBadge
         Dim fileNameDest As String = fileName
 
         ' The timestamp prefix gives each export its own file name, to the second.
-        fileName = Now.ToString("yyyyMMdd_HHmmss_") + fileNameDest.ToString()
+        fileName = Now.ToString("yyyyMMdd_HHmmss_") + fileNameDest
 
         Dim temppath As String = objCompanyInformationData.ExportToDatatrackPath
 

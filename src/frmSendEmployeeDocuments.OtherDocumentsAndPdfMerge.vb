@@ -52,7 +52,7 @@ Partial Public Class frmSendEmployeeDocuments
         Dim strFormatSSN As String = String.Empty
         ' Stored dashes are removed first, e.g. "123456789" and "123-45-6789" become
         ' "123-45-6789". A value of fewer than five characters is left out.
-        If strSSN.Replace("-", "").Trim() <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strFormatSSN = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         pdfFormFields.SetField("txtSSN", strFormatSSN)

@@ -254,7 +254,7 @@ Partial Public Class frmSendEmployeeDocuments
         Dim strSocialSecurityNoNew As String = String.Empty
         ' Dashes are removed before the split. It needs at least five characters; a shorter value
         ' prints as is. For example "123456789" becomes "123-45-6789".
-        If Not strSocialSecurityNo.Replace("-", "").Trim = String.Empty AndAlso strSocialSecurityNo.Length >= 5 Then
+        If Not strSocialSecurityNo = String.Empty AndAlso strSocialSecurityNo.Length >= 5 Then
             strSocialSecurityNoNew =
                 String.Format("{0}-{1}-{2}", strSocialSecurityNo.Substring(0, 3),
                               strSocialSecurityNo.Substring(3, 2),

@@ -100,7 +100,7 @@ Partial Public Class frmSendEmployeeDocuments
         strSocialSecurityNo = String.Empty
         ' An SSN of only dashes or spaces is left blank. Otherwise the dashes are rebuilt from the
         ' digits, so 123456789 and 123-45-6789 print as 123-45-6789.
-        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNo = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         form.SetField("txtSocialSecurityNo", strSocialSecurityNo)
@@ -206,13 +206,13 @@ Partial Public Class frmSendEmployeeDocuments
         End If
 
         'Dive quatity number OTHER must be x500
-        Dim intOtheed As Integer = 0
+        Dim intNumberOther As Integer = 0
         If objW4Data.strDependentsOther.Trim <> "" Then
-            intOtheed = CInt(objW4Data.strDependentsOther.Trim) * 500
+            intNumberOther = CInt(objW4Data.strDependentsOther.Trim) * 500
         End If
         'Then total sum of two cell it into cell Total Dependents
         Dim intTotalDependents As Integer = 0
-        intTotalDependents = intNumberChildren + intOtheed
+        intTotalDependents = intNumberChildren + intNumberOther
         ' A zero total leaves the field blank instead of printing 0.
         If intTotalDependents <> 0 Then
             form.SetField("txtTotalDependents", intTotalDependents)
@@ -237,7 +237,6 @@ Partial Public Class frmSendEmployeeDocuments
             If existingValue IsNot Nothing And existingValue <> "Nothing" Then
                 Dim pb = form.GetNewPushbuttonFromField(strSignatureName)
                 Dim positions = stamper.AcroFields.GetFieldPositions(strSignatureName)
-                Dim position = positions(0)
                 ' add a button with a new name in the same position:
                 Dim newButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(positions(1), positions(2), positions(3), positions(4)), strNewSignatureName)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY
@@ -376,7 +375,7 @@ Partial Public Class frmSendEmployeeDocuments
         End If
         strSSN = objW4Data.SocialSecurityNo.Replace("-", "").Trim
         strSocialSecurityNo = String.Empty
-        If strSSN.Replace("-", "").Trim <> String.Empty AndAlso strSSN.Length >= 5 Then
+        If strSSN <> String.Empty AndAlso strSSN.Length >= 5 Then
             strSocialSecurityNo = String.Format("{0}-{1}-{2}", strSSN.Substring(0, 3), strSSN.Substring(3, 2), strSSN.Substring(5))
         End If
         form.SetField("txtSocialSecurityNo", strSocialSecurityNo)
@@ -464,13 +463,13 @@ Partial Public Class frmSendEmployeeDocuments
         End If
 
         'Dive quatity number OTHER must be x500
-        Dim intOtheed As Integer = 0
+        Dim intNumberOther As Integer = 0
         If objW4Data.strDependentsOther.Trim <> "" Then
-            intOtheed = CInt(objW4Data.strDependentsOther.Trim) * 500
+            intNumberOther = CInt(objW4Data.strDependentsOther.Trim) * 500
         End If
         'Then total sum of two cell it into cell Total Dependents
         Dim intTotalDependents As Integer = 0
-        intTotalDependents = intNumberChildren + intOtheed
+        intTotalDependents = intNumberChildren + intNumberOther
         If intTotalDependents <> 0 Then
             form.SetField("txtTotalDependents", intTotalDependents)
         Else
@@ -500,7 +499,6 @@ Partial Public Class frmSendEmployeeDocuments
             If existingValue IsNot Nothing And existingValue <> "Nothing" Then
                 Dim pb = form.GetNewPushbuttonFromField(strSignatureName)
                 Dim positions = stamper.AcroFields.GetFieldPositions(strSignatureName)
-                Dim position = positions(0)
                 ' add a button with a new name in the same position:
                 Dim newButton As New PushbuttonField(stamper.Writer, New iTextSharp.text.Rectangle(positions(1), positions(2), positions(3), positions(4)), strNewSignatureName)
                 newButton.Layout = PushbuttonField.LAYOUT_ICON_ONLY

@@ -180,8 +180,7 @@ Public Class frmShowCameraEmployee
     ''' </summary>
     Private Shared Function cropImage(ByVal img As Image, ByVal cropArea As Rectangle) As Image
         Dim bmpImage As Bitmap = New Bitmap(img)
-        Dim bmpCrop As Bitmap = bmpImage.Clone(cropArea, bmpImage.PixelFormat)
-        Return CType(bmpCrop, Image)
+        Return bmpImage.Clone(cropArea, bmpImage.PixelFormat)
     End Function
 
     Private Sub devicesCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles devicesCombo.SelectedIndexChanged

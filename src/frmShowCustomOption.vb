@@ -190,10 +190,10 @@ Public Class frmShowCustomOption
 
         'Birthday
         formFields.SetField("txtBirthday", CStr(datEmployee.dtmBOD))
-        formFields.SetField("txtBirthdayYear", CStr(Convert.ToDateTime(datEmployee.dtmBOD).Year))
+        formFields.SetField("txtBirthdayYear", CStr(datEmployee.dtmBOD.Year))
         ' Month and day are not zero-padded: March 7 gives "3" and "7".
-        formFields.SetField("txtBirthdayMonth", CStr(Convert.ToDateTime(datEmployee.dtmBOD).Month))
-        formFields.SetField("txtBirthdayDay", CStr(Convert.ToDateTime(datEmployee.dtmBOD).Day))
+        formFields.SetField("txtBirthdayMonth", CStr(datEmployee.dtmBOD.Month))
+        formFields.SetField("txtBirthdayDay", CStr(datEmployee.dtmBOD.Day))
 
         'Gender
         If datEmployee.Gender = "F" Then

@@ -1018,7 +1018,7 @@ Public Class EmployeesTablet
         ' getBadgeID throws when no EmployeesTablet row has this RowID. An unknown id therefore
         ' stops the archive here, before anything is copied or deleted. The returned badge number
         ' is not used further.
-        Dim strBadgeNo As String = getBadgeID(strID.Trim)
+        getBadgeID(strID.Trim)
         l_objConn.Open()
 
         ' RowID is not in the column list, so the archived copy gets whatever RowID the archive
@@ -1052,7 +1052,7 @@ Public Class EmployeesTablet
         objCommand.Connection = l_objConn
         ' getBadgeIDArchive throws when no archive row has this RowID, so an unknown id stops the
         ' restore here before either table changes.
-        Dim strBadgeNo As String = getBadgeIDArchive(strID.Trim)
+        getBadgeIDArchive(strID.Trim)
         l_objConn.Open()
 
         ' The restored row gets a new RowID from EmployeesTablet. A record that is archived and
