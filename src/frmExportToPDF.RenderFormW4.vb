@@ -174,16 +174,16 @@ Partial Public Class frmExportToPDF
         objAcroFields.SetField("txtDeduction", objFormW4Data.strDeduction)
         objAcroFields.SetField("txtExtraWithholding", objFormW4Data.strExtraWithholding)
 
-        Dim int1 As Integer = 0
+        Dim intNumberChildren As Integer = 0
         ' Each child counts 2000 and each other dependent counts 500, e.g. 2 children and 1 other
         ' give 4500. A non-numeric entry makes CInt throw.
-        If objFormW4Data.strDependentsNumberChildren.Trim <> "" Then int1 = CInt(objFormW4Data.strDependentsNumberChildren.Trim) * 2000
-        Dim int2 As Integer = 0
-        If objFormW4Data.strDependentsOther.Trim <> "" Then int2 = CInt(objFormW4Data.strDependentsOther.Trim) * 500
-        Dim intX As Integer = int1 + int2
+        If objFormW4Data.strDependentsNumberChildren.Trim <> "" Then intNumberChildren = CInt(objFormW4Data.strDependentsNumberChildren.Trim) * 2000
+        Dim intNumberOther As Integer = 0
+        If objFormW4Data.strDependentsOther.Trim <> "" Then intNumberOther = CInt(objFormW4Data.strDependentsOther.Trim) * 500
+        Dim intTotalDependents As Integer = intNumberChildren + intNumberOther
         ' A total of zero leaves the field blank instead of printing 0.
-        If intX <> 0 Then
-            objAcroFields.SetField("txtTotalDependents", CStr(intX))
+        If intTotalDependents <> 0 Then
+            objAcroFields.SetField("txtTotalDependents", CStr(intTotalDependents))
         Else
             objAcroFields.SetField("txtTotalDependents", "")
         End If
@@ -416,13 +416,13 @@ Partial Public Class frmExportToPDF
         objAcroFields.SetField("txtDeduction", objFormW4Data.strDeduction)
         objAcroFields.SetField("txtExtraWithholding", objFormW4Data.strExtraWithholding)
 
-        Dim int1 As Integer = 0
-        If objFormW4Data.strDependentsNumberChildren.Trim <> "" Then int1 = CInt(objFormW4Data.strDependentsNumberChildren.Trim) * 2000
-        Dim int2 As Integer = 0
-        If objFormW4Data.strDependentsOther.Trim <> "" Then int2 = CInt(objFormW4Data.strDependentsOther.Trim) * 500
-        Dim intX As Integer = int1 + int2
-        If intX <> 0 Then
-            objAcroFields.SetField("txtTotalDependents", CStr(intX))
+        Dim intNumberChildren As Integer = 0
+        If objFormW4Data.strDependentsNumberChildren.Trim <> "" Then intNumberChildren = CInt(objFormW4Data.strDependentsNumberChildren.Trim) * 2000
+        Dim intNumberOther As Integer = 0
+        If objFormW4Data.strDependentsOther.Trim <> "" Then intNumberOther = CInt(objFormW4Data.strDependentsOther.Trim) * 500
+        Dim intTotalDependents As Integer = intNumberChildren + intNumberOther
+        If intTotalDependents <> 0 Then
+            objAcroFields.SetField("txtTotalDependents", CStr(intTotalDependents))
         Else
             objAcroFields.SetField("txtTotalDependents", "")
         End If
