@@ -118,7 +118,7 @@ Public Class AdministrationTests
             Assert.Contains("Valley Farm", arrFarms)
             Assert.All(arrFarms, Sub(strFarm) Assert.Contains("farm", strFarm.ToLower))
             Assert.True(frmMain.btnSelectFarm.Visible)
-            Assert.Equal(intEmployer.ToString, CStr(frmMain.GetEmployerID))
+            Assert.Equal(intEmployer.ToString, frmMain.GetEmployerID)
             Assert.Equal("Valley Farm", frmMain.GetCompanyNameInReport)
             Assert.EndsWith(" - farmer - Valley Farm - Acme Growers", frmMain.Text)
 

@@ -109,8 +109,7 @@ Public Class DataLayerTests
         Dim objFarmData As New MsFarm.FarmData
         objFarmData.strFarm = "North Orchard"
         objFarm.Insert(objFarmData)
-        Dim dtbFarm As DataTable = objFarm.GetDataTableForCombo("orch")
-        Assert.Equal("North Orchard", dtbFarm.Rows(0)(0))
+        Assert.Equal("North Orchard", objFarm.GetDataTableForCombo("orch").Rows(0)(0))
 
         Dim objEmployer As New MsEmployer.Employer
         Dim objEmployerData As New MsEmployer.EmployerData

@@ -40,7 +40,7 @@ Public Class EmployeeEntryTests
     End Sub
 
     ''' <summary>
-    ''' Clicks a toolbar button by its caption while a timer answers Yes to the message boxes and
+    ''' Runs the action while a timer answers Yes to the message boxes and
     ''' closes the badge preview, keeping the preview's report; returns the texts of the boxes and
     ''' the names of other dialogs.
     ''' </summary>

@@ -106,8 +106,7 @@ Public Class ExportTests
     End Function
 
     Private Shared Sub AssertDatatrackFile(ByVal strFolder As String, ByVal strEmployeeNo As String, ByVal strTandem As String)
-        Dim strFile As String = Directory.GetFiles(strFolder, "*_Badge Entry.mrg").Single()
-        Dim strLines() As String = File.ReadAllLines(strFile)
+        Dim strLines() As String = File.ReadAllLines(Directory.GetFiles(strFolder, "*_Badge Entry.mrg").Single())
         Assert.Equal("This file is encoded and must not be edited!", strLines(0))
         Dim lngSeed As Long = CLng(strLines(1))
         Dim strFields() As String = strLines.Single(Function(s) s.Contains(";" & strEmployeeNo & ";")).Split(";"c)
@@ -176,8 +175,7 @@ Public Class ExportTests
         frmExport.Close()
 
         Assert.True(lstMessages.SequenceEqual({"Export to Famous Software Finish!"}), String.Join(Environment.NewLine, lstMessages))
-        Dim strLine As String = File.ReadAllLines(Path.Combine(strFolder, "importemp.dat")).Single()
-        Assert.StartsWith("FS53  123456789   NAna" & Space(37) & "MLopez", strLine)
+        Assert.StartsWith("FS53  123456789   NAna" & Space(37) & "MLopez", File.ReadAllLines(Path.Combine(strFolder, "importemp.dat")).Single())
     End Sub
 
     <Fact>
@@ -338,8 +336,7 @@ Public Class ExportTests
         objFormI9.Update(objFormI9.getDatByID(strID))
         Dim strCustom As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CustomPDF", "Custom59.pdf")
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TemplatePDF", "CustomDocumentEng.pdf"), strCustom, True)
-        Dim objEmployees As New MsEmployees.Employees
-        objEmployees.UpdatePDFFileName(strID, "Custom59.pdf")
+        Call New MsEmployees.Employees().UpdatePDFFileName(strID, "Custom59.pdf")
 
         Dim frmExport As frmExportToPDF = Global.BadgeEntry.My.MyProject.Forms.frmExportToPDF
         Try
