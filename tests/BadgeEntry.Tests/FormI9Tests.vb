@@ -72,8 +72,8 @@ Public Class FormI9Tests
                                               If objField Is Nothing AndAlso objForm.Modal Then objForm.Close() : Exit For
                                               If objField Is Nothing Then Continue For
                                               lstMessages.Add(CStr(objField.GetValue(objForm)))
-                                              Dim btnYes As Button = objForm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = strButton)
-                                              If btnYes IsNot Nothing Then btnYes.PerformClick() Else objForm.Close()
+                                              Dim btnAnswer As Button = objForm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = strButton)
+                                              If btnAnswer IsNot Nothing Then btnAnswer.PerformClick() Else objForm.Close()
                                               Exit For
                                           Next
                                       End Sub
@@ -140,8 +140,8 @@ Public Class FormI9Tests
         LogIn("2").mnuBadgeEntry.PerformClick()
         Dim frm As frmEmployee = Global.BadgeEntry.My.MyProject.Forms.frmEmployee
         Assert.True(frm.Visible)
-        Dim strPicture As String = NewPicture("j34photo")
-        File.Delete(Path.Combine(ProgramFolder, "Employee Image", "j34photo.jpg"))
+        Dim strPicture As String = NewPicture("employeephoto")
+        File.Delete(Path.Combine(ProgramFolder, "Employee Image", "employeephoto.jpg"))
 
         Using objWatcher As New MessageBoxWatcher
             ClickToolbar(frm.Toolbar, frm.btnNew)
@@ -164,8 +164,8 @@ Public Class FormI9Tests
         Assert.Equal("Lopez", objData.LastName)
         Assert.Equal("C1", objData.strCrew)
         Assert.Equal("L", objData.strCustomFieldValue1)
-        Assert.Equal("Employee Image\j34photo.jpg", objData.EmployeeImage)
-        Assert.True(File.Exists(Path.Combine(ProgramFolder, "Employee Image", "j34photo.jpg")))
+        Assert.Equal("Employee Image\employeephoto.jpg", objData.EmployeeImage)
+        Assert.True(File.Exists(Path.Combine(ProgramFolder, "Employee Image", "employeephoto.jpg")))
         Assert.Equal("12B", New MsFormI9.FormI9().getDatByID(strID).S1AptNo)
 
         Using objWatcher As New MessageBoxWatcher
@@ -176,8 +176,7 @@ Public Class FormI9Tests
         End Using
         Assert.Equal("Lopez Ruiz", m_objEmployee.getDatByID(strID).LastName)
 
-        Dim lstMessages As List(Of String) = Answer("Yes", Sub() ClickToolbar(frm.Toolbar, frm.btnDelete))
-        Assert.Equal(New String() {"Do You Want To Delete Badge # 340001 ?"}, lstMessages)
+        Assert.Equal(New String() {"Do You Want To Delete Badge # 340001 ?"}, Answer("Yes", Sub() ClickToolbar(frm.Toolbar, frm.btnDelete)))
         Assert.False(m_objEmployee.isDatExist(strID, "EmployeeID"))
     End Sub
 
@@ -221,8 +220,7 @@ Public Class FormI9Tests
         Assert.Equal("340200", frm.txtBadgeNo.Text)
         Dim intBefore As Integer = New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory().GetDataTableByID(frm.txtID.Text).Rows.Count
 
-        Dim lstMessages As List(Of String) = Answer("Yes", Sub() ClickToolbar(frm.Toolbar, frm.btnPrint))
-        Assert.Equal("Do You Want To Print Badge # 340200 ?", lstMessages.First)
+        Assert.Equal("Do You Want To Print Badge # 340200 ?", Answer("Yes", Sub() ClickToolbar(frm.Toolbar, frm.btnPrint)).First)
         Assert.Equal(intBefore + 1, New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory().GetDataTableByID(frm.txtID.Text).Rows.Count)
     End Sub
 
@@ -233,8 +231,8 @@ Public Class FormI9Tests
         LogIn("3").mnuBadgeEntry.PerformClick()
         Dim frm As frmBadgeEntry = Global.BadgeEntry.My.MyProject.Forms.frmBadgeEntry
         Assert.True(frm.Visible)
-        Dim strPicture As String = NewPicture("j35photo")
-        File.Delete(Path.Combine(ProgramFolder, "Employee Image", "j35photo.jpg"))
+        Dim strPicture As String = NewPicture("badgephoto")
+        File.Delete(Path.Combine(ProgramFolder, "Employee Image", "badgephoto.jpg"))
 
         Using objWatcher As New MessageBoxWatcher
             ClickToolbar(frm.Toolbar, frm.btnNew)
@@ -262,8 +260,8 @@ Public Class FormI9Tests
         Assert.Equal("IMSS02", objData.strIMSS)
         Assert.Equal("Boots", objData.strCustomField1)
         Assert.Equal("42", objData.strCustomFieldValue1)
-        Assert.Equal("Employee Image\j35photo.jpg", objData.EmployeeImage)
-        Assert.True(File.Exists(Path.Combine(ProgramFolder, "Employee Image", "j35photo.jpg")))
+        Assert.Equal("Employee Image\badgephoto.jpg", objData.EmployeeImage)
+        Assert.True(File.Exists(Path.Combine(ProgramFolder, "Employee Image", "badgephoto.jpg")))
     End Sub
 
     <Fact>
@@ -512,8 +510,7 @@ Public Class FormI9Tests
         Dim frm As frmFormW4 = Global.BadgeEntry.My.MyProject.Forms.frmFormW4
         Assert.True(frm.Visible)
         Dim dtb As DataTable = CType(frm.dtgHeader.DataSource, DataTable)
-        Dim intRow As Integer = dtb.Rows.IndexOf(dtb.Select("BadgeNo = '430001'")(0))
-        frm.dtgHeader.CurrentRowIndex = intRow
+        frm.dtgHeader.CurrentRowIndex = dtb.Rows.IndexOf(dtb.Select("BadgeNo = '430001'")(0))
         Application.DoEvents()
         Assert.Equal("Four", frm.pnlEntry.Controls("ctlLastName").Text)
 
@@ -557,8 +554,8 @@ Public Class FormI9Tests
 
     <Fact>
     Public Sub PrintMultiFormI9FillsTheReportWithTheTickedEmployees()
-        Dim strID As String = AddEmployee("460001", "Multi")
-        Dim frmMain As frmMainMenu = LogIn("1")
+        AddEmployee("460001", "Multi")
+        LogIn("1")
         Dim frm As frmPrintMultiFormI9 = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiFormI9
         frm.Show()
         frm.txtSearchBadgeNo.Text = "460001"

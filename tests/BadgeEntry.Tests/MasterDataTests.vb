@@ -116,7 +116,7 @@ Public Class MasterDataTests
     End Function
 
     Private Shared Function NewFolder(ByVal strName As String) As String
-        Dim strPath As String = Path.Combine(Path.GetTempPath(), "g2-" & strName & "-" & Guid.NewGuid().ToString("N"))
+        Dim strPath As String = Path.Combine(Path.GetTempPath(), "masterdata-" & strName & "-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(strPath)
         Return strPath
     End Function
@@ -130,29 +130,29 @@ Public Class MasterDataTests
         Dim objCrew As New MsCrew.Crew
         Try
             frm.btnNew.PerformClick()
-            Box(frm, "strCrew").Text = "G2A"
+            Box(frm, "strCrew").Text = "MDA"
             Box(frm, "strDescription").Text = "North field"
             Assert.Equal({"Data has been saved successfully"}, Save(frm.btnSave))
-            Assert.Equal("North field", objCrew.GetDataTable().Select("strCrew = 'G2A'").Single()("strDescription").ToString.Trim)
-            Assert.NotEmpty(AuditRows("Insert", "Crew").Select("strID = 'G2A'"))
+            Assert.Equal("North field", objCrew.GetDataTable().Select("strCrew = 'MDA'").Single()("strDescription").ToString.Trim)
+            Assert.NotEmpty(AuditRows("Insert", "Crew").Select("strID = 'MDA'"))
 
-            Assert.True(SelectRow(frm, "strCrew", "G2A"))
+            Assert.True(SelectRow(frm, "strCrew", "MDA"))
             Assert.Equal("North field", Box(frm, "strDescription").Text)
-            Box(frm, "strCrew").Text = "G2B"
+            Box(frm, "strCrew").Text = "MDB"
             Box(frm, "strDescription").Text = "South field"
             Save(frm.btnSave)
             Dim dtb As DataTable = objCrew.GetDataTable()
-            Assert.Empty(dtb.Select("strCrew = 'G2A'"))
-            Assert.Equal("South field", dtb.Select("strCrew = 'G2B'").Single()("strDescription").ToString.Trim)
+            Assert.Empty(dtb.Select("strCrew = 'MDA'"))
+            Assert.Equal("South field", dtb.Select("strCrew = 'MDB'").Single()("strDescription").ToString.Trim)
 
-            Assert.True(SelectRow(frm, "strCrew", "G2B"))
+            Assert.True(SelectRow(frm, "strCrew", "MDB"))
             Using objAnswer As New MessageBoxAnswer("Yes")
                 frm.btnDelete.PerformClick()
                 Application.DoEvents()
                 Assert.Equal({"Do you want to delete this data ?", "Data has been deleted successfully"}, objAnswer.Messages)
             End Using
-            Assert.Empty(objCrew.GetDataTable().Select("strCrew = 'G2B'"))
-            Assert.NotEmpty(AuditRows("Delete", "Crew").Select("strID = 'G2B'"))
+            Assert.Empty(objCrew.GetDataTable().Select("strCrew = 'MDB'"))
+            Assert.NotEmpty(AuditRows("Delete", "Crew").Select("strID = 'MDB'"))
         Finally
             frm.Close()
         End Try
@@ -171,21 +171,21 @@ Public Class MasterDataTests
             Assert.Empty(objCrew.GetDataTable().Select("strDescription = 'No code'"))
 
             ' a key that exists already
-            Box(frm, "strCrew").Text = "G2D"
+            Box(frm, "strCrew").Text = "MDD"
             Save(frm.btnSave)
             frm.btnNew.PerformClick()
-            Box(frm, "strCrew").Text = "G2D"
+            Box(frm, "strCrew").Text = "MDD"
             Box(frm, "strDescription").Text = "Second"
             Assert.Equal({"Crew already exist"}, Save(frm.btnSave))
-            Assert.Equal("No code", objCrew.GetDataTable().Select("strCrew = 'G2D'").Single()("strDescription").ToString.Trim)
+            Assert.Equal("No code", objCrew.GetDataTable().Select("strCrew = 'MDD'").Single()("strDescription").ToString.Trim)
 
             ' a delete answered No
-            Assert.True(SelectRow(frm, "strCrew", "G2D"))
+            Assert.True(SelectRow(frm, "strCrew", "MDD"))
             Using objAnswer As New MessageBoxAnswer("No")
                 frm.btnDelete.PerformClick()
                 Application.DoEvents()
             End Using
-            Assert.NotEmpty(objCrew.GetDataTable().Select("strCrew = 'G2D'"))
+            Assert.NotEmpty(objCrew.GetDataTable().Select("strCrew = 'MDD'"))
         Finally
             frm.Close()
         End Try
@@ -193,20 +193,20 @@ Public Class MasterDataTests
         ' a company that an employee still has
         Dim objEmployee As New MsEmployees.Employees
         Dim objEmployeeData As New MsEmployees.EmployeesData
-        objEmployeeData.EmployeeNo = "G2CO"
-        objEmployeeData.strCompanyName = "G2 Company"
+        objEmployeeData.EmployeeNo = "MDCO"
+        objEmployeeData.strCompanyName = "MD Company"
         objEmployee.Insert(objEmployeeData)
         Dim objCompany As New MsCompanyName.CompanyName
-        objCompany.Insert(New MsCompanyName.CompanyNameData With {.strCompanyName = "G2 Company"})
+        objCompany.Insert(New MsCompanyName.CompanyNameData With {.strCompanyName = "MD Company"})
         frm = OpenScreen("btnGarvovanFRCompanyName", "frmCompanyName")
         Try
-            Assert.True(SelectRow(frm, "strCompanyName", "G2 Company"))
+            Assert.True(SelectRow(frm, "strCompanyName", "MD Company"))
             Using objAnswer As New MessageBoxAnswer("Yes")
                 frm.btnDelete.PerformClick()
                 Application.DoEvents()
                 Assert.Equal("Company name is still used by an employee", objAnswer.Messages.Last)
             End Using
-            Assert.True(objCompany.isDataExist("G2 Company", "CompanyName"))
+            Assert.True(objCompany.isDataExist("MD Company", "CompanyName"))
         Finally
             frm.Close()
         End Try
@@ -215,11 +215,11 @@ Public Class MasterDataTests
     <Fact>
     Public Sub AUserSeesOnlyTheButtonsOfTheirGroupRights()
         Dim objUser As New MsUser.User
-        If Not objUser.isUsernameExist("g2clerk") Then
-            objUser.Insert(New MsUser.UserData With {.Username = "g2clerk", .Password = frmLogin.MD5Hash("CLERK"), .Profile = "2", .UserGroup = "G2", .strModuleID = "1"})
-            Call New MsGroupAccess.GroupAccess().Insert(New MsGroupAccess.GroupAccessData With {.FormID = "Crew", .GroupAccess = "G2", .strModuleID = "1", .strView = True, .strUpdate = True})
+        If Not objUser.isUsernameExist("mdclerk") Then
+            objUser.Insert(New MsUser.UserData With {.Username = "mdclerk", .Password = frmLogin.MD5Hash("CLERK"), .Profile = "2", .UserGroup = "MD", .strModuleID = "1"})
+            Call New MsGroupAccess.GroupAccess().Insert(New MsGroupAccess.GroupAccessData With {.FormID = "Crew", .GroupAccess = "MD", .strModuleID = "1", .strView = True, .strUpdate = True})
         End If
-        LogIn("g2clerk", "clerk", "No")
+        LogIn("mdclerk", "clerk", "No")
         Try
             Dim frm As frmMasterData = OpenScreen("btnGarvovanFRCrew", "frmCrew")
             Assert.True(frm.Visible)
@@ -265,7 +265,7 @@ Public Class MasterDataTests
                 Dim strField As String = ctl.Name.Substring(3)
                 If TypeOf ctl Is TextBox Then
                     If CType(ctl, TextBox).ReadOnly Then Continue For
-                    ctl.Text = "g2" & strField
+                    ctl.Text = "md" & strField
                     dicTyped(strField) = ctl.Text
                 ElseIf TypeOf ctl Is CheckBox Then
                     CType(ctl, CheckBox).Checked = True
@@ -283,7 +283,7 @@ Public Class MasterDataTests
 
         frm = OpenScreen(strEntry, strForm)
         Try
-            Assert.True(SelectRow(frm, strFindField, "g2" & strFindField))
+            Assert.True(SelectRow(frm, strFindField, "md" & strFindField))
             For Each kv As KeyValuePair(Of String, Object) In dicTyped
                 Dim ctl As Control = Box(frm, kv.Key)
                 If TypeOf ctl Is CheckBox Then
@@ -312,7 +312,7 @@ Public Class MasterDataTests
         Try
             Dim intDays As Integer = CInt(frm.txtArchiveDays.Text) + 7
             frm.txtArchiveDays.Text = intDays.ToString
-            frm.txtDefaultCrew.Text = "G2S"
+            frm.txtDefaultCrew.Text = "MDS"
             frm.chkIncludeI9.Checked = True
             frm.dgOverrideList.Rows.Clear()
             frm.dgOverrideList.Rows.Add("FirstName", "Ana")
@@ -322,13 +322,13 @@ Public Class MasterDataTests
             Dim objSetup As New MsSetup.Setup
             Dim objData As MsSetup.SetupData = objSetup.getDatByID()
             Assert.Equal(intDays, objData.intArchiveDays)
-            Assert.Equal("G2S", objData.str4)
+            Assert.Equal("MDS", objData.str4)
             Assert.True(objData.bolIncludeI9)
             Dim dtbOverride As DataTable = objSetup.GetOverrideList()
             Assert.Equal("FirstName;Ana", String.Join(";", dtbOverride.Rows.Cast(Of DataRow).Single().ItemArray.Take(2).Select(Function(o) o.ToString.Trim)))
             Dim dtbAudit As DataTable = AuditRows("Update", "Setup New Hire")
             Assert.NotEmpty(dtbAudit.Select("strNewValue = '" & intDays & "'"))
-            Assert.NotEmpty(dtbAudit.Select("strNewValue = 'G2S'"))
+            Assert.NotEmpty(dtbAudit.Select("strNewValue = 'MDS'"))
         Finally
             frm.Close()
             Forms.frmEmployeeTablet.Close()
@@ -351,7 +351,7 @@ Public Class MasterDataTests
             frmTablet.btnNew.PerformClick()
             Application.DoEvents()
             Dim frm As frmEmployeeInput = Forms.frmEmployeeInput
-            frm.txtBadgeID.Text = "G2T1"
+            frm.txtBadgeID.Text = "MDT1"
             frm.txtEmployeeID.Text = "E2T1"
             frm.txtFirstName.Text = "Rosa"
             frm.txtLastName.Text = "Perez"
@@ -362,14 +362,14 @@ Public Class MasterDataTests
             Assert.Empty(Save(frm.btnSave))
             Assert.False(frm.Visible)
 
-            Dim objData As MsEmployeesTablet.EmployeesTabletData = objTablet.getDatByBadgeID("G2T1")
+            Dim objData As MsEmployeesTablet.EmployeesTabletData = objTablet.getDatByBadgeID("MDT1")
             Assert.Equal({"E2T1", "Rosa", "Perez", "222-33-4444", "CA", "Female"}, {objData.EmpID, objData.FirstName, objData.LastName, objData.SS, objData.State, objData.Gender})
             Assert.Equal(1, objData.H2A)
             Dim dtbList As DataTable = CType(frmTablet.gridView.DataSource, DataView).Table
-            Assert.NotEmpty(dtbList.Select("BadgeID = 'G2T1'"))
+            Assert.NotEmpty(dtbList.Select("BadgeID = 'MDT1'"))
 
             ' a double click on the list opens the row; the changes go over it
-            Dim intRow As Integer = Array.IndexOf(dtbList.Rows.Cast(Of DataRow).ToArray, dtbList.Select("BadgeID = 'G2T1'")(0))
+            Dim intRow As Integer = Array.IndexOf(dtbList.Rows.Cast(Of DataRow).ToArray, dtbList.Select("BadgeID = 'MDT1'")(0))
             Dim dgv As DataGridView = frmTablet.dtgOverview.Controls.OfType(Of DataGridView).Single()
             dgv.CurrentCell = dgv.Rows(intRow).Cells(0)
             GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(0, intRow)})
@@ -378,17 +378,17 @@ Public Class MasterDataTests
             Assert.Equal("Rosa", frm.txtFirstName.Text)
             frm.txtFirstName.Text = "Rosalia"
             Save(frm.btnSave)
-            Assert.Equal("Rosalia", objTablet.getDatByBadgeID("G2T1").FirstName)
-            Assert.Single(objTablet.GetDataTable(2).Select("BadgeID = 'G2T1'"))
+            Assert.Equal("Rosalia", objTablet.getDatByBadgeID("MDT1").FirstName)
+            Assert.Single(objTablet.GetDataTable(2).Select("BadgeID = 'MDT1'"))
 
             ' another new hire with the same social security number
             frmTablet.btnNew.PerformClick()
             Application.DoEvents()
             frm = Forms.frmEmployeeInput
-            frm.txtBadgeID.Text = "G2T2"
+            frm.txtBadgeID.Text = "MDT2"
             frm.txtSSNo.Text = "222-33-4444"
             Assert.Equal({"Social Security No already exist"}, Save(frm.btnSave))
-            Assert.False(objTablet.isDatExist("G2T2", "BadgeID"))
+            Assert.False(objTablet.isDatExist("MDT2", "BadgeID"))
             frm.Close()
         Finally
             frmTablet.Close()
@@ -414,8 +414,8 @@ Public Class MasterDataTests
     Public Sub TabletExportFilesAreImported()
         LogIn("admin", "admin")
         Dim strFolder As String = NewFolder("import")
-        File.WriteAllText(Path.Combine(strFolder, "tablet.txt"), TabletLine("G2E1", "G2B1", "123-45-6789", "g2emp.jpg") & Environment.NewLine & TabletLine("G2E2", "", "", "null.jpg") & Environment.NewLine)
-        File.WriteAllBytes(Path.Combine(strFolder, "g2emp.jpg"), {1, 2, 3})
+        File.WriteAllText(Path.Combine(strFolder, "tablet.txt"), TabletLine("MDE1", "MDB1", "123-45-6789", "mdemp.jpg") & Environment.NewLine & TabletLine("MDE2", "", "", "null.jpg") & Environment.NewLine)
+        File.WriteAllBytes(Path.Combine(strFolder, "mdemp.jpg"), {1, 2, 3})
         Call New MsSettingParameter.SettingParameter().UpdatePathImportEmployeeData(strFolder)
 
         Dim frm As frmImportEmployeeData = Forms.frmImportEmployeeData
@@ -423,22 +423,21 @@ Public Class MasterDataTests
         Application.DoEvents()
         Try
             Assert.Equal({"tablet.txt"}, frm.lstFiles.Items.Cast(Of String).ToArray)
-            Dim lstMessages As List(Of String) = Save(frm.btnImport)
-            Assert.Matches("^2 line\(s\) imported", lstMessages.Single())
+            Assert.Matches("^2 line\(s\) imported", Save(frm.btnImport).Single())
 
             Dim objEmployee As New MsEmployees.Employees
-            Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo("G2E1")
+            Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo("MDE1")
             Dim objData As MsEmployees.EmployeesData = objEmployee.getDatByID(intID)
-            Assert.Equal({"G2B1", "Maria", "Lopez", "123456789", "F", "4", "C01"}, {objData.BadgeNo.Trim, objData.FirstName.Trim, objData.LastName.Trim, objData.SocialSecurityNo.Trim, objData.Gender.Trim, objData.ImigrationStatus.Trim, objData.strCrew.Trim})
+            Assert.Equal({"MDB1", "Maria", "Lopez", "123456789", "F", "4", "C01"}, {objData.BadgeNo.Trim, objData.FirstName.Trim, objData.LastName.Trim, objData.SocialSecurityNo.Trim, objData.Gender.Trim, objData.ImigrationStatus.Trim, objData.strCrew.Trim})
             Assert.Equal(New Date(1990, 3, 4), objData.dtmBOD)
-            Assert.True(File.Exists(Path.Combine(Application.StartupPath, "Employee Image", "g2emp.jpg")))
+            Assert.True(File.Exists(Path.Combine(Application.StartupPath, "Employee Image", "mdemp.jpg")))
 
             Dim objI9 As MsFormI9.FormI9Data = New MsFormI9.FormI9().getDatByID(intID)
             Assert.Equal({"A", "-US Passport", "P999", "A777", "4B"}, {objI9.strDocumentType.Trim, objI9.S2ListADocTitleID.Trim, objI9.S2ListADocNo1.Trim, objI9.S1AlienNo.Trim, objI9.S1AptNo.Trim})
             Dim objW4 As MsFormW4.FormW4Data = New MsFormW4.FormW4().getDatByID(intID)
             Assert.Equal("2", objW4.MaritalStatus.Trim)
             Assert.Equal(2D, CDec(objW4.TotalNumberAllowance))
-            Assert.NotEmpty(New MsEmployeeHistory.EmployeeHistory().GetDataTable("G2B1").Rows)
+            Assert.NotEmpty(New MsEmployeeHistory.EmployeeHistory().GetDataTable("MDB1").Rows)
 
             ' the second line's faults are logged, and the log of its import is shown
             Dim dtbLog As DataTable = New MsLogImportEmployee.LogImportEmployee().GetDataTableSearch("", "", Today, Today)
@@ -456,28 +455,28 @@ Public Class MasterDataTests
     Public Sub ImportHistoryIsSearchedShownAndDeleted()
         LogIn("admin", "admin")
         Dim objHistory As New MsEmployeeHistory.EmployeeHistory
-        objHistory.Insert(New MsEmployeeHistory.EmployeeHistoryData With {.BadgeNo = "G2H1", .EmployeeNo = "G2HE1", .FirstName = "Luis", .LastName = "Soto", .City = "Yuma", .dtmCreatedDate = Today, .ImportID = "77", .ImportDate = Today})
-        objHistory.Insert(New MsEmployeeHistory.EmployeeHistoryData With {.BadgeNo = "G2H2", .EmployeeNo = "G2HE2", .FirstName = "Ana", .LastName = "Ruiz", .dtmCreatedDate = Today, .ImportID = "78", .ImportDate = Today})
+        objHistory.Insert(New MsEmployeeHistory.EmployeeHistoryData With {.BadgeNo = "MDH1", .EmployeeNo = "MDHE1", .FirstName = "Luis", .LastName = "Soto", .City = "Yuma", .dtmCreatedDate = Today, .ImportID = "77", .ImportDate = Today})
+        objHistory.Insert(New MsEmployeeHistory.EmployeeHistoryData With {.BadgeNo = "MDH2", .EmployeeNo = "MDHE2", .FirstName = "Ana", .LastName = "Ruiz", .dtmCreatedDate = Today, .ImportID = "78", .ImportDate = Today})
 
         Dim frm As frmMasterData = OpenScreen("mnuEmployeeHistory", "frmEmployeeHistory")
         Try
             Assert.False(frm.btnNew.Visible)
             Assert.False(frm.btnSave.Visible)
             Dim pnlSearch As Panel = frm.Controls.OfType(Of Panel).Single(Function(p) p.Controls.OfType(Of Button).Any(Function(b) b.Text = "Search"))
-            pnlSearch.Controls.OfType(Of TextBox).First().Text = "G2H1"
+            pnlSearch.Controls.OfType(Of TextBox).First().Text = "MDH1"
             pnlSearch.Controls.OfType(Of Button).Single(Function(b) b.Text = "Search").PerformClick()
             Dim dtb As DataTable = CType(frm.dtgHeader.DataSource, DataTable)
-            Assert.Equal({"G2H1"}, dtb.Rows.Cast(Of DataRow).Select(Function(r) r("BadgeNo").ToString.Trim).ToArray)
+            Assert.Equal({"MDH1"}, dtb.Rows.Cast(Of DataRow).Select(Function(r) r("BadgeNo").ToString.Trim).ToArray)
 
-            Assert.True(SelectRow(frm, "BadgeNo", "G2H1"))
+            Assert.True(SelectRow(frm, "BadgeNo", "MDH1"))
             Assert.Equal("Yuma", Box(frm, "City").Text)
             Assert.Equal("77", Box(frm, "ImportID").Text)
             Using objAnswer As New MessageBoxAnswer("Yes")
                 frm.btnDelete.PerformClick()
                 Application.DoEvents()
             End Using
-            Assert.Empty(objHistory.GetDataTable("G2H1").Rows)
-            Assert.NotEmpty(objHistory.GetDataTable("G2H2").Rows)
+            Assert.Empty(objHistory.GetDataTable("MDH1").Rows)
+            Assert.NotEmpty(objHistory.GetDataTable("MDH2").Rows)
         Finally
             frm.Close()
         End Try
@@ -488,7 +487,7 @@ Public Class MasterDataTests
         Dim strServer As String = NewFolder("server")
         Dim strArchive As String = Path.Combine(NewFolder("archive"), "done")
         Dim strImport As String = NewFolder("download")
-        File.WriteAllText(Path.Combine(strServer, "upload1.txt"), TabletLine("G2D1", "G2DB1", "987-65-4321", "null.jpg"))
+        File.WriteAllText(Path.Combine(strServer, "upload1.txt"), TabletLine("MDD1", "MDDB1", "987-65-4321", "null.jpg"))
         Dim objSettingParameter As New MsSettingParameter.SettingParameter
         Dim objData As MsSettingParameter.SettingParameterData = objSettingParameter.getData()
         objData.strDirectoryOnServer = strServer
@@ -496,13 +495,13 @@ Public Class MasterDataTests
         objSettingParameter.Update(objData)
         objSettingParameter.UpdatePathImportEmployeeData(strImport)
         Dim objUser As New MsUser.User
-        If Not objUser.isUsernameExist("g2field") Then
-            objUser.Insert(New MsUser.UserData With {.Username = "g2field", .Password = frmLogin.MD5Hash("FIELD"), .Profile = "2", .UserGroup = "G2F", .strModuleID = "1"})
-            Call New MsGroupAccess.GroupAccess().Insert(New MsGroupAccess.GroupAccessData With {.FormID = "DownloadData", .GroupAccess = "G2F", .strModuleID = "1", .strView = True})
+        If Not objUser.isUsernameExist("mdfield") Then
+            objUser.Insert(New MsUser.UserData With {.Username = "mdfield", .Password = frmLogin.MD5Hash("FIELD"), .Profile = "2", .UserGroup = "MDF", .strModuleID = "1"})
+            Call New MsGroupAccess.GroupAccess().Insert(New MsGroupAccess.GroupAccessData With {.FormID = "DownloadData", .GroupAccess = "MDF", .strModuleID = "1", .strView = True})
         End If
 
         Try
-            Assert.Contains("There is new upload data on server, do you want to download it?", LogIn("g2field", "field", "Yes"))
+            Assert.Contains("There is new upload data on server, do you want to download it?", LogIn("mdfield", "field", "Yes"))
             Dim frm As frmDownloadData2 = Forms.frmDownloadData2
             Assert.True(frm.Visible)
             Assert.Equal({"upload1.txt"}, frm.lstFiles.Items.Cast(Of String).ToArray)

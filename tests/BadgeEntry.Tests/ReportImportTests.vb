@@ -95,8 +95,8 @@ Public Class ReportImportTests
     <Fact>
     Public Sub UpdateScriptBesideTheProgramRunsAtLoginAndIsLogged()
         Dim strFile As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(frmLogin).Assembly.CodeBase).LocalPath), "UpdateScript.upd")
-        Dim strInsert As String = "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('G6UPD', 'first')"
-        Dim strUpdate As String = "UPDATE MsCrew SET strDescription = 'second' WHERE strCrew = 'G6UPD'"
+        Dim strInsert As String = "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('RPUPD', 'first')"
+        Dim strUpdate As String = "UPDATE MsCrew SET strDescription = 'second' WHERE strCrew = 'RPUPD'"
         File.WriteAllLines(strFile, {strInsert, strUpdate})
         Try
             LogIn()
@@ -104,7 +104,7 @@ Public Class ReportImportTests
             File.Delete(strFile)
         End Try
 
-        Assert.Equal("second", Crew("G6UPD"))
+        Assert.Equal("second", Crew("RPUPD"))
         Dim dtbHistory As DataTable = New MsImportScript.ImportScript().GetDataTableSearch("", "admin", Today, Today)
         Dim lstQueries As List(Of String) = dtbHistory.Rows.Cast(Of DataRow).Select(Function(r) r("Query").ToString).ToList
         Assert.Contains(strInsert, lstQueries)
@@ -114,14 +114,14 @@ Public Class ReportImportTests
     <Fact>
     Public Sub UpdateRunsTheServerScriptsNewerThanTheLastUpdateOnce()
         Dim frmMain As frmMainMenu = LogIn()
-        Execute(BadgeEntry.strConnection, "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('G6SRV', '')")
+        Execute(BadgeEntry.strConnection, "INSERT INTO MsCrew (strCrew, strDescription) VALUES ('RPSRV', '')")
         Execute(ConfigurationManager.AppSettings("UpdateServerConnection"), "INSERT INTO EvdaTorSqlExpress (strScript, dtmDate) VALUES (@p0, @p1)",
-                "UPDATE MsCrew SET strDescription = strDescription + 'x' WHERE strCrew = 'G6SRV'", Now.AddMinutes(-1))
+                "UPDATE MsCrew SET strDescription = strDescription + 'x' WHERE strCrew = 'RPSRV'", Now.AddMinutes(-1))
 
         Using objWatcher As New MessageBoxWatcher
             frmMain.mnuUpdate.PerformClick()
             Application.DoEvents()
-            Assert.Equal("x", Crew("G6SRV"))
+            Assert.Equal("x", Crew("RPSRV"))
             Assert.NotEqual("", New MsOptions.Options().getLastUpdate())
 
             Global.BadgeEntry.My.MyProject.Forms.frmEmployeeTablet.btnCheckUpdate.PerformClick()
@@ -129,21 +129,21 @@ Public Class ReportImportTests
             Assert.Empty(objWatcher.Messages)
         End Using
         Global.BadgeEntry.My.MyProject.Forms.frmEmployeeTablet.Close()
-        Assert.Equal("x", Crew("G6SRV"))
+        Assert.Equal("x", Crew("RPSRV"))
     End Sub
 
     <Fact>
     Public Sub NewHireReportListsTheNewHiresOrTheOthers()
         Dim frmMain As frmMainMenu = LogIn()
-        AddEmployee("G6NH1", "1")
-        AddEmployee("G6NH0", "0")
+        AddEmployee("RPNH1", "1")
+        AddEmployee("RPNH0", "0")
         ' created ten days ago and edited today: listed by its update
         Using objConnection As New SqlConnection(BadgeEntry.strConnection)
             objConnection.Open()
             Dim objCommand As New SqlCommand("UPDATE Employee SET dtmCreatedDate = @p0, dtmUpdatedDate = @p1 WHERE ID = @p2", objConnection)
             objCommand.Parameters.AddWithValue("@p0", Today.AddDays(-10))
             objCommand.Parameters.AddWithValue("@p1", Now)
-            objCommand.Parameters.AddWithValue("@p2", AddEmployee("G6NH2", "1"))
+            objCommand.Parameters.AddWithValue("@p2", AddEmployee("RPNH2", "1"))
             objCommand.ExecuteNonQuery()
         End Using
         frmMain.mnuRptNewHire.PerformClick()
@@ -151,30 +151,30 @@ Public Class ReportImportTests
 
         frmReport.chkNewHire.Checked = True
         Dim dtbShown As DataTable = PreviewRows(frmReport.btnPrint)
-        Assert.Contains("G6NH1", EmployeeNos(dtbShown))
-        Assert.Contains("G6NH2", EmployeeNos(dtbShown))
-        Assert.DoesNotContain("G6NH0", EmployeeNos(dtbShown))
-        Dim drRow As DataRow = dtbShown.Rows.Cast(Of DataRow).Single(Function(r) r("EmployeeNo").ToString = "G6NH1")
+        Assert.Contains("RPNH1", EmployeeNos(dtbShown))
+        Assert.Contains("RPNH2", EmployeeNos(dtbShown))
+        Assert.DoesNotContain("RPNH0", EmployeeNos(dtbShown))
+        Dim drRow As DataRow = dtbShown.Rows.Cast(Of DataRow).Single(Function(r) r("EmployeeNo").ToString = "RPNH1")
         Assert.Equal("Lopez, Ana", drRow("strEmployeeName"))
         Assert.Equal("1 Main St, Salinas, CA, 93901", drRow("strAddress"))
 
         frmReport.chkNewHire.Checked = False
         dtbShown = PreviewRows(frmReport.btnPrint)
         frmReport.Close()
-        Assert.Contains("G6NH0", EmployeeNos(dtbShown))
-        Assert.DoesNotContain("G6NH1", EmployeeNos(dtbShown))
+        Assert.Contains("RPNH0", EmployeeNos(dtbShown))
+        Assert.DoesNotContain("RPNH1", EmployeeNos(dtbShown))
     End Sub
 
     <Fact>
     Public Sub DailyReportShowsTheEmployeesCreatedInTheRange()
         Dim frmMain As frmMainMenu = LogIn()
-        AddEmployee("G6DAY", "0")
+        AddEmployee("RPDAY", "0")
         frmMain.mnuRptDailyReport.PerformClick()
         Dim frmReport As frmReportDaily = Global.BadgeEntry.My.MyProject.Forms.frmReportDaily
         frmReport.btnPrint.PerformClick()
         Application.DoEvents()
         Dim frmShown As frmRptDailyReport = Application.OpenForms.OfType(Of frmRptDailyReport).Last
-        Assert.Contains("G6DAY", EmployeeNos(frmShown.dtReport))
+        Assert.Contains("RPDAY", EmployeeNos(frmShown.dtReport))
         frmShown.Close()
 
         frmReport.dtmStartDate.Value = Today.AddDays(-10)
@@ -182,7 +182,7 @@ Public Class ReportImportTests
         frmReport.btnPrint.PerformClick()
         Application.DoEvents()
         frmShown = Application.OpenForms.OfType(Of frmRptDailyReport).Last
-        Assert.DoesNotContain("G6DAY", EmployeeNos(frmShown.dtReport))
+        Assert.DoesNotContain("RPDAY", EmployeeNos(frmShown.dtReport))
         frmShown.Close()
         frmReport.Close()
     End Sub
@@ -190,23 +190,23 @@ Public Class ReportImportTests
     <Fact>
     Public Sub IncompleteDataReportNamesEachMissingField()
         Dim frmMain As frmMainMenu = LogIn()
-        Dim strID As String = AddEmployee("G6INC", "0", "", "")
+        Dim strID As String = AddEmployee("RPINC", "0", "", "")
         Call New MsFormI9.FormI9().Insert(New MsFormI9.FormI9Data With {.EmployeeID = strID})
         frmMain.mnuRptEmployeeIncompleteData.PerformClick()
         Dim frmReport As frmReportEmployeeDataIncomplete = Global.BadgeEntry.My.MyProject.Forms.frmReportEmployeeDataIncomplete
         Dim dtbShown As DataTable = PreviewRows(frmReport.btnPrint)
         frmReport.Close()
 
-        Dim lstFields As List(Of String) = dtbShown.Rows.Cast(Of DataRow).Where(Function(r) r("EmployeeNo").ToString = "G6INC").Select(Function(r) r("FieldName").ToString).ToList
+        Dim lstFields As List(Of String) = dtbShown.Rows.Cast(Of DataRow).Where(Function(r) r("EmployeeNo").ToString = "RPINC").Select(Function(r) r("FieldName").ToString).ToList
         Assert.Equal({"Badge Entry - Address", "Badge Entry - Social Security #"}, lstFields)
     End Sub
 
     <Fact>
     Public Sub QuestionaireReportShowsTheAnswersOfTheChosenEmployeeInItsLanguage()
         Dim frmMain As frmMainMenu = LogIn()
-        Dim strID As String = AddEmployee("G6QST", "0")
-        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireQuestion (ItemID, EnglishText, SpanishText, OrderNo, DataType, strGroup) VALUES ('G6Q1', 'Do you drive?', 'Maneja usted?', 1, 1, 1)")
-        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BG6QST', 'G6Q1', 'Yes')")
+        Dim strID As String = AddEmployee("RPQST", "0")
+        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireQuestion (ItemID, EnglishText, SpanishText, OrderNo, DataType, strGroup) VALUES ('RPQ1', 'Do you drive?', 'Maneja usted?', 1, 1, 1)")
+        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BRPQST', 'RPQ1', 'Yes')")
         frmMain.mnuRptQuestionaire.PerformClick()
         Dim frmReport As frmReportQuestionaire = Global.BadgeEntry.My.MyProject.Forms.frmReportQuestionaire
         frmReport.txtEmployeeID.Text = strID
@@ -216,7 +216,7 @@ Public Class ReportImportTests
         Application.DoEvents()
         Dim frmEnglish As frmRptQuestionaireEnglish = Global.BadgeEntry.My.MyProject.Forms.frmRptQuestionaireEnglish
         Dim drRow As DataRow = frmEnglish.dtReport.Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"Do you drive?", "Yes", "G6QST"}, {drRow("EnglishText"), drRow("Answer"), drRow("EmployeeNo")})
+        Assert.Equal({"Do you drive?", "Yes", "RPQST"}, {drRow("EnglishText"), drRow("Answer"), drRow("EmployeeNo")})
         frmEnglish.Close()
 
         frmReport.rdBtnSpanish.Checked = True
@@ -232,17 +232,17 @@ Public Class ReportImportTests
     <Fact>
     Public Sub FixCopiesTheEmployeeColumnIntoTheSelectedAnswers()
         Dim frmMain As frmMainMenu = LogIn()
-        AddEmployee("G6FX1", "0")
-        AddEmployee("G6FX2", "0")
-        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BG6FX1', 'G6FIX', 'old')")
-        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BG6FX2', 'G6FIX', 'old')")
+        AddEmployee("RPFX1", "0")
+        AddEmployee("RPFX2", "0")
+        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BRPFX1', 'RPFIX', 'old')")
+        Execute(BadgeEntry.strConnection, "INSERT INTO QuestionaireAnswer (BadgeID, ItemID, Answer) VALUES ('BRPFX2', 'RPFIX', 'old')")
         frmMain.mnuFixQuestionaireAnswer.PerformClick()
         Dim frmFix As frmFixedQuestionaireAnswer = Global.BadgeEntry.My.MyProject.Forms.frmFixedQuestionaireAnswer
-        frmFix.txtSearchItemID.Text = "G6FIX"
+        frmFix.txtSearchItemID.Text = "RPFIX"
         frmFix.txtSearchColumn.Text = "EmployeeNo"
         frmFix.btnSearch.PerformClick()
         Dim dtbRows As DataTable = frmFix.dtgHeader.DataSource
-        dtbRows.Rows.Cast(Of DataRow).Single(Function(r) r("BadgeID").ToString = "BG6FX2")("bolSelect") = False
+        dtbRows.Rows.Cast(Of DataRow).Single(Function(r) r("BadgeID").ToString = "BRPFX2")("bolSelect") = False
         Dim lstMessages As List(Of String)
         Using objWatcher As New MessageBoxWatcher
             frmFix.btnExport.PerformClick()
@@ -252,19 +252,19 @@ Public Class ReportImportTests
         frmFix.Close()
 
         Assert.Equal({"DONE!"}, lstMessages)
-        Dim dtbAnswers As DataTable = New MsQuestionaire.Questionaire().GetAnswer("G6FIX", "EmployeeNo")
-        Assert.Equal({"G6FX1", "old"}, dtbAnswers.Rows.Cast(Of DataRow).Select(Function(r) r("Answer").ToString).ToArray)
+        Dim dtbAnswers As DataTable = New MsQuestionaire.Questionaire().GetAnswer("RPFIX", "EmployeeNo")
+        Assert.Equal({"RPFX1", "old"}, dtbAnswers.Rows.Cast(Of DataRow).Select(Function(r) r("Answer").ToString).ToArray)
     End Sub
 
     <Fact>
     Public Sub ErrorLogSearchFindsTheImportErrorsOfTheRange()
         Dim frmMain As frmMainMenu = LogIn()
         Dim objLog As New MsLogImportEmployee.LogImportEmployee
-        objLog.Insert(New MsLogImportEmployee.LogImportEmployeeData With {.ImportID = "G6IMP", .BadgeNo = "Badge# : 77 - Emp# : 7", .ErrorMessage = "Badge No is empty", .dtmDate = Today.Date})
-        objLog.Insert(New MsLogImportEmployee.LogImportEmployeeData With {.ImportID = "G6IMP", .BadgeNo = "Badge# : 78", .ErrorMessage = "Employee No is empty", .dtmDate = Today.AddDays(-5).Date})
+        objLog.Insert(New MsLogImportEmployee.LogImportEmployeeData With {.ImportID = "RPIMP", .BadgeNo = "Badge# : 77 - Emp# : 7", .ErrorMessage = "Badge No is empty", .dtmDate = Today.Date})
+        objLog.Insert(New MsLogImportEmployee.LogImportEmployeeData With {.ImportID = "RPIMP", .BadgeNo = "Badge# : 78", .ErrorMessage = "Employee No is empty", .dtmDate = Today.AddDays(-5).Date})
         frmMain.mnuLogError.PerformClick()
         Dim frmLog As frmLogImportEmployee = Global.BadgeEntry.My.MyProject.Forms.frmLogImportEmployee
-        frmLog.txtSearchImportID.Text = "G6IMP"
+        frmLog.txtSearchImportID.Text = "RPIMP"
         frmLog.btnSearch.PerformClick()
         Dim dtbRows As DataTable = frmLog.dtgHeader.DataSource
         frmLog.Close()
@@ -275,22 +275,22 @@ Public Class ReportImportTests
     <Fact>
     Public Sub UploadListsTheEmployeesAndSelectAllTicksThem()
         Dim frmMain As frmMainMenu = LogIn()
-        AddEmployee("G6UPL", "0")
+        AddEmployee("RPUPL", "0")
         frmMain.mnuUpload.PerformClick()
         Dim frmUp As frmUpload = Global.BadgeEntry.My.MyProject.Forms.frmUpload
         frmUp.btnSelectAll.PerformClick()
         Dim dtbRows As DataTable = frmUp.dtgHeader.DataSource
         frmUp.Close()
 
-        Assert.Contains("G6UPL", EmployeeNos(dtbRows))
+        Assert.Contains("RPUPL", EmployeeNos(dtbRows))
         Assert.True(dtbRows.Rows.Cast(Of DataRow).All(Function(r) CBool(r("bolSelect"))))
     End Sub
 
     <Fact>
     Public Sub SupervisorCardListsOnlyTheEmployeesMarkedSupervisor()
         Dim frmMain As frmMainMenu = LogIn()
-        Execute(BadgeEntry.strConnection, "UPDATE Employee SET strSupervisor = '1' WHERE ID = @p0", AddEmployee("G6SUP", "0"))
-        AddEmployee("G6WRK", "0")
+        Execute(BadgeEntry.strConnection, "UPDATE Employee SET strSupervisor = '1' WHERE ID = @p0", AddEmployee("RPSUP", "0"))
+        AddEmployee("RPWRK", "0")
         frmMain.mnuRptSupervisorCard.PerformClick()
         Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
         Dim dtbRows As DataTable = frmMulti.dtgHeader.DataSource
@@ -303,9 +303,9 @@ Public Class ReportImportTests
         frmEntry.Close()
         frmMulti.Close()
 
-        Assert.Contains("G6SUP", EmployeeNos(dtbRows))
-        Assert.DoesNotContain("G6WRK", EmployeeNos(dtbRows))
+        Assert.Contains("RPSUP", EmployeeNos(dtbRows))
+        Assert.DoesNotContain("RPWRK", EmployeeNos(dtbRows))
         Assert.Equal(EmployeeNos(dtbRows), EmployeeNos(dtbSearched))
-        Assert.Contains("G6WRK", EmployeeNos(dtbEverybody))
+        Assert.Contains("RPWRK", EmployeeNos(dtbEverybody))
     End Sub
 End Class
