@@ -188,6 +188,7 @@ Friend Class SqlSession
     Public NoCount, FmtOnly, BrowseMode As Boolean
     Public IdentityInsertTable As String
     Public LastIdentity As Object = DBNull.Value
+    Public InTransaction As Boolean
 
     Public Const CMD_SELECT As Integer = &HC1, CMD_INSERT As Integer = &HC3, CMD_DELETE As Integer = &HC4, CMD_UPDATE As Integer = &HC5
 
@@ -201,6 +202,26 @@ Friend Class SqlSession
     ''' <summary>Connection reset by the client's pool (sp_reset_connection).</summary>
     Public Sub Reset()
         NoCount = False : FmtOnly = False : BrowseMode = False : IdentityInsertTable = Nothing
+    End Sub
+
+    ''' <summary>A transaction holds the database's lock until it ends, so other connections wait
+    ''' for it as they would for SQL Server's locks.</summary>
+    Public Sub BeginTransaction()
+        If InTransaction Then Throw New SqlError(50000, "Nested transactions are not supported by this server.")
+        Threading.Monitor.Enter(Db.SyncRoot)
+        InTransaction = True
+        Db.NonQuery("BEGIN", Nothing)
+    End Sub
+
+    Public Sub EndTransaction(blnCommit As Boolean)
+        If Not InTransaction Then Throw New SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.")
+        Try
+            Db.NonQuery(If(blnCommit, "COMMIT", "ROLLBACK"), Nothing)
+        Finally
+            Db.InvalidateSchema()
+            InTransaction = False
+            Threading.Monitor.Exit(Db.SyncRoot)
+        End Try
     End Sub
 
     Public Sub ExecuteBatch(strSql As String, dicParams As Dictionary(Of String, ParamValue), sink As IResultSink)

@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft SQL Server: one client connection speaking TDS 7.4 as SqlClient uses it:
 ' PRELOGIN (no encryption), LOGIN7, SQL batches, RPC sp_executesql with typed parameters,
-' attention; replies with COLMETADATA/ROW (+ TABNAME/COLINFO in browse mode), DONE counts and
+' attention, local transactions (begin, commit, rollback); replies with COLMETADATA/ROW (+ TABNAME/COLINFO in browse mode), DONE counts and
 ' ERROR tokens.
 
 Imports System.Net.Sockets
@@ -40,8 +40,7 @@ Friend Class TdsSession
                         Dim w As New TdsWriter()
                         WriteDone(w, &HFD, &H20, 0, 0)
                         m_objPackets.WriteMessage(TYPE_REPLY, w.ToArray())
-                    Case &HE
-                        Respond(False, Sub() Throw New SqlError(50000, "Transactions are not supported by this server."))
+                    Case &HE : Respond(False, Sub() HandleTransaction(arrData))
                     Case Else
                         Exit Do
                 End Select
@@ -52,6 +51,7 @@ Friend Class TdsSession
         Catch ex As Exception
             Console.Error.WriteLine("connection dropped: " & ex.ToString())
         Finally
+            If m_objSql IsNot Nothing AndAlso m_objSql.InTransaction Then m_objSql.EndTransaction(False)
             m_objClient.Close()
         End Try
     End Sub
@@ -157,6 +157,23 @@ Friend Class TdsSession
         Dim r As New TdsReader(arrData)
         SkipAllHeaders(r)
         m_objSql.ExecuteBatch(r.ReadUnicode(r.Remaining \ 2), Nothing, Me)
+    End Sub
+
+    ''' <summary>Transaction manager request: begin, commit or rollback of a local transaction,
+    ''' answered with the ENVCHANGE that carries the transaction's descriptor.</summary>
+    Private Sub HandleTransaction(arrData As Byte())
+        Dim r As New TdsReader(arrData)
+        SkipAllHeaders(r)
+        Dim intRequest = r.ReadUShort()
+        If intRequest < 5 OrElse intRequest > 8 OrElse intRequest = 6 Then Throw New SqlError(50000, "Distributed transactions and savepoints are not supported by this server.")
+        If intRequest = 5 Then m_objSql.BeginTransaction() Else m_objSql.EndTransaction(intRequest = 7)
+        m_objOut.WriteToken(&HE3, Sub(b)
+                                      ' types 8, 9, 10: begin, commit, rollback; the descriptor is the new value on begin, the old one after
+                                      b.WriteByte(If(intRequest = 5, 8, intRequest + 2))
+                                      If intRequest <> 5 Then b.WriteByte(0)
+                                      b.WriteByte(8) : b.WriteLong(1)
+                                      If intRequest = 5 Then b.WriteByte(0)
+                                  End Sub)
     End Sub
 
     Private Sub HandleRpc(arrData As Byte())
