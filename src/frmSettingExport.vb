@@ -106,9 +106,7 @@ Public Class frmSettingExport
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         ' The whole table is emptied first, then refilled from the grid. If the grid is empty, the
-        ' table ends up empty.
-        objSettingExport.DeleteAll()
-
+        ' table ends up empty. Both run in one transaction, so a failure keeps the saved rows.
         Using objConn As New SqlConnection(Setting.strConnection)
         Dim strSQL As String
         Dim objDataAdapter As SqlDataAdapter
@@ -119,7 +117,10 @@ Public Class frmSettingExport
         strSQL = "SELECT * FROM SettingExport"
 
         objConn.Open()
+        Dim objTransaction As SqlTransaction = objConn.BeginTransaction()
+        Call New SqlCommand("DELETE FROM SettingExport", objConn, objTransaction).ExecuteNonQuery()
         objDataAdapter = New SqlDataAdapter(strSQL, objConn)
+        objDataAdapter.SelectCommand.Transaction = objTransaction
         objCmdBuilder = New SqlCommandBuilder(objDataAdapter)
 
         objDataSet = New DataSet
@@ -143,6 +144,7 @@ Public Class frmSettingExport
             objDataSet.Tables("SettingExport").Rows.Add(objNewDataRow)
         Next
         objDataAdapter.Update(objDataSet, "SettingExport")
+        objTransaction.Commit()
         End Using
 
         Notification.ShowMessage("Data has been saved successfully")

@@ -72,7 +72,7 @@ Public Class frmSetupField
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
 
         ' Stored entries are removed first, so the grid's rows become the whole SetupField table.
-        objSetupField.DeleteAll()
+        ' Both run in one transaction, so a failure keeps the stored entries.
 
         Dim strSQL As String
         Dim cBuilder As SqlCommandBuilder
@@ -83,8 +83,11 @@ Public Class frmSetupField
 
         strSQL = "SELECT * FROM SetupField"
         Conn.Open()
+        Dim tran As SqlTransaction = Conn.BeginTransaction()
+        Call New SqlCommand("DELETE FROM SetupField", Conn, tran).ExecuteNonQuery()
 
         SDA = New SqlDataAdapter(strSQL, Conn)
+        SDA.SelectCommand.Transaction = tran
         cBuilder = New SqlCommandBuilder(SDA)
 
         ds = New DataSet()
@@ -109,6 +112,7 @@ Public Class frmSetupField
         Next
 
         SDA.Update(ds, "SetupField")
+        tran.Commit()
         End Using
 
         GARVOVAN.ComponentLib.Notification.ShowMessage("Data has been saved successfully")

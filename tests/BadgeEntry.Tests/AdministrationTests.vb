@@ -545,6 +545,14 @@ Public Class AdministrationTests
             Assert.Equal(30, CInt(p_Scalar("SELECT intOrder FROM SettingExport WHERE intID = @p0", 2)))
             Assert.Equal(0, CInt(p_Scalar("SELECT visible FROM SettingExport WHERE intID = @p0", 4)))
             Assert.Equal(intRows, CInt(p_Scalar("SELECT COUNT(*) FROM SettingExport")))
+
+            ' a save that fails on an empty order keeps the stored rows
+            frmMain.mnuSettingExport.PerformClick()
+            frmExport = Global.BadgeEntry.My.MyProject.Forms.frmSettingExport
+            CType(frmExport.dtgDetail.DataSource, DataView).Table.Select("intID = 3")(0)("intOrder") = DBNull.Value
+            Assert.Throws(Of InvalidCastException)(Sub() frmExport.btnSave.PerformClick())
+            frmExport.Close()
+            Assert.Equal(intRows, CInt(p_Scalar("SELECT COUNT(*) FROM SettingExport")))
         Finally
             p_Scalar("UPDATE SettingExport SET intOrder = intID, visible = 1")
             p_LogOut()
@@ -610,9 +618,20 @@ Public Class AdministrationTests
             dtb.Rows.Add("R2", "Crew", "North")
             Assert.Equal({"Data has been saved successfully"}, p_Click(Sub() frmField.btnSave.PerformClick()))
             frmField.Close()
-            frmPdf.Close()
             Assert.Null(p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R1"))
             Assert.Equal("North", p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R2"))
+
+            ' a key entered twice fails the whole save: the stored rows stay, and no new one is kept
+            frmPdf.btnCustomField.PerformClick()
+            frmField = Global.BadgeEntry.My.MyProject.Forms.frmSetupField
+            dtb = CType(frmField.dtgDetail.DataSource, DataView).Table
+            dtb.Rows.Add("R3", "Crew", "South")
+            dtb.Rows.Add("R3", "Crew", "East")
+            Assert.Throws(Of SqlClient.SqlException)(Sub() frmField.btnSave.PerformClick())
+            frmField.Close()
+            frmPdf.Close()
+            Assert.Equal("North", p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R2"))
+            Assert.Null(p_Scalar("SELECT strValue FROM SetupField WHERE strID = @p0", "R3"))
         Finally
             p_LogOut()
         End Try
