@@ -140,7 +140,7 @@ Partial Public Class frmEmployeeInput
 
         '=================================================================================
         'employeeno
-        If objEMployee.isDatExist(strIDGenerated, "EmployeeNo") = True Then
+        If strIDGenerated <> String.Empty AndAlso objEMployee.isDatExist(strIDGenerated, "EmployeeNo") = True Then
             objLogImportEmployeeData.ErrorMessage = "Employee # already exist in database"
             objLogImportEmployee.Insert(objLogImportEmployeeData)
             'DELETE EXISTING EMPLOYEE
@@ -154,7 +154,7 @@ Partial Public Class frmEmployeeInput
         End If
         '=================================================================================
         '=================================================================================
-        If objEMployee.isDatExist(dataEmployee.SocialSecurityNo, "SocialSecurityNo") = True Then
+        If dataEmployee.SocialSecurityNo <> String.Empty AndAlso objEMployee.isDatExist(dataEmployee.SocialSecurityNo, "SocialSecurityNo") = True Then
             objLogImportEmployeeData.ErrorMessage = "SS # already exist in database"
             objLogImportEmployee.Insert(objLogImportEmployeeData)
             'DELETE EXISTING
@@ -322,8 +322,14 @@ Partial Public Class frmEmployeeInput
 
         dataEmployee.Position = strPositionID
         ' The I-9 and W-4 rows below take dataEmployee.ID, so the employee is inserted before
-        ' them.
+        ' them. A failed insert is logged and ends the line, so nothing is written without it.
+        Err.Clear()
         objEMployee.Insert(dataEmployee)
+        If Err.Number <> 0 Then
+            objLogImportEmployeeData.ErrorMessage = "Employee insert failed: " & Err.Description
+            objLogImportEmployee.Insert(objLogImportEmployeeData)
+            Exit Sub
+        End If
 
         ' The gender is checked after the insert, so an employee with an undefined gender is
         ' still saved.

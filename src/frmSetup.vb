@@ -30,7 +30,7 @@ Public Class frmSetup
         objAuditTrailData.strAction = strAction
         objAuditTrailData.strForm = strForm
         objAuditTrailData.strSubForm = ""
-        objAuditTrailData.strField = ""
+        objAuditTrailData.strField = strField
         objAuditTrailData.strID = strKey
         objAuditTrailData.strOldValue = strOldValue
         objAuditTrailData.strNewValue = strNewValue
@@ -84,7 +84,7 @@ Public Class frmSetup
         ' values when Update writes it back.
         With objSetupData
             .bolIncludeI9 = chkIncludeI9.Checked
-            .intArchiveDays = txtArchiveDays.Text.Trim
+            .intArchiveDays = Val(txtArchiveDays.Text.Trim)
             .strOnlineFolder = txtOnlineFolder.Text.Trim
             .strCompanyNameOnline = txtCompanyNameOnline.Text.Trim
             .str1 = cmbKeyboardPreference.EditValue.ToString().Trim

@@ -175,7 +175,8 @@ Namespace MsEmployeeHistory
         End Sub
 
         ''' <summary>
-        ''' "New" inserts a full record, and "Delete" removes the row whose ID matches.
+        ''' "New" inserts a full record, "Edit" rewrites the row whose ID matches, and "Delete"
+        ''' removes it.
         ''' </summary>
         Private Sub p_UpdateData(ByVal par_function As String, ByVal objData As EmployeeHistoryData)
             Using objConn As New SqlConnection(strConnection)
@@ -183,10 +184,11 @@ Namespace MsEmployeeHistory
             Dim strSqlCmd As String = String.Empty
             Dim objCommand As New SqlCommand
             objCommand.Connection = objConn
-            If par_function = "New" Then
+            If par_function = "New" OrElse par_function = "Edit" Then
                 ' ID is not in the column list, so this insert never writes it. The column list
                 ' and the VALUES list are matched by position. To add a field, put it in both
-                ' lists at the same position and add a matching AddWithValue call below.
+                ' lists at the same position, in the SET list of "Edit", and add a matching
+                ' AddWithValue call below.
                 strSqlCmd = "INSERT INTO EmployeeHistory " & _
                             "(BadgeNo, EmployeeNo, FirstName, MiddleName, LastName, EmployeeImage," & _
                             "Address, City, State, PostalCode, ImigrationStatus, Gender, SocialSecurityNo ," & _
@@ -199,6 +201,22 @@ Namespace MsEmployeeHistory
                             ",S2ListADocExpirationDate2, imgDocLocation1, imgDocReport1, imgDocLocation2 " & _
                             ",imgDocReport2, MaritalStatus, TotalNumberAllowance, AdditionalAmount, ImportID, ImportDate) " & _
                             " VALUES (@strBadgeNo, @strEmployeeNo, @strFirstName, @strMiddleName, @strLastName, @strEmployeeImage ,@strAddress, @strCity, @strState, @strPostalCode, @strImigrationStatus, @strGender, @strSocialSecurityNo , @strMaidenName, @dtmBOD, @dtmCreatedDate, @EmployeeImageReport  ,@EmployeeSignature, @EmployeeSignatureReport, @TandemElement, @H2A  ,@S1AlienNo, @S1dtmAlienExpDate, @strDocumentType, @S2ListADocTitleID  ,@S2ListAIssuingAuthority, @S2ListADocNo1, @S2ListADocExpirationDate1, @S2ListBDocTitleID  ,@S2ListBIssuingAuthority, @S2ListBDocNo, @S2ListBDocExpirationDate, @S2ListCDocTitleID  ,@S2ListCIssuingAuthority, @S2ListCDocNo, @S2ListCDocExpirationDate, @S2ListADocNo2  ,@S2ListADocExpirationDate2, @imgDocLocation1, @imgDocReport1, @imgDocLocation2  ,@imgDocReport2, @MaritalStatus, @TotalNumberAllowance, @AdditionalAmount, @ImportID, @ImportDate )"
+                If par_function = "Edit" Then
+                    ' The same values rewrite every column of the row whose ID matches.
+                    strSqlCmd = "UPDATE EmployeeHistory SET " & _
+                        "BadgeNo = @strBadgeNo, EmployeeNo = @strEmployeeNo, FirstName = @strFirstName, MiddleName = @strMiddleName, LastName = @strLastName, " & _
+                        "EmployeeImage = @strEmployeeImage, Address = @strAddress, City = @strCity, State = @strState, PostalCode = @strPostalCode, " & _
+                        "ImigrationStatus = @strImigrationStatus, Gender = @strGender, SocialSecurityNo = @strSocialSecurityNo, MaidenName = @strMaidenName, dtmBOD = @dtmBOD, " & _
+                        "dtmCreatedDate = @dtmCreatedDate, EmployeeImageReport = @EmployeeImageReport, EmployeeSignature = @EmployeeSignature, EmployeeSignatureReport = @EmployeeSignatureReport, TandemElement = @TandemElement, " & _
+                        "H2A = @H2A, S1AlienNo = @S1AlienNo, S1dtmAlienExpDate = @S1dtmAlienExpDate, strDocumentType = @strDocumentType, S2ListADocTitleID = @S2ListADocTitleID, " & _
+                        "S2ListAIssuingAuthority = @S2ListAIssuingAuthority, S2ListADocNo1 = @S2ListADocNo1, S2ListADocExpirationDate1 = @S2ListADocExpirationDate1, S2ListBDocTitleID = @S2ListBDocTitleID, S2ListBIssuingAuthority = @S2ListBIssuingAuthority, " & _
+                        "S2ListBDocNo = @S2ListBDocNo, S2ListBDocExpirationDate = @S2ListBDocExpirationDate, S2ListCDocTitleID = @S2ListCDocTitleID, S2ListCIssuingAuthority = @S2ListCIssuingAuthority, S2ListCDocNo = @S2ListCDocNo, " & _
+                        "S2ListCDocExpirationDate = @S2ListCDocExpirationDate, S2ListADocNo2 = @S2ListADocNo2, S2ListADocExpirationDate2 = @S2ListADocExpirationDate2, imgDocLocation1 = @imgDocLocation1, imgDocReport1 = @imgDocReport1, " & _
+                        "imgDocLocation2 = @imgDocLocation2, imgDocReport2 = @imgDocReport2, MaritalStatus = @MaritalStatus, TotalNumberAllowance = @TotalNumberAllowance, AdditionalAmount = @AdditionalAmount, " & _
+                        "ImportID = @ImportID, ImportDate = @ImportDate " & _
+                        " WHERE ID = @strID"
+                    objCommand.Parameters.AddWithValue("@strID", objData.ID)
+                End If
                 objCommand.CommandText = strSqlCmd
                 ' AddWithValue takes each SQL type from the .NET type of the field it is given.
                 objCommand.Parameters.AddWithValue("@strBadgeNo", objData.BadgeNo)

@@ -327,8 +327,13 @@ Public Class MasterDataTests
             Dim dtbOverride As DataTable = objSetup.GetOverrideList()
             Assert.Equal("FirstName;Ana", String.Join(";", dtbOverride.Rows.Cast(Of DataRow).Single().ItemArray.Take(2).Select(Function(o) o.ToString.Trim)))
             Dim dtbAudit As DataTable = AuditRows("Update", "Setup New Hire")
-            Assert.NotEmpty(dtbAudit.Select("strNewValue = '" & intDays & "'"))
-            Assert.NotEmpty(dtbAudit.Select("strNewValue = 'MDS'"))
+            Assert.NotEmpty(dtbAudit.Select("strField = 'Archive Days' AND strNewValue = '" & intDays & "'"))
+            Assert.NotEmpty(dtbAudit.Select("strField = 'Default Crew' AND strNewValue = 'MDS'"))
+
+            ' archive days left empty are saved as 0
+            frm.txtArchiveDays.Text = ""
+            frm.btnSave.PerformClick()
+            Assert.Equal(0, objSetup.getDatByID().intArchiveDays)
         Finally
             frm.Close()
             Forms.frmEmployeeTablet.Close()
@@ -413,8 +418,13 @@ Public Class MasterDataTests
     <Fact>
     Public Sub TabletExportFilesAreImported()
         LogIn("admin", "admin")
+        ' an employee with neither an employee nor a social security number, which the import leaves alone
+        Dim objEmployee As New MsEmployees.Employees
+        objEmployee.Insert(New MsEmployees.EmployeesData With {.BadgeNo = "MDK1", .FirstName = "Keep"})
         Dim strFolder As String = NewFolder("import")
-        File.WriteAllText(Path.Combine(strFolder, "tablet.txt"), TabletLine("MDE1", "MDB1", "123-45-6789", "mdemp.jpg") & Environment.NewLine & TabletLine("MDE2", "", "", "null.jpg") & Environment.NewLine)
+        ' the second line has neither number either; the third one's created date is outside SQL Server's range
+        File.WriteAllText(Path.Combine(strFolder, "tablet.txt"), TabletLine("MDE1", "MDB1", "123-45-6789", "mdemp.jpg") & Environment.NewLine & TabletLine("", "", "", "null.jpg").Replace("A777", "") & Environment.NewLine &
+                          TabletLine("MDE3", "MDB3", "987-65-4321", "null.jpg").Replace("12/01/2026", "01/01/1600") & Environment.NewLine)
         File.WriteAllBytes(Path.Combine(strFolder, "mdemp.jpg"), {1, 2, 3})
         Call New MsSettingParameter.SettingParameter().UpdatePathImportEmployeeData(strFolder)
 
@@ -423,9 +433,8 @@ Public Class MasterDataTests
         Application.DoEvents()
         Try
             Assert.Equal({"tablet.txt"}, frm.lstFiles.Items.Cast(Of String).ToArray)
-            Assert.Matches("^2 line\(s\) imported", Save(frm.btnImport).Single())
+            Assert.Matches("^3 line\(s\) imported", Save(frm.btnImport).Single())
 
-            Dim objEmployee As New MsEmployees.Employees
             Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo("MDE1")
             Dim objData As MsEmployees.EmployeesData = objEmployee.getDatByID(intID)
             Assert.Equal({"MDB1", "Maria", "Lopez", "123456789", "F", "4", "C01"}, {objData.BadgeNo.Trim, objData.FirstName.Trim, objData.LastName.Trim, objData.SocialSecurityNo.Trim, objData.Gender.Trim, objData.ImigrationStatus.Trim, objData.strCrew.Trim})
@@ -444,6 +453,9 @@ Public Class MasterDataTests
             Dim arrErrors() As String = dtbLog.Rows.Cast(Of DataRow).Select(Function(r) r("ErrorMessage").ToString.Trim).ToArray
             Assert.Contains("Badge No is empty", arrErrors)
             Assert.Contains("Social Security No is Empty", arrErrors)
+            Assert.True(objEmployee.isDatExist("MDK1", "BadgeNo"))
+            Assert.Contains(arrErrors, Function(s) s.StartsWith("Employee insert failed: "))
+            Assert.False(objEmployee.isDatExist("MDE3", "EmployeeNo"))
             Assert.True(Forms.frmLogImportEmployee.Visible)
             Forms.frmLogImportEmployee.Close()
         Finally
@@ -477,6 +489,12 @@ Public Class MasterDataTests
             End Using
             Assert.Empty(objHistory.GetDataTable("MDH1").Rows)
             Assert.NotEmpty(objHistory.GetDataTable("MDH2").Rows)
+
+            ' a history row is rewritten by its ID
+            Dim objData As MsEmployeeHistory.EmployeeHistoryData = objHistory.getDatByID(objHistory.GetDataTable("MDH2").Rows(0)("ID").ToString)
+            objData.City = "Yuma"
+            objHistory.Update(objData)
+            Assert.Equal("Yuma", objHistory.GetDataTable("MDH2").Rows(0)("City").ToString.Trim)
         Finally
             frm.Close()
         End Try
