@@ -28,6 +28,8 @@ Public Class frmConfigurationPrinter
         m_objConfigurationPrinterData = New GARVOVAN.SystemManager.ConfigurationPrinterData
 
         p_SetUIValuesFromDataGrid()
+        ' Saving needs the update right; administrators skip the group check.
+        If My.Forms.frmMainMenu.GetProfileID() <> "1" Then btnApply.Visible = objGroupAccessData.strUpdate
 
       End If
 
@@ -43,7 +45,7 @@ Public Class frmConfigurationPrinter
     If My.Forms.frmMainMenu.GetProfileID() = "1" Then Return True
 
     objGroupAccessData = objGroupAccess.getDatByID(My.Forms.frmMainMenu.GetUserGroupID(), strFormName, My.Forms.frmMainMenu.GetUserModuleID())
-    ' Only the view right is checked here; the same right also allows saving.
+    ' The view right opens the form; Load shows Apply only with the update right.
     If objGroupAccessData.strView = False Then
       Return False
     End If

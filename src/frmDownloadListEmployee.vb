@@ -128,6 +128,7 @@ Public Class frmDownloadListEmployee
                     excelWorksheet.Cells(idx, 3) = row("FirstName").ToString
                     excelWorksheet.Cells(idx, 4) = row("MiddleName").ToString
                     excelWorksheet.Cells(idx, 5) = row("LastName").ToString
+                    excelWorksheet.Cells(idx, 6) = row("EmployeeImage").ToString.Replace("Employee Image\", "")
                     idx = idx + 1
                     ProgressBar1.Increment(1)
                 Next

@@ -130,6 +130,7 @@ Partial Public Class frmEmployee
             videoSourcePlayer.SignalToStop()
             videoSourcePlayer.WaitForStop()
             videoSourcePlayer.VideoSource = Nothing
+            RemoveHandler videoDevice.NewFrame, AddressOf NewFrame_Function
             pictureBox.Image = Nothing
 
             If videoDevice.ProvideSnapshots Then
@@ -199,7 +200,8 @@ Partial Public Class frmEmployee
         Dim rctCrop As New Rectangle(128, 0, 384, 477)
         Dim imBmp As Bitmap = CType(cropImage(bmFrame, rctCrop), Bitmap)
 
-        pictureBox.Image = imBmp
+        ' Frames arrive on the capture thread, so the preview is set on the UI thread.
+        pictureBox.BeginInvoke(New Action(Sub() pictureBox.Image = imBmp))
     End Sub
 
     Private Shared Function cropImage(ByVal img As Image, ByVal cropArea As Rectangle) As Image

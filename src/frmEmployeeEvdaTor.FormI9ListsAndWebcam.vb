@@ -416,15 +416,14 @@ Partial Public Class frmEmployeeEvdaTor
             connectButtonI9.Enabled = enable
             disconnectButtonI9.Enabled = Not enable
             ' Triggering needs a live connection and at least one snapshot resolution.
-            ' snapshotCapabilities holds the result of whichever device enumeration ran last.
-            triggerButtonI9.Enabled = (Not enable) AndAlso (snapshotCapabilities.Length <> 0)
+            triggerButtonI9.Enabled = (Not enable) AndAlso (videoDeviceI9.SnapshotCapabilities.Length <> 0)
         ElseIf strTipe = "BC" Then
             devicesComboI92.Enabled = enable
             videoResolutionsComboI92.Enabled = enable
             snapshotResolutionsComboI92.Enabled = enable
             connectButtonI92.Enabled = enable
             disconnectButtonI92.Enabled = Not enable
-            triggerButtonI92.Enabled = (Not enable) AndAlso (snapshotCapabilities.Length <> 0)
+            triggerButtonI92.Enabled = (Not enable) AndAlso (videoDeviceI92.SnapshotCapabilities.Length <> 0)
         End If
 
     End Sub
@@ -475,7 +474,8 @@ Partial Public Class frmEmployeeEvdaTor
 
     ''' <summary>
     ''' Same as EnumeratedSupportedFrameSizesI9, but for the B/C camera combos. It overwrites the
-    ''' same shared videoCapabilities and snapshotCapabilities fields.
+    ''' same shared videoCapabilities and snapshotCapabilities fields, so each connect handler
+    ''' reads its own device's capabilities.
     ''' </summary>
     Private Sub EnumeratedSupportedFrameSizesI92(ByVal videoDevice As VideoCaptureDevice)
         Me.Cursor = Cursors.WaitCursor
@@ -516,16 +516,16 @@ Partial Public Class frmEmployeeEvdaTor
     Private Sub connectButtonI9_Click(sender As Object, e As EventArgs) Handles connectButtonI9.Click
         ' // set video resolution if resolutions are avaiable
         If videoDeviceI9 IsNot Nothing Then
-            If videoCapabilities IsNot Nothing AndAlso videoCapabilities.Length <> 0 Then
+            If videoDeviceI9.VideoCapabilities IsNot Nothing AndAlso videoDeviceI9.VideoCapabilities.Length <> 0 Then
                 ' The resolution must be set before Start, because it is applied when the stream
                 ' opens.
-                videoDeviceI9.VideoResolution = videoCapabilities(videoResolutionsComboI9.SelectedIndex)
+                videoDeviceI9.VideoResolution = videoDeviceI9.VideoCapabilities(videoResolutionsComboI9.SelectedIndex)
             End If
 
             ' // subscribe to the snapshot event if provided
-            If snapshotCapabilities IsNot Nothing AndAlso snapshotCapabilities.Length <> 0 Then
+            If videoDeviceI9.SnapshotCapabilities IsNot Nothing AndAlso videoDeviceI9.SnapshotCapabilities.Length <> 0 Then
                 videoDeviceI9.ProvideSnapshots = True
-                videoDeviceI9.SnapshotResolution = snapshotCapabilities(snapshotResolutionsComboI9.SelectedIndex)
+                videoDeviceI9.SnapshotResolution = videoDeviceI9.SnapshotCapabilities(snapshotResolutionsComboI9.SelectedIndex)
                 AddHandler videoDeviceI9.SnapshotFrame, New NewFrameEventHandler(AddressOf videoDeviceI9_SnapshotFrame)
             End If
 
@@ -540,14 +540,14 @@ Partial Public Class frmEmployeeEvdaTor
     Private Sub connectButtonI92_Click(sender As Object, e As EventArgs) Handles connectButtonI92.Click
         ' // set video resolution if resolutions are avaiable
         If videoDeviceI92 IsNot Nothing Then
-            If videoCapabilities IsNot Nothing AndAlso videoCapabilities.Length <> 0 Then
-                videoDeviceI92.VideoResolution = videoCapabilities(videoResolutionsComboI92.SelectedIndex)
+            If videoDeviceI92.VideoCapabilities IsNot Nothing AndAlso videoDeviceI92.VideoCapabilities.Length <> 0 Then
+                videoDeviceI92.VideoResolution = videoDeviceI92.VideoCapabilities(videoResolutionsComboI92.SelectedIndex)
             End If
 
             ' // subscribe to the snapshot event if provided
-            If snapshotCapabilities IsNot Nothing AndAlso snapshotCapabilities.Length <> 0 Then
+            If videoDeviceI92.SnapshotCapabilities IsNot Nothing AndAlso videoDeviceI92.SnapshotCapabilities.Length <> 0 Then
                 videoDeviceI92.ProvideSnapshots = True
-                videoDeviceI92.SnapshotResolution = snapshotCapabilities(snapshotResolutionsComboI92.SelectedIndex)
+                videoDeviceI92.SnapshotResolution = videoDeviceI92.SnapshotCapabilities(snapshotResolutionsComboI92.SelectedIndex)
                 AddHandler videoDeviceI92.SnapshotFrame, New NewFrameEventHandler(AddressOf videoDeviceI9_SnapshotFrame)
             End If
 

@@ -97,7 +97,7 @@ Partial Public Class frmEmployeeEvdaTor
                 txtEmployerNameAndAddressW4.Text = strCompanyEmployerNameAddress
             Else
 
-                txtEmployerNameAndAddressW4.Text = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.PreparerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
+                txtEmployerNameAndAddressW4.Text = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.EmployerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
             End If
 
             If Not strCompanyEmployerEIN = String.Empty Then
@@ -164,7 +164,7 @@ Partial Public Class frmEmployeeEvdaTor
         Else
             ' Only objSettingData is refreshed here, not objCompanyInformationData, so the company
             ' data must already be loaded, as LoadDataW4 does.
-            txtEmployerNameAndAddressW4.Text = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.PreparerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
+            txtEmployerNameAndAddressW4.Text = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.EmployerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
         End If
 
         If Not strCompanyEmployerEIN = String.Empty Then

@@ -101,7 +101,7 @@ Partial Public Class frmExportToPDF
             pdfFormFields.SetField("groupMaritalStatus", "chkHeadOfHousehold")
         End If
 
-        Dim strEmployerNameAddress As String = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.PreparerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
+        Dim strEmployerNameAddress As String = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.EmployerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
         Dim strEmployerAccountNumber As String = objSettingData.EmployerIdentificationNumber
         pdfFormFields.SetField("txtEmployerNameAddress", strEmployerNameAddress)
         pdfFormFields.SetField("txtEmployerAccountNumber", strEmployerAccountNumber)

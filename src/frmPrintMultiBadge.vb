@@ -56,6 +56,7 @@ Public Class frmPrintMultiBadge
         InsertToAuditTrail("View", "Print Multi Badge", "", "", "", "", "")
 
         'Get Company's Report ID
+        objUserData = objUser.getDatByID(frmMainMenu.GetUserID)
         If objUserData.strCompanyName.Trim <> String.Empty Then
             Dim objCompanyData As MsCompanyName.CompanyNameData
             objCompanyData = objCompanyName.getDatByID(objUserData.strCompanyName)

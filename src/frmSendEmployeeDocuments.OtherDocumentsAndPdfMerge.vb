@@ -86,7 +86,7 @@ Partial Public Class frmSendEmployeeDocuments
         End If
 
 
-        strEmployerNameAddress = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.PreparerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
+        strEmployerNameAddress = objCompanyInformationData.CompanyName & ", " & objSettingData.EmployerStreetNameAndNo & ", " & objSettingData.EmployerCity & ", " & objSettingData.EmployerState & ", " & objSettingData.EmployerZipCode
         strEmployerAccountNumber = objSettingData.EmployerIdentificationNumber
         pdfFormFields.SetField("txtEmployerNameAddress", strEmployerNameAddress)
         pdfFormFields.SetField("txtEmployerAccountNumber", strEmployerAccountNumber)
@@ -324,6 +324,7 @@ Partial Public Class frmSendEmployeeDocuments
 
         Dim doc As Document = Nothing
         Dim writer As PdfWriter = Nothing
+        Dim fs As FileStream = Nothing
 
         Dim cb As PdfContentByte = Nothing
         Dim page As PdfImportedPage = Nothing
@@ -346,7 +347,8 @@ Partial Public Class frmSendEmployeeDocuments
                 doc = New Document(reader.GetPageSizeWithRotation(1), 18.0F, 18.0F, 18.0F, 18.0F)
 
                 'Creating the PdfWriter
-                writer = PdfWriter.GetInstance(doc, New FileStream(outputPath, FileMode.Create))
+                fs = New FileStream(outputPath, FileMode.Create)
+                writer = PdfWriter.GetInstance(doc, fs)
 
                 With doc
                     .AddAuthor("GARVOVAN")
@@ -394,6 +396,8 @@ Partial Public Class frmSendEmployeeDocuments
                     ' imported.
                     If fileIndex < pdfCount Then
                         filename = strArr(fileIndex)
+                        writer.FreeReader(reader)
+                        reader.Close()
                         reader = New PdfReader(filename)
                         pageCount = reader.NumberOfPages
                     End If
@@ -407,7 +411,10 @@ Partial Public Class frmSendEmployeeDocuments
         Catch ex As System.Exception
             ' Only the message is passed on, so the original exception type and stack trace are
             ' lost.
+            If fs IsNot Nothing Then fs.Close()
             Throw New System.Exception(ex.Message)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
         Return bReturn
 

@@ -96,8 +96,12 @@ Public Class AuditTrailHistory
         cmd = New SqlCommand
         cmd.Connection = conn
 
-        If par_function = "New" Then
+        If par_function = "New" OrElse par_function = "Edit" Then
             strQuery = "INSERT INTO AuditTrailHistory (dtmDate, Username, strForm, strSubForm, strAction, strField, strID, strOldValue, strNewValue, strDescription) VALUES (@dtmDate, @Username, @strForm, @strSubForm, @strAction, @strField, @strID, @strOldValue, @strNewValue, @strDescription)"
+            If par_function = "Edit" Then
+                strQuery = "UPDATE AuditTrailHistory SET dtmDate = @dtmDate, Username = @Username, strForm = @strForm, strSubForm = @strSubForm, strAction = @strAction, strField = @strField, strID = @strID, strOldValue = @strOldValue, strNewValue = @strNewValue, strDescription = @strDescription WHERE ID = @ID"
+                cmd.Parameters.AddWithValue("@ID", objData.ID)
+            End If
             cmd.CommandText = strQuery
             cmd.Parameters.AddWithValue("@dtmDate", objData.dtmDate)
             cmd.Parameters.AddWithValue("@Username", objData.Username)
@@ -111,6 +115,10 @@ Public Class AuditTrailHistory
             cmd.Parameters.AddWithValue("@strOldValue", IIf(objData.strOldValue Is Nothing, "", objData.strOldValue))
             cmd.Parameters.AddWithValue("@strNewValue", IIf(objData.strNewValue Is Nothing, "", objData.strNewValue))
             cmd.Parameters.AddWithValue("@strDescription", IIf(objData.strDescription Is Nothing, "", objData.strDescription))
+        ElseIf par_function = "Delete" Then
+            strQuery = "DELETE FROM AuditTrailHistory WHERE ID = @ID"
+            cmd.CommandText = strQuery
+            cmd.Parameters.AddWithValue("@ID", objData.ID)
         End If
         cmd.ExecuteNonQuery()
         End Using

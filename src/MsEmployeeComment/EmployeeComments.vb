@@ -8,8 +8,7 @@ Namespace MsEmployeeComment
     Public Class EmployeeComment
         Public Function GetDataTable() As DataTable
             Dim objDataTable As New DataTable
-            ' Any error, including a failed open, ends in the empty Catch, and the method returns
-            ' an empty DataTable. Callers cannot tell a failure from a table with no comments.
+            ' Any error, including a failed open, is passed on to the caller.
             Try
 
                 Using objConn As New SqlConnection(strConnection)
@@ -28,7 +27,7 @@ Namespace MsEmployeeComment
                 objConn.Close()
                 End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return objDataTable
         End Function

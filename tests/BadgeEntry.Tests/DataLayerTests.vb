@@ -84,6 +84,14 @@ Public Class DataLayerTests
 
         Assert.Equal(1, objAudit.GetDataTableSearch("audit", "", "", "", "", New Date(2026, 3, 5), New Date(2026, 3, 5)).Rows.Count)
         Assert.Equal(0, objAudit.GetDataTableSearch("audit", "", "", "", "", New Date(2026, 3, 6), New Date(2026, 3, 9)).Rows.Count)
+
+        ' an entry is rewritten by its ID, then deleted
+        objData.ID = objAudit.GetDataTableSearch("audit", "", "", "", "", New Date(2026, 3, 5), New Date(2026, 3, 5)).Rows(0)("ID").ToString
+        objData.strAction = "Logout"
+        objAudit.Update(objData)
+        Assert.Equal(1, objAudit.GetDataTableSearch("audit", "", "Logout", "", "", New Date(2026, 3, 5), New Date(2026, 3, 5)).Rows.Count)
+        objAudit.Delete(objData.ID)
+        Assert.Equal(0, objAudit.GetDataTableSearch("audit", "", "", "", "", New Date(2026, 3, 5), New Date(2026, 3, 5)).Rows.Count)
     End Sub
 
     <Fact>

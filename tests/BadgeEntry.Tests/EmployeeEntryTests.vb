@@ -286,14 +286,30 @@ Public Class EmployeeEntryTests
         Dim objTicked As MsEmployees.EmployeesData = m_objEmployee.getDatByID(strTicked)
         objTicked.strSupervisor = "1"
         m_objEmployee.Update(objTicked)
-        Click(Sub() Global.BadgeEntry.My.MyProject.Forms.frmMainMenu.mnuRptSupervisorCard.PerformClick())
-        Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
-        For Each dr As DataRow In CType(frmMulti.dtgHeader.DataSource, DataTable).Rows
-            dr("bolSelect") = (dr("ID").ToString = strTicked)
-        Next
+        ' the user's company has its own badge template, used while a name for the report is chosen
+        Dim strTemplate As String = If(New MsCompanyInformation.CompanyInformation().getData().ReportID.Trim = "2", "3", "2")
+        Call New MsCompanyName.CompanyName().Insert(New MsCompanyName.CompanyNameData With {.strCompanyName = "EE Multi", .strReportTemplateID = strTemplate})
+        Dim objUser As New MsUser.User
+        Dim objAdmin As MsUser.UserData = objUser.getDatByID("admin")
+        Dim strCompany As String = objAdmin.strCompanyName
+        objAdmin.strCompanyName = "EE Multi"
+        objUser.Update(objAdmin)
+        Global.BadgeEntry.My.MyProject.Forms.frmMainMenu.SetCompanyNameInReport("EE Farm")
         Dim objReport As Object = Nothing
-        Assert.Empty(Click(Sub() frmMulti.btnPrint.PerformClick(), objReport))
+        Try
+            Click(Sub() Global.BadgeEntry.My.MyProject.Forms.frmMainMenu.mnuRptSupervisorCard.PerformClick())
+            Dim frmMulti As frmPrintMultiBadge = Global.BadgeEntry.My.MyProject.Forms.frmPrintMultiBadge
+            For Each dr As DataRow In CType(frmMulti.dtgHeader.DataSource, DataTable).Rows
+                dr("bolSelect") = (dr("ID").ToString = strTicked)
+            Next
+            Assert.Empty(Click(Sub() frmMulti.btnPrint.PerformClick(), objReport))
+        Finally
+            objAdmin.strCompanyName = strCompany
+            objUser.Update(objAdmin)
+            Global.BadgeEntry.My.MyProject.Forms.frmMainMenu.SetCompanyNameInReport("")
+        End Try
 
+        Assert.Equal("xrBadgeTemplate" & strTemplate, objReport.GetType().Name)
         Assert.Equal({"490001"}, CType(objReport.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("BadgeNo").ToString).ToArray)
         Dim objHistory As New MsEmployeePrintBadgeHistory.EmployeePrintBadgeHistory
         Assert.Equal(1, objHistory.GetDataTableByID(strTicked).Rows.Count)

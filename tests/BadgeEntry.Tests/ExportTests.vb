@@ -304,7 +304,7 @@ Public Class ExportTests
     Public Sub EmployeeListIsWrittenWithAndWithoutImages()
         LogIn()
         Dim strFolder As String = SetExportFolder()
-        AddPhoto(AddEmployee("LW58", "581"), strFolder)
+        Dim strPhoto As String = AddPhoto(AddEmployee("LW58", "581"), strFolder)
         AddEmployee("LO58", "582")
         Dim frmList As frmDownloadListEmployee = Global.BadgeEntry.My.MyProject.Forms.frmDownloadListEmployee
         frmList.Show()
@@ -317,10 +317,10 @@ Public Class ExportTests
         Assert.True(lstMessages.SequenceEqual({"Finish!", "Finish!"}), String.Join(Environment.NewLine, lstMessages))
         Dim lstWith As List(Of String) = ReadSheet(Path.Combine(strFolder, "ListEmployeeWithImages.xlsx"))
         Dim lstWithout As List(Of String) = ReadSheet(Path.Combine(strFolder, "ListEmployeeWithoutImages.xlsx"))
-        Assert.Contains("581|LW58|Ana|Maria|Lopez|", lstWith)
+        Assert.Contains("581|LW58|Ana|Maria|Lopez|" & strPhoto, lstWith)
         Assert.DoesNotContain("582|LO58|Ana|Maria|Lopez|", lstWith)
         Assert.Contains("582|LO58|Ana|Maria|Lopez|", lstWithout)
-        Assert.DoesNotContain("581|LW58|Ana|Maria|Lopez|", lstWithout)
+        Assert.DoesNotContain("581|LW58|Ana|Maria|Lopez|" & strPhoto, lstWithout)
     End Sub
 
     <Fact>
@@ -337,6 +337,11 @@ Public Class ExportTests
         Dim strCustom As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CustomPDF", "Custom59.pdf")
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TemplatePDF", "CustomDocumentEng.pdf"), strCustom, True)
         Call New MsEmployees.Employees().UpdatePDFFileName(strID, "Custom59.pdf")
+        Dim objSetting As New MsSettingPreparerAndEmployer.SettingPreparerAndEmployer
+        Dim objSettingData As MsSettingPreparerAndEmployer.SettingPreparerAndEmployerData = objSetting.getData()
+        objSettingData.EmployerCity = "Yuma"
+        objSettingData.PreparerCity = "Salinas"
+        objSetting.Update(objSettingData)
 
         Dim frmExport As frmExportToPDF = Global.BadgeEntry.My.MyProject.Forms.frmExportToPDF
         Try
@@ -368,6 +373,10 @@ Public Class ExportTests
             Assert.Equal("Lopez", objReader.AcroFields.GetField("txtLastName"))
             ' the number is stored with its dashes
             Assert.Equal("123-45-6789", objReader.AcroFields.GetField("txtSocialSecurityNo"))
+        End Using
+        ' the EWAC employer address carries the employer's city
+        Using objReader As New iTextSharp.text.pdf.PdfReader(Path.Combine(strFolder, lstFiles(1)))
+            Assert.Contains(", Yuma, ", objReader.AcroFields.GetField("txtEmployerNameAddress"))
         End Using
         ' The merge holds the state W-4, both questionnaires and the custom PDF.
         Assert.Equal(lstPages(5) + lstPages(3) + lstPages(4) + lstPages(0), lstPages(7))
