@@ -178,6 +178,15 @@ Public Class FormI9Tests
 
         Assert.Equal(New String() {"Do You Want To Delete Badge # 340001 ?"}, Answer("Yes", Sub() ClickToolbar(frm.Toolbar, frm.btnDelete)))
         Assert.False(m_objEmployee.isDatExist(strID, "EmployeeID"))
+
+        ' the webcam connected, disconnected and connected again handles each frame once
+        Const PRIVATE_MEMBER As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        For Each strButton As String In {"connectButton", "disconnectButton", "connectButton", "disconnectButton"}
+            GetType(Button).GetMethod("OnClick", PRIVATE_MEMBER).Invoke(GetType(frmEmployee).GetProperty(strButton, PRIVATE_MEMBER).GetValue(frm), {EventArgs.Empty})
+            If strButton = "disconnectButton" Then Continue For
+            Dim objDevice As Object = GetType(frmEmployee).GetField("videoDevice", PRIVATE_MEMBER).GetValue(frm)
+            Assert.Single(CType(objDevice.GetType().GetField("NewFrameEvent", PRIVATE_MEMBER).GetValue(objDevice), [Delegate]).GetInvocationList(), Function(d) d.Target Is frm)
+        Next
     End Sub
 
     <Fact>
