@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft SQL Server: one client connection speaking TDS 7.4 as SqlClient uses it:
 ' PRELOGIN (no encryption), LOGIN7, SQL batches, RPC sp_executesql with typed parameters,
-' attention, local transactions (begin, commit, rollback); replies with COLMETADATA/ROW (+ TABNAME/COLINFO in browse mode), DONE counts and
-' ERROR tokens.
+' attention, local transactions (begin, commit, rollback); replies with COLMETADATA/ROW
+' (+ TABNAME/COLINFO in browse mode), DONE counts and ERROR tokens.
 
 Imports System.Net.Sockets
 
