@@ -195,21 +195,28 @@ Partial Public Class frmEmployee
         ' The frame is cloned because it is only valid while the event is being raised.
         Dim bmFrame As Bitmap = DirectCast(eventArgs.Frame.Clone(), Bitmap)
 
-        ' Crops a 384 x 477 region starting at x = 128, i.e. columns 128 to 511, so frames must be
-        ' at least 512 wide and 477 high.
+        ' Crops a 384 x 477 region starting at x = 128, i.e. columns 128 to 511. A smaller frame
+        ' keeps the part of that region that lies inside it.
         Dim rctCrop As New Rectangle(128, 0, 384, 477)
+        rctCrop.Intersect(New Rectangle(Point.Empty, bmFrame.Size))
         Dim imBmp As Bitmap = CType(cropImage(bmFrame, rctCrop), Bitmap)
+        bmFrame.Dispose()
 
-        ' Frames arrive on the capture thread, so the preview is set on the UI thread.
-        pictureBox.BeginInvoke(New Action(Sub() pictureBox.Image = imBmp))
+        ' Frames arrive on the capture thread, so the preview is set on the UI thread. The image
+        ' it replaces is released.
+        pictureBox.BeginInvoke(New Action(Sub()
+                                              Dim imOld As Image = pictureBox.Image
+                                              pictureBox.Image = imBmp
+                                              If imOld IsNot Nothing Then imOld.Dispose()
+                                          End Sub))
     End Sub
 
     Private Shared Function cropImage(ByVal img As Image, ByVal cropArea As Rectangle) As Image
 
-        Dim bmpImage As New Bitmap(img)
-
         ' Bitmap.Clone with a rectangle throws if the area extends past the bitmap's bounds.
-        Return bmpImage.Clone(cropArea, bmpImage.PixelFormat)
+        Using bmpImage As New Bitmap(img)
+            Return bmpImage.Clone(cropArea, bmpImage.PixelFormat)
+        End Using
 
     End Function
 

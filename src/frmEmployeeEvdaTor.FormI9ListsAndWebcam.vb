@@ -48,7 +48,7 @@ Partial Public Class frmEmployeeEvdaTor
             gbDocBC.Visible = False
 
             Me.txts2BDocumentNo.Text = String.Empty
-            Me.cmbs2BDocumentTitle.SelectedText = String.Empty
+            Me.cmbs2BDocumentTitle.Text = String.Empty
             Me.cmbs2BIssuingAuth.Text = String.Empty
             Me.txts2CDocumentNo.Text = String.Empty
             Me.cmbs2CDocumentTitle.Text = String.Empty
@@ -65,7 +65,7 @@ Partial Public Class frmEmployeeEvdaTor
             chkListBCEI.Checked = False
 
             Me.txts2BDocumentNoEI.Text = String.Empty
-            Me.cmbs2BDocumentTitleEI.SelectedText = String.Empty
+            Me.cmbs2BDocumentTitleEI.Text = String.Empty
             Me.cmbs2BIssuingAuthEI.Text = String.Empty
             Me.txts2CDocumentNoEI.Text = String.Empty
             Me.cmbs2CDocumentTitleEI.Text = String.Empty
@@ -283,11 +283,11 @@ Partial Public Class frmEmployeeEvdaTor
         End If
 
         Me.dtpS1Bod.Text = objFormI9Data.dtmBOD.ToShortDateString
-        ' Only status values "1", "3" and "4" are handled. Any other value leaves the status boxes
-        ' and the alien fields as they were.
-        If objFormI9Data.ImigrationStatus.Trim = "1" Then
-            Me.chkS1USCitizen.Checked = True
-            Me.chkS1NonUSCitizen.Checked = False
+        ' Status values "1" to "4" are handled; "1" and "2" lock the same alien fields. Any other
+        ' value leaves the status boxes and the alien fields as they were.
+        If objFormI9Data.ImigrationStatus.Trim = "1" OrElse objFormI9Data.ImigrationStatus.Trim = "2" Then
+            Me.chkS1USCitizen.Checked = objFormI9Data.ImigrationStatus.Trim = "1"
+            Me.chkS1NonUSCitizen.Checked = objFormI9Data.ImigrationStatus.Trim = "2"
             Me.chkS1LawfullPermanentResident.Checked = False
             Me.chkS1AlienAuthorizedToWork.Checked = False
 

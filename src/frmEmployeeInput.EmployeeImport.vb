@@ -109,22 +109,20 @@ Partial Public Class frmEmployeeInput
 
 
         If arrSplit(0).Trim = String.Empty Then
-            If dataEmployee.SocialSecurityNo.Trim <> String.Empty Then
-                If dataEmployee.SocialSecurityNo.Trim.Length = 9 Then
-                    ' Candidate numbers are taken from the SSN in order: digits 4-9, then 1-6,
-                    ' then 3-8. For "123456789" they are "456789", "123456", "345678". The
-                    ' last candidate is not checked here, and the duplicate block below
-                    ' replaces any employee that already has it.
-                    strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(3, 6)
+            If dataEmployee.SocialSecurityNo.Trim.Length = 9 Then
+                ' Candidate numbers are taken from the SSN in order: digits 4-9, then 1-6,
+                ' then 3-8. For "123456789" they are "456789", "123456", "345678". The
+                ' last candidate is not checked here, and the duplicate block below
+                ' replaces any employee that already has it.
+                strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(3, 6)
+                If objEMployee.isDatExist(strEmployeeNo, "EmployeeNo") = True Then
+                    strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(0, 6)
                     If objEMployee.isDatExist(strEmployeeNo, "EmployeeNo") = True Then
-                        strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(0, 6)
-                        If objEMployee.isDatExist(strEmployeeNo, "EmployeeNo") = True Then
-                            strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(2, 6)
-                        End If
+                        strEmployeeNo = dataEmployee.SocialSecurityNo.Trim.Substring(2, 6)
                     End If
                 End If
             Else
-                ' With no SSN, the alien number becomes the employee number.
+                ' With no SSN of 9 characters, the alien number becomes the employee number.
                 If arrSplit(13).Trim <> String.Empty Then
                     strEmployeeNo = arrSplit(13).Trim
                 Else

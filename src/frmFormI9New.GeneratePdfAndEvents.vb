@@ -489,12 +489,12 @@ Partial Public Class frmFormI9New
 
         dtpS1Bod.Text = dat.dtmBOD.ToShortDateString
 
-        ' Here the status is read as the codes "1", "3" and "4". Each branch checks one box,
-        ' unchecks the other three, and blanks and locks the alien and passport fields. Any other
-        ' value leaves the checkboxes and fields as they were.
-        If dat.ImigrationStatus.Trim = "1" Then
-            chkS1USCitizen.Checked = True
-            chkS1NonUSCitizen.Checked = False
+        ' Here the status is read as the codes "1" to "4", with "1" and "2" sharing a branch. Each
+        ' branch checks one box, unchecks the other three, and blanks and locks the alien and
+        ' passport fields. Any other value leaves the checkboxes and fields as they were.
+        If dat.ImigrationStatus.Trim = "1" OrElse dat.ImigrationStatus.Trim = "2" Then
+            chkS1USCitizen.Checked = dat.ImigrationStatus.Trim = "1"
+            chkS1NonUSCitizen.Checked = dat.ImigrationStatus.Trim = "2"
             chkS1LawfullPermanentResident.Checked = False
             chkS1AlienAuthorizedToWork.Checked = False
 

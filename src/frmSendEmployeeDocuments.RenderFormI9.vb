@@ -26,12 +26,10 @@ Partial Public Class frmSendEmployeeDocuments
         ' The name is "<EmployeeNo> - <Name> - dd_MM_yyyy.PDF", so there is at most one file per
         ' employee per calendar day.
         Dim strFinalPDF2 As String = strFinalPDF + strEmployeeNo + " - " + strName + " - " + Today.Date.ToString("dd_MM_yyyy") + ".PDF"
-        ' If today's file already exists it is reused as is and nothing below runs. The form is
-        ' not refilled, the file is not opened even when bolOpen is True, and no audit entry is
-        ' written.
+        ' If today's file already exists it is deleted, so a second render on the same day
+        ' refills it with the current data.
         If System.IO.File.Exists(strFinalPDF2) Then
-            strFileI9 = strFinalPDF2
-            Return
+            System.IO.File.Delete(strFinalPDF2)
         End If
 
         'Open template PDF document.
@@ -819,8 +817,6 @@ Partial Public Class frmSendEmployeeDocuments
         End If
         ' Callers read the path of the generated file from strFileI9.
         strFileI9 = strFinalPDF2
-        ' An audit entry is written only when a new file was generated, not when today's existing
-        ' file was reused.
         InsertToAuditTrail("PDF I9", "Export to PDF", "", "", "", dataEmployee.EmployeeNo, strName)
         Catch
             If Not bolWritten Then

@@ -32,12 +32,10 @@ Partial Public Class frmSendEmployeeDocuments
         ' The date in the file name uses underscores because "/" cannot appear in a file name.
         ' strPathPDF must end with a path separator because "W4\" is appended directly.
         Dim strPathPDFFile As String = strPathPDFW4 & strEmployeeNo & " - " & strName & " - " & Today.Date.ToString("dd_MM_yyyy") & ".PDF"
-        ' Only one federal file is made per employee per day. A second call on the same day reuses
-        ' the existing file as is. It does not refill it with changed data, set
-        ' strCombineFilesPath, open it or write an audit entry.
+        ' Only one federal file is kept per employee per day. A second call on the same day deletes
+        ' it and fills it again with the current data.
         If System.IO.File.Exists(strPathPDFFile) Then
-            strFileW4 = strPathPDFFile
-            Exit Sub
+            System.IO.File.Delete(strPathPDFFile)
         End If
         strW4Combine = strPathPDFW4 & strEmployeeNo & " - " & strName & " - COMBINE - " & Today.Date.ToString("dd_MM_yyyy") & ".PDF"
         Dim strFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
@@ -312,7 +310,7 @@ Partial Public Class frmSendEmployeeDocuments
         Dim strPathPDFFile As String = strPathPDFW4 & strEmployeeNo & " - " & strName & " - " & Today.Date.ToString("dd_MM_yyyy") & " - " & strState & ".PDF"
         ' Same one-file-per-day rule as the federal form, keyed also by state, so an AZ and an NJ
         ' file for the same day do not collide.
-        If System.IO.File.Exists(strPathPDFFile) Then strFileW4State = strPathPDFFile : Exit Sub
+        If System.IO.File.Exists(strPathPDFFile) Then System.IO.File.Delete(strPathPDFFile)
         Dim strFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase)
         strFolder = strFolder.Replace("file:\", "").Replace("file:", "")
         If strFolder.Contains(":") = False And Not strFolder.StartsWith("/") Then

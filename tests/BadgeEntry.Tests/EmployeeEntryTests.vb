@@ -133,6 +133,13 @@ Public Class EmployeeEntryTests
         Assert.Equal({"330002", "Watsonville"}, {objData.BadgeNo, objData.City})
         Assert.Equal("2", New MsFormW4.FormW4().getDatByID(strID).MaritalStatus)
 
+        ' Clear Data brings back a non-citizen national's status
+        objData.ImigrationStatus = "2"
+        m_objEmployee.Update(objData)
+        frm.chkS1LawfullPermanentResident.Checked = True
+        Assert.Empty(Click(Sub() ClickToolbar(frm, "Clear Data")))
+        Assert.Equal({True, False}, {frm.chkS1NonUSCitizen.Checked, frm.chkS1LawfullPermanentResident.Checked})
+
         Assert.Equal({"Do You Want To Delete Badge # 330002 ?"}, Click(Sub() ClickToolbar(frm, "Delete")))
         Assert.False(m_objEmployee.isDatExist("330002", "BadgeNo"))
         Assert.Equal("", New MsFormI9.FormI9().getDatByID(strID).chkCitizen)

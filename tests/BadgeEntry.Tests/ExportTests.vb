@@ -501,6 +501,19 @@ Public Class ExportTests
             Assert.True(lstMessages.SequenceEqual({"Send Employee Documents Finish!"}), String.Join(Environment.NewLine, lstMessages))
             Assert.Equal(1, objReceiver.Mails.Count)
             objMail = MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.ASCII.GetBytes(objReceiver.Mails.Single())))
+
+            ' sent again on the same day after an edit: each form is filled again with the new number
+            objEmployeeData.SocialSecurityNo = "223456789"
+            objEmployees.Update(objEmployeeData)
+            frmSend = Global.BadgeEntry.My.MyProject.Forms.frmSendEmployeeDocuments
+            frmSend.Show()
+            For Each drRow As DataRow In CType(frmSend.dtgHeader.DataSource, DataTable).Rows
+                drRow("bolSelect") = drRow("EmployeeNo").ToString = "ML60"
+            Next
+            frmSend.chkI9.Checked = True
+            frmSend.chkW4.Checked = True
+            Assert.Equal({"Send Employee Documents Finish!"}, Click(frmSend.btnExport))
+            frmSend.Close()
         End Using
 
         Assert.Equal("ana.lopez@example.test", objMail.To.Mailboxes.Single().Address)
@@ -508,9 +521,11 @@ Public Class ExportTests
         Dim strName As String = "ML60 - Lopez, Ana Maria - " & Today.ToString("dd_MM_yyyy")
         Assert.Equal({strName & ".PDF", strName & ".PDF", strName & " - NJ.PDF"}, objMail.Attachments.Select(Function(a) CType(a, MimeKit.MimePart).FileName).ToArray)
         Assert.Equal(3, Directory.GetFiles(strFolder, "*.PDF", SearchOption.AllDirectories).Length)
-        Using objReader As New iTextSharp.text.pdf.PdfReader(Path.Combine(strFolder, "I9", strName & ".PDF"))
-            Assert.Equal("123-45-6789", objReader.AcroFields.GetField("txtSocialSecurityNo"))
-        End Using
+        For Each strFile As String In Directory.GetFiles(strFolder, "*.PDF", SearchOption.AllDirectories)
+            Using objReader As New iTextSharp.text.pdf.PdfReader(strFile)
+                Assert.Equal("223-45-6789", objReader.AcroFields.GetField("txtSocialSecurityNo"))
+            End Using
+        Next
     End Sub
 
     <Fact>

@@ -187,6 +187,22 @@ Public Class FormI9Tests
             Dim objDevice As Object = GetType(frmEmployee).GetField("videoDevice", PRIVATE_MEMBER).GetValue(frm)
             Assert.Single(CType(objDevice.GetType().GetField("NewFrameEvent", PRIVATE_MEMBER).GetValue(objDevice), [Delegate]).GetInvocationList(), Function(d) d.Target Is frm)
         Next
+
+        ' at 320 x 240 the preview shows the frame's part of the crop area, and each frame releases the one it replaces
+        CType(GetType(frmEmployee).GetProperty("videoResolutionsCombo", PRIVATE_MEMBER).GetValue(frm), ComboBox).SelectedIndex = 1
+        Dim picPreview As PictureBox = CType(GetType(frmEmployee).GetProperty("pictureBox", PRIVATE_MEMBER).GetValue(frm), PictureBox)
+        GetType(Button).GetMethod("OnClick", PRIVATE_MEMBER).Invoke(GetType(frmEmployee).GetProperty("connectButton", PRIVATE_MEMBER).GetValue(frm), {EventArgs.Empty})
+        Dim lstFrames As New List(Of Drawing.Image)
+        Dim dtmUntil As Date = Now.AddSeconds(5)
+        Do Until lstFrames.Count = 2 OrElse Now > dtmUntil
+            Application.DoEvents()
+            If picPreview.Image IsNot Nothing AndAlso Not lstFrames.Contains(picPreview.Image) Then lstFrames.Add(picPreview.Image)
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.Equal(2, lstFrames.Count)
+        Assert.Equal(New Drawing.Size(192, 240), lstFrames(1).Size)
+        Assert.Throws(Of ArgumentException)(Function() lstFrames(0).Width)
+        GetType(Button).GetMethod("OnClick", PRIVATE_MEMBER).Invoke(GetType(frmEmployee).GetProperty("disconnectButton", PRIVATE_MEMBER).GetValue(frm), {EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -417,6 +433,13 @@ Public Class FormI9Tests
         Assert.Equal("1,2", New MsFormI9.FormI9().getDatByID(strID).chkCitizen)
         Assert.Equal("7", New MsFormI9.FormI9().getDatByID(strID).S1AptNo)
         Assert.Equal("U.S. Passport", New MsFormI9.FormI9().getDatByID(strID).S2ListADocTitle)
+
+        ' Clear brings back a non-citizen national's status
+        Dim objData As MsEmployees.EmployeesData = m_objEmployee.getDatByID(strID)
+        objData.ImigrationStatus = "2"
+        m_objEmployee.Update(objData)
+        frmI9.btnClear.PerformClick()
+        Assert.True(frmI9.chkS1NonUSCitizen.Checked)
     End Sub
 
     <Fact>

@@ -422,9 +422,11 @@ Public Class MasterDataTests
         Dim objEmployee As New MsEmployees.Employees
         objEmployee.Insert(New MsEmployees.EmployeesData With {.BadgeNo = "MDK1", .FirstName = "Keep"})
         Dim strFolder As String = NewFolder("import")
-        ' the second line has neither number either; the third one's created date is outside SQL Server's range
+        ' the second line has neither number either; the third one's created date is outside SQL Server's range;
+        ' the fourth one's social security number is short, so its alien number becomes its employee number
         File.WriteAllText(Path.Combine(strFolder, "tablet.txt"), TabletLine("MDE1", "MDB1", "123-45-6789", "mdemp.jpg") & Environment.NewLine & TabletLine("", "", "", "null.jpg").Replace("A777", "") & Environment.NewLine &
-                          TabletLine("MDE3", "MDB3", "987-65-4321", "null.jpg").Replace("12/01/2026", "01/01/1600") & Environment.NewLine)
+                          TabletLine("MDE3", "MDB3", "987-65-4321", "null.jpg").Replace("12/01/2026", "01/01/1600") & Environment.NewLine &
+                          TabletLine("", "MDB4", "12345", "null.jpg").Replace("A777", "A4444") & Environment.NewLine)
         File.WriteAllBytes(Path.Combine(strFolder, "mdemp.jpg"), {1, 2, 3})
         Call New MsSettingParameter.SettingParameter().UpdatePathImportEmployeeData(strFolder)
 
@@ -433,7 +435,7 @@ Public Class MasterDataTests
         Application.DoEvents()
         Try
             Assert.Equal({"tablet.txt"}, frm.lstFiles.Items.Cast(Of String).ToArray)
-            Assert.Matches("^3 line\(s\) imported", Save(frm.btnImport).Single())
+            Assert.Matches("^4 line\(s\) imported", Save(frm.btnImport).Single())
 
             Dim intID As Integer = objEmployee.getEmployeeIDByEmployeeNo("MDE1")
             Dim objData As MsEmployees.EmployeesData = objEmployee.getDatByID(intID)
@@ -456,6 +458,7 @@ Public Class MasterDataTests
             Assert.True(objEmployee.isDatExist("MDK1", "BadgeNo"))
             Assert.Contains(arrErrors, Function(s) s.StartsWith("Employee insert failed: "))
             Assert.False(objEmployee.isDatExist("MDE3", "EmployeeNo"))
+            Assert.True(objEmployee.isDatExist("A4444", "EmployeeNo"))
             Assert.True(Forms.frmLogImportEmployee.Visible)
             Forms.frmLogImportEmployee.Close()
         Finally
